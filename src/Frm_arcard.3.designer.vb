@@ -1,0 +1,75 @@
+Partial Class Frm_arcard
+    Inherits System.Windows.Forms.Form
+
+
+    Friend WithEvents BtnSale As System.Windows.Forms.Button
+    Friend WithEvents LbZonedes As System.Windows.Forms.Label
+    Friend WithEvents LbZonecode As System.Windows.Forms.Label
+    Friend WithEvents BtnZone As System.Windows.Forms.Button
+    Friend WithEvents LbPersonname As System.Windows.Forms.Label
+    Friend WithEvents LbPersoncode As System.Windows.Forms.Label
+    Friend WithEvents BtnPerson As System.Windows.Forms.Button
+    Friend WithEvents LbPaytypedes As System.Windows.Forms.Label
+    Friend WithEvents LbRefproduct As System.Windows.Forms.Label
+    Friend WithEvents LbArname As System.Windows.Forms.Label
+    Friend WithEvents LbArtitle As System.Windows.Forms.Label
+    Friend WithEvents LbDays As System.Windows.Forms.Label
+    Friend WithEvents LbFinetype As System.Windows.Forms.Label
+    Friend WithEvents ComboFinetype As System.Windows.Forms.ComboBox
+    Friend WithEvents LbContractno As System.Windows.Forms.Label
+    Friend WithEvents BtnSeekCard As System.Windows.Forms.Button
+    Friend WithEvents LbIDCard As System.Windows.Forms.Label
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TxtDays As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LbCardstatus As System.Windows.Forms.Label
+    Friend WithEvents ComboCardstatus As System.Windows.Forms.ComboBox
+    Friend WithEvents LbArtype As System.Windows.Forms.Label
+    Friend WithEvents ComboArtype As System.Windows.Forms.ComboBox
+    Friend WithEvents LbStgroup As System.Windows.Forms.Label
+    Friend WithEvents ComboStgroup As System.Windows.Forms.ComboBox
+    Friend WithEvents LbAmount As System.Windows.Forms.Label
+    Friend WithEvents TxtAmount As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbQuan As System.Windows.Forms.Label
+    Friend WithEvents TxtQuan As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbPrice As System.Windows.Forms.Label
+    Friend WithEvents TxtPrice As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbDown As System.Windows.Forms.Label
+    Friend WithEvents TxtDown As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbInterestrate As System.Windows.Forms.Label
+    Friend WithEvents TxtInterestrate As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbLoan As System.Windows.Forms.Label
+    Friend WithEvents TxtLoan As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbInteresttype As System.Windows.Forms.Label
+    Friend WithEvents ComboInteresttype As System.Windows.Forms.ComboBox
+    Friend WithEvents LbPaymenttype As System.Windows.Forms.Label
+    Friend WithEvents ComboPaymenttype As System.Windows.Forms.ComboBox
+    Friend WithEvents TxtInterestcalc As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbInteresting As System.Windows.Forms.Label
+    Friend WithEvents TxtInteresting As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbTotal As System.Windows.Forms.Label
+    Friend WithEvents TxtTotal As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbTaxtype As System.Windows.Forms.Label
+    Friend WithEvents ComboTaxtype As System.Windows.Forms.ComboBox
+    Friend WithEvents LbVat As System.Windows.Forms.Label
+    Friend WithEvents TxtVat As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbTaxrate As System.Windows.Forms.Label
+    Friend WithEvents TxtTaxrate As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbTotalall As System.Windows.Forms.Label
+    Friend WithEvents TxtTotalall As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbInterres_pay As System.Windows.Forms.Label
+    Friend WithEvents TxtInterres_pay As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbLoan_pay As System.Windows.Forms.Label
+    Friend WithEvents TxtLoan_pay As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbVat_pay As System.Windows.Forms.Label
+    Friend WithEvents TxtVat_pay As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbPayround As System.Windows.Forms.Label
+    Friend WithEvents TxtPayround As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbPay As System.Windows.Forms.Label
+    Friend WithEvents TxtPay As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbPayday As System.Windows.Forms.Label
+    Friend WithEvents TxtPayday As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbPaytype As System.Windows.Forms.Label
+    Friend WithEvents ComboPaytype As System.Windows.Forms.ComboBox
+    Friend WithEvents TxtComments As System.Windows.Forms.TextBox
+
+End Class

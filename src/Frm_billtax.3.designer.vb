@@ -1,0 +1,4 @@
+Partial Class Frm_billtax
+    Inherits System.Windows.Forms.Form
+
+End Class

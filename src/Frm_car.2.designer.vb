@@ -1,0 +1,65 @@
+Partial Class Frm_car
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripDel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripDesign As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
+
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents BtnDeleteitemCaraccs As System.Windows.Forms.Button
+    Friend WithEvents BtnAdditemCaraccs As System.Windows.Forms.Button
+    Friend WithEvents GridControlCaraccs As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridViewCaraccs As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents Accscode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TxtCar_tankno As System.Windows.Forms.TextBox
+    Friend WithEvents LbCar_tankno As System.Windows.Forms.Label
+    Friend WithEvents TxtCar_modelyear As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents BtnSeekArcard As System.Windows.Forms.Button
+    Friend WithEvents LbCar_locationdes As System.Windows.Forms.Label
+    Friend WithEvents TxtCar_locationdes As System.Windows.Forms.TextBox
+    Friend WithEvents TxtCar_locationcode As System.Windows.Forms.TextBox
+    Friend WithEvents BtnSeekCar_locationcode As System.Windows.Forms.Button
+    Friend WithEvents LbCar_locationcode As System.Windows.Forms.Label
+    Friend WithEvents TxtRefproduct As System.Windows.Forms.TextBox
+    Friend WithEvents LbRefproduct As System.Windows.Forms.Label
+    Friend WithEvents TxtComments As System.Windows.Forms.TextBox
+    Friend WithEvents LbComments As System.Windows.Forms.Label
+    Friend WithEvents LbCar_brand As System.Windows.Forms.Label
+    Friend WithEvents TxtCar_brand As System.Windows.Forms.TextBox
+    Friend WithEvents TxtCar_brandcode As System.Windows.Forms.TextBox
+    Friend WithEvents BtnSeekCar_brandcode As System.Windows.Forms.Button
+    Friend WithEvents LbCar_brandcode As System.Windows.Forms.Label
+    Friend WithEvents ComboCar_stock As System.Windows.Forms.ComboBox
+    Friend WithEvents LbCar_stock As System.Windows.Forms.Label
+    Friend WithEvents ComboArcardtype As System.Windows.Forms.ComboBox
+    Friend WithEvents LbArcardtype As System.Windows.Forms.Label
+    Friend WithEvents TxtFree_cost As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbFree_cost As System.Windows.Forms.Label
+    Friend WithEvents LbCar_modelyear As System.Windows.Forms.Label
+    Friend WithEvents TxtCar_cost As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents LbCar_cost As System.Windows.Forms.Label
+    Friend WithEvents LbCar_part As System.Windows.Forms.Label
+    Friend WithEvents TxtCar_part As System.Windows.Forms.TextBox
+    Friend WithEvents LbCar_color As System.Windows.Forms.Label
+    Friend WithEvents TxtCar_model As System.Windows.Forms.TextBox
+    Friend WithEvents TxtCar_color As System.Windows.Forms.TextBox
+    Friend WithEvents TxtCar_machineno As System.Windows.Forms.TextBox
+    Friend WithEvents TxtCar_code As System.Windows.Forms.TextBox
+    Friend WithEvents ComboCar_status As System.Windows.Forms.ComboBox
+    Friend WithEvents BtnSeekCar_code As System.Windows.Forms.Button
+    Friend WithEvents LbCar_status As System.Windows.Forms.Label
+    Friend WithEvents LbCar_model As System.Windows.Forms.Label
+    Friend WithEvents LbCar_machineno As System.Windows.Forms.Label
+    Friend WithEvents BtnSeekCar As System.Windows.Forms.Button
+End Class

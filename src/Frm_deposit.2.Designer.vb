@@ -1,0 +1,67 @@
+Partial Class Frm_deposit
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripDel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripDesign As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView3 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridView4 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents BtnAddDetail As System.Windows.Forms.Button
+    Friend WithEvents BtnDeleteDatail As System.Windows.Forms.Button
+    Friend WithEvents GridControlDetail As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridViewDetail As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents Item As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Days As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Part As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Deposit As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Status As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents LbArtel As System.Windows.Forms.Label
+    Friend WithEvents TxtArtel As System.Windows.Forms.TextBox
+    Friend WithEvents TxtAraddr2 As System.Windows.Forms.TextBox
+    Friend WithEvents TxtAraddr1 As System.Windows.Forms.TextBox
+    Friend WithEvents LbAraddr1 As System.Windows.Forms.Label
+    Friend WithEvents LbPayround As System.Windows.Forms.Label
+    Friend WithEvents TxtPayround As DevExpress.XtraEditors.CalcEdit
+    Friend WithEvents TxtArname As System.Windows.Forms.TextBox
+    Friend WithEvents TxtArtitle As System.Windows.Forms.TextBox
+    Friend WithEvents TxtContractno As System.Windows.Forms.TextBox
+    Friend WithEvents TxtIDCard As System.Windows.Forms.TextBox
+    Friend WithEvents LbArname As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents LbContractno As System.Windows.Forms.Label
+    Friend WithEvents BtnSeekCard As System.Windows.Forms.Button
+    Friend WithEvents LbIDCard As System.Windows.Forms.Label
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents BtnAdjitemRef As System.Windows.Forms.Button
+    Friend WithEvents BtnDeleteRef As System.Windows.Forms.Button
+    Friend WithEvents BtnAddRef As System.Windows.Forms.Button
+    Friend WithEvents GridControlRef As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridViewRef As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ItemRef As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemComboBox3 As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents RefNo As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemTextEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents Itemcut As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemCalcEdit15 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents GridView5 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemCalcEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents Cutdeposit As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Depositremain As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RpStatus As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents RepositoryItemCalcEdit5 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents RepositoryItemCalcEdit6 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents BtnAdjitemDetail As System.Windows.Forms.Button
+
+End Class

@@ -1,0 +1,50 @@
+Partial Class Frm_main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ButtonItemUnregis As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ControlBtnLang As DevComponents.DotNetBar.ButtonItem
+    Private WithEvents DefaultLookAndFeel As DevExpress.LookAndFeel.DefaultLookAndFeel
+    Friend WithEvents mnuCardtype As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuZonecode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuLocationcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuServicecode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuAppointcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ToolsBtnCar As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents mnuCarpart As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuCarbrand As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuAccessorycode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuCar As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ToolsBtnElectronic As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents mnuElectronicpart As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuElectronicbrand As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuElectronic As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents RibbonPanel2 As DevComponents.DotNetBar.RibbonPanel
+    Friend WithEvents ToolsBtnArhistory As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents RibbonTabItem2 As DevComponents.DotNetBar.RibbonTabItem
+    Friend WithEvents ToolsBtnOther As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents mnuOtherpart As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuOtherbrand As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuOther As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ToolsBtnLand As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents mnuPropertypart As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuLandzone As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuProperty As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ToolsBtnAppoint As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ToolsBtnLoancard As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ToolsBtnArcard As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents RibbonPanel3 As DevComponents.DotNetBar.RibbonPanel
+    Friend WithEvents ToolsBtnReduce As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ToolsBtnService As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ToolsBtnDeposit As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ToolsBtnTax As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ToolsBtnBill As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents RibbonTabItem3 As DevComponents.DotNetBar.RibbonTabItem
+    Friend WithEvents TimerShow As System.Windows.Forms.Timer
+    Friend WithEvents RibbonPanel4 As DevComponents.DotNetBar.RibbonPanel
+    Friend WithEvents RibbonTabItem4 As DevComponents.DotNetBar.RibbonTabItem
+    Friend WithEvents ToolsBtnRepStock As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents mnuRepCarstock As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuRepElectronicstock As DevComponents.DotNetBar.ButtonItem
+    Public WithEvents WebBrowser As System.Windows.Forms.WebBrowser
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
+End Class

@@ -1,0 +1,396 @@
+Imports System.IO
+Imports System.Data.Odbc
+Imports DevExpress.XtraCharts
+Imports System.Drawing
+Imports System.Management
+Imports DevComponents.DotNetBar
+
+Partial Public Class Frm_main
+    Inherits Form
+
+    ''' <summary>
+    ''' Controls that the file does not list keep their current text. After a language switch they
+    ''' can still show captions from the earlier language.
+    ''' </summary>
+    Private Sub SetLanguage()
+        ' Any other value leaves myReportPath and the flag image as they were, but
+        ' ReadLanguageFile still runs.
+        If myLanguage = "TH" Then
+            myReportPath = Application.StartupPath & "\ReportsTH"
+            ' Image.FromFile throws if the flag file is missing, and then the captions are not
+            ' loaded.
+            ControlBtnLang.Image = Image.FromFile((Application.StartupPath & "\Language\th.png"))
+        End If
+        If myLanguage = "EN" Then
+            myReportPath = Application.StartupPath & "\ReportsEN"
+            ControlBtnLang.Image = Image.FromFile((Application.StartupPath & "\Language\us.png"))
+        End If
+        If myLanguage = "OT" Then
+            myReportPath = Application.StartupPath & "\ReportsOT"
+            ControlBtnLang.Image = Image.FromFile((Application.StartupPath & "\Language\ot.png"))
+
+        End If
+        Call ReadLanguageFile()
+    End Sub
+    ''' <summary>
+    ''' Captions come from Language\&lt;form name&gt;.ns. When that file is missing nothing changes,
+    ''' so every control keeps the caption it already had and mConnectMsg and mErrorMsg are not set.
+    ''' </summary>
+    Private Sub ReadLanguageFile()
+        Dim X = Application.StartupPath & "\Language\" & Me.Name & ".ns"
+        If Not System.IO.File.Exists(X) Then
+            Exit Sub
+        End If
+        Dim sr As StreamReader = File.OpenText(X)
+        Dim s As String
+        Dim B() As String
+        Dim C As String
+        Dim D As String
+        Try
+            s = (sr.ReadLine)
+            Do While Not (s Is Nothing)
+                ' Each line is split on every comma. Field 0 is the kind (MNU, BTN, RTI, TBN or
+                ' MSG), field 1 is the control or message name, and fields 3, 4 and 5 hold the TH,
+                ' EN and OT captions. Field 2 is not read here. A caption that contains a comma
+                ' shifts the later fields.
+                B = Split(s, ",")
+                C = Trim(B(0))
+                ' If myLanguage is not TH, EN or OT, D stays empty and every listed control gets a
+                ' blank caption.
+                D = ""
+                ' The line must have enough fields for the current language. TH needs 4 and OT
+                ' needs 6, otherwise indexing B throws and the whole load stops. For "MNU, mnuCar,
+                ' x, A, B, C" with OT, D is "C".
+                If myLanguage = "TH" Then
+                    D = Trim(B(3))
+                End If
+                If myLanguage = "EN" Then
+                    D = Trim(B(4))
+                End If
+                If myLanguage = "OT" Then
+                    D = Trim(B(5))
+                End If
+
+                ' The names are compared for exact equality, so "mnuCar" does not match
+                ' "mnuCarpart". The checks are separate Ifs, so when a name appears on several
+                ' lines the last line wins.
+                If C = "MNU" Then
+                    If Trim(B(1)) = "mnuCardtype" Then
+                        mnuCardtype.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuZonecode" Then
+                        mnuZonecode.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuLocationcode" Then
+                        mnuLocationcode.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuServicecode" Then
+                        mnuServicecode.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuAppointcode" Then
+                        mnuAppointcode.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuPromotioncode" Then
+                        mnuPromotioncode.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuCarpart" Then
+                        mnuCarpart.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuCarbrand" Then
+                        mnuCarbrand.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuAccessorycode" Then
+                        mnuAccessorycode.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuCar" Then
+                        mnuCar.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuElectronicpart" Then
+                        mnuElectronicpart.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuElectronicbrand" Then
+                        mnuElectronicbrand.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuElectronic" Then
+                        mnuElectronic.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuPropertypart" Then
+                        mnuPropertypart.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuLandzone" Then
+                        mnuLandzone.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuProperty" Then
+                        mnuProperty.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuOtherpart" Then
+                        mnuOtherpart.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuOtherbrand" Then
+                        mnuOtherbrand.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuOther" Then
+                        mnuOther.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuBilltax" Then
+                        mnuBilltax.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuBilltaxcalc" Then
+                        mnuBilltaxcalc.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuRepCarstock" Then
+                        mnuRepCarstock.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuRepElectronicstock" Then
+                        mnuRepElectronicstock.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuPropertystock" Then
+                        mnuPropertystock.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuRepOtherstock" Then
+                        mnuRepOtherstock.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuRepArcard" Then
+                        mnuRepArcard.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuRepArcardremain" Then
+                        mnuRepArcardremain.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuRepArcredit" Then
+                        mnuRepArcredit.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuArcreditremain" Then
+                        mnuArcreditremain.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuRepArcardhistory" Then
+                        mnuRepArcardhistory.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuRepLoanCard" Then
+                        mnuRepLoanCard.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuRepBill" Then
+                        mnuRepBill.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuRepBilltax" Then
+                        mnuRepBilltax.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuRepDeposit" Then
+                        mnuRepDeposit.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuRepService" Then
+                        mnuRepService.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuRepAppoint" Then
+                        mnuRepAppoint.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuPrintcontract" Then
+                        mnuPrintcontract.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuPrintwaring" Then
+                        mnuPrintwaring.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuDirectmail" Then
+                        mnuDirectmail.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuVehiclereg" Then
+                        mnuVehiclereg.Text = D
+                    End If
+
+                    If Trim(B(1)) = "mnuOpen" Then
+                        mnuOpen.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuRecv" Then
+                        mnuRecv.Text = D
+                    End If
+
+                    If Trim(B(1)) = "mnuRepvehiclereg" Then
+                        mnuRepvehiclereg.Text = D
+                    End If
+                    If Trim(B(1)) = "mnuReprecvopen" Then
+                        mnuReprecvopen.Text = D
+                    End If
+
+                End If
+
+                If C = "BTN" Then
+                    If Trim(B(1)) = "BtnQ1" Then
+                        BtnQ1.Text = D
+                    End If
+                    If Trim(B(1)) = "BtnQ2" Then
+                        BtnQ2.Text = D
+                    End If
+                    If Trim(B(1)) = "BtnQ3" Then
+                        BtnQ3.Text = D
+                    End If
+                    If Trim(B(1)) = "BtnQ4" Then
+                        BtnQ4.Text = D
+                    End If
+                    If Trim(B(1)) = "BtnQ5" Then
+                        BtnQ5.Text = D
+                    End If
+                End If
+                If C = "RTI" Then
+                    If Trim(B(1)) = "RibbonTabItem1" Then
+                        CType(RibbonTabItem1, ButtonItem).Text = D
+                    End If
+                    If Trim(B(1)) = "RibbonTabItem2" Then
+                        CType(RibbonTabItem2, ButtonItem).Text = D
+                    End If
+                    If Trim(B(1)) = "RibbonTabItem3" Then
+                        CType(RibbonTabItem3, ButtonItem).Text = D
+                    End If
+                    If Trim(B(1)) = "RibbonTabItem4" Then
+                        CType(RibbonTabItem4, ButtonItem).Text = D
+                    End If
+                    If Trim(B(1)) = "RibbonTabItem5" Then
+                        CType(RibbonTabItem5, ButtonItem).Text = D
+                    End If
+                End If
+                If C = "TBN" Then
+                    If Trim(B(1)) = "ToolsBtnCodeGen" Then
+                        ToolsBtnCodeGen.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnPermit" Then
+                        ToolsBtnPermit.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnCompany" Then
+                        ToolsBtnCompany.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnDocno" Then
+                        ToolsBtnDocno.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnCar" Then
+                        ToolsBtnCar.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnElectronic" Then
+                        ToolsBtnElectronic.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnLand" Then
+                        ToolsBtnLand.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnOther" Then
+                        ToolsBtnOther.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnArhistory" Then
+                        ToolsBtnArhistory.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnArcard" Then
+                        ToolsBtnArcard.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnArcredit" Then
+                        ToolsBtnArcredit.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnLoancard" Then
+                        ToolsBtnLoancard.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnAppoint" Then
+                        ToolsBtnAppoint.Text = D
+                    End If
+
+                    If Trim(B(1)) = "ToolsBtnBill" Then
+                        ToolsBtnBill.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnTax" Then
+                        ToolsBtnTax.Text = D
+
+                    End If
+                    If Trim(B(1)) = "ToolsBtnDeposit" Then
+                        ToolsBtnDeposit.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnService" Then
+                        ToolsBtnService.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnReduce" Then
+                        ToolsBtnReduce.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnRepStock" Then
+                        ToolsBtnRepStock.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnRepCard" Then
+                        ToolsBtnRepCard.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnRepBills" Then
+                        ToolsBtnRepBills.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnRepBills" Then
+                        ToolsBtnRepBills.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnRepOther" Then
+                        ToolsBtnRepOther.Text = D
+                    End If
+                    If Trim(B(1)) = "ToolsBtnUsercode" Then
+                        ToolsBtnUsercode.Text = D
+                    End If
+
+                    If Trim(B(1)) = "ToolsBtnVehiclereg" Then
+                        ToolsBtnVehiclereg.Text = D
+                    End If
+                End If
+                ' Here B(1) is compared without Trim, so a space around NDB or ERR means no match.
+                ' The whole field array is passed to ShowLangMSG.
+                If C = "MSG" Then
+                    If B(1) = "NDB" Then
+                        mConnectMsg = myModule.ShowLangMSG(B(1), B)
+                    End If
+                    If B(1) = "ERR" Then
+                        mErrorMsg = myModule.ShowLangMSG(B(1), B)
+                    End If
+                End If
+
+                ' Reading stops at the first blank or whitespace-only line, so any lines after a
+                ' blank line are ignored. At end of file ReadLine returns Nothing, and VB Trim
+                ' turns that into an empty string, so the same check also ends the loop.
+                s = (sr.ReadLine)
+                If Trim(s).Length = 0 Then
+                    Exit Do
+                End If
+            Loop
+
+            ' The Finally block still disposes the reader when a short or malformed line throws
+            ' partway through the file.
+            sr.Close()
+        Finally
+            If Not (sr Is Nothing) Then
+                CType(sr, IDisposable).Dispose()
+            End If
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' When a child control has focus, these shortcuts fire only if the form's KeyPreview is True.
+    ''' </summary>
+    Private Sub Frm_main_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        ' This checks only that Ctrl is held, so Ctrl+Alt+L also opens the caption editor. The
+        ' editor is never opened when myVersion is "SS".
+        If e.Control = True And e.KeyCode = Keys.L Then
+            If Not myVersion = "SS" Then
+                ' This is the same form name that ReadLanguageFile uses to build the .ns path. It
+                ' is stored in the shared field before the dialog is shown.
+                myFormParameterStrA = Me.Name
+                Dim frm As New Frm_language
+                frm.Location = New Point(129, 101)
+                frm.ShowDialog()
+            End If
+        End If
+        If e.Control = True And e.Alt = True And e.KeyCode = Keys.N Then
+            ' Activation runs only after the user confirms with Yes.
+            If MessageBox.Show("Activate Software Now ! ", "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                ActivateNow(myXFile)
+            End If
+        End If
+        ' Unlike the activate and unregister shortcuts, this dialog opens with no confirmation and
+        ' no user check.
+        If e.Control = True And e.Alt = True And e.KeyCode = Keys.R Then
+            Dim f3 As New Frm_readcpuid
+            f3.ShowDialog()
+        End If
+        If e.Control = True And e.Alt = True And e.KeyCode = Keys.U Then
+            ' Unregistering is offered only when myUserCode is "NS". For any other user the key
+            ' press does nothing.
+            If myUserCode = "NS" Then
+                Dim f3 As New Frm_unregister
+                f3.ShowDialog(Me)
+            End If
+        End If
+    End Sub
+End Class
