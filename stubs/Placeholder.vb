@@ -1,0 +1,2 @@
+Namespace DevExpress.XtraGrid
+End Namespace
