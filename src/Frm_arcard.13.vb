@@ -345,6 +345,7 @@ Partial Public Class Frm_arcard
 
                 myFormParameterStrA = "Frm_arcardcalulate"
                 myFormParameterStrB = mySqldr.Item("Contractno")
+                myFormParameterStrC = ""
                 ' Reader and connection are closed before the timer starts.
                 mySqldr.Close()
                 myConn.Close()

@@ -205,6 +205,7 @@ Partial Public Class Frm_arcard
         ' SetMode builds the caption from mFormtext, so mFormtext must be set before ClearText
         ' runs.
         Me.Text = SetMode(mFormtext, "Add")
+        mChkrundoc = "N"
         TxtContractno.Text = ""
         TxtDays.DateTime = Date.Now
         TxtFirstpayday.DateTime = Date.Now

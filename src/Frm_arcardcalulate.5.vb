@@ -230,7 +230,7 @@ Partial Public Class Frm_arcardcalulate
                 taxpaid = 0
                 mywhere = ""
 
-                strSQL = "Select * From View_arcredit Where Contractno=" & contractParam & " "
+                strSQL = "Select * From View_arcredit Where Contractno=" & contractParam & " Order by Item Desc "
 
                 With myCmd
                     .CommandType = CommandType.Text
@@ -249,6 +249,7 @@ Partial Public Class Frm_arcardcalulate
                     Exit Sub
                 End If
 
+                CurbalJ = mySqldr("Item")
                 TxtIDCard.Text = mySqldr("IDCard")
                 TxtArtitle.Text = mySqldr("Artitle")
                 TxtArname.Text = mySqldr("Arname")

@@ -92,6 +92,7 @@ Partial Public Class Frm_arcredit
         ' The title text carries the mode. SaveData reads it back through ChkMode, so after this
         ' reset a save goes to AddData.
         Me.Text = SetMode(mFormtext, "Add")
+        mChkrundoc = "N"
         TxtContractno.Text = ""
         TxtDays.DateTime = Date.Now
         TxtIDCard.Text = ""

@@ -414,7 +414,7 @@ Partial Public Class Frm_bill
                 If mySqldr.HasRows = True Then mItemcard = mySqldr.Item("Item")
                 If mItemcard <= mItemend Then
                     mySqldr.Close()
-                    TxtReduceclose.Value = CalcReduceclose(myConn, TxtContractno.Text, "")
+                    TxtReduceclose.Value = CalcReduceclose(myConn, TxtContractno.Text, "Frm_arcredit")
                 Else
                     mySqldr.Close()
                     TxtReduceclose.Value = 0

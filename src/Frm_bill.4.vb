@@ -602,7 +602,7 @@ Partial Public Class Frm_bill
                 ' apply, 300 is cut from the first and 300 from the second. Once the amount is
                 ' used up, later deposits get no cut, and any amount beyond the total remain is
                 ' left unapplied.
-                For i0 = 0 To c
+                For i0 = 0 To c - 1
                     If xdepositmoney > 0 Then
                         If arrdepositremain(i0) >= xdepositmoney Then
                             arrcutdeposit(i0) = xdepositmoney

@@ -382,7 +382,7 @@ Partial Public Class Frm_bill
                     Loop
                     mySqldr.Close()
 
-                    For j = 0 To k
+                    For j = 0 To k - 1
                         If (mRemoveDeposit > 0) Then
                             If (mDepositremain(j) >= mRemoveDeposit) Then
                                 mCutdeposit(j) = mRemoveDeposit

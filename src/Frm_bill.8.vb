@@ -165,6 +165,7 @@ Partial Public Class Frm_bill
 
             ' This runs while the connection is still open.
             If myFormParameterStrD = "D" Then
+                myFormParameterStrD = ""
                 CalcPaybyDeposit()
             End If
 

@@ -404,7 +404,7 @@ Partial Public Class Frm_billtax
                 ' connection is reused.
                 If myMaxItem <= mItemend Then
                     mySqldr.Close()
-                    TxtReduceclose.Value = CalcReduceclose(myConn, TxtContractno.Text, "")
+                    TxtReduceclose.Value = CalcReduceclose(myConn, TxtContractno.Text, "Frm_arcredit")
                 Else
                     mySqldr.Close()
                     TxtReduceclose.Value = 0.0

@@ -5,7 +5,8 @@ Partial Public Class Frm_car
         Me.Close()
     End Sub
 
-    Private Sub GridViewCaraccs_KeyDown_1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridViewCaraccs.KeyDown
+    ' Not wired to GridViewCaraccs.KeyDown: GridViewCaraccs_KeyDown (Frm_car.8.vb) handles it once.
+    Private Sub GridViewCaraccs_KeyDown_1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Enter Then
             ' Enter and Down move to the next field as Tab does. "+" in SendKeys means Shift, so
             ' Up moves back.

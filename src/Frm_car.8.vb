@@ -448,9 +448,9 @@ Partial Public Class Frm_car
                 .Open()
             End With
 
-            ' The table follows the first character of the type combo. "2" reads Loancardhead, and
-            ' every other value, including "1" and "3", reads Arcardhead.
-            If Mid(ComboArcardtype.Text, 1, 1) = "2" Then
+            ' The table follows the first character of the type combo. "3" reads Loancardhead, and
+            ' every other value reads Arcardhead.
+            If Mid(ComboArcardtype.Text, 1, 1) = "3" Then
                 mySQL = "Select * From Loancardhead Where Contractno=@SeekCode"
             Else
                 mySQL = "Select * From Arcardhead Where Contractno=@SeekCode"

@@ -56,7 +56,7 @@ Partial Public Class Frm_deposit
     ''' last since it uses mFormtext.
     ''' </summary>
     Private Sub Frm_deposit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        CreateLanguageFileWithGrid(Me, TabControl, GridControlRef)
+        CreateLanguageFileWithGrid(Me, TabControl, GridControlDetail)
         SetLanguage()
         mFormtext = Text
         CleckPermission()

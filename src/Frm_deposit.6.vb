@@ -66,6 +66,7 @@ Partial Public Class Frm_deposit
                 Me.TxtAraddr2.Text = mySqldr("Araddr2")
                 Me.TxtArtel.Text = mySqldr("Artel")
                 Me.TxtPayround.Value = mySqldr("Payround")
+                Me.ComboCardtype.SelectedIndex = Val(mySqldr("Cardtype")) - 1
                 ' The reader has to be closed before the adapters run, because the connection
                 ' cannot serve another command while a reader is open on it.
                 mySqldr.Close()

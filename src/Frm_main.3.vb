@@ -19,18 +19,27 @@ Partial Public Class Frm_main
             myReportPath = Application.StartupPath & "\ReportsTH"
             ' Image.FromFile throws if the flag file is missing, and then the captions are not
             ' loaded.
-            ControlBtnLang.Image = Image.FromFile((Application.StartupPath & "\Language\th.png"))
+            ControlBtnLang.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Language", "th.png"))
         End If
         If myLanguage = "EN" Then
             myReportPath = Application.StartupPath & "\ReportsEN"
-            ControlBtnLang.Image = Image.FromFile((Application.StartupPath & "\Language\us.png"))
+            ControlBtnLang.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Language", "us.png"))
         End If
         If myLanguage = "OT" Then
             myReportPath = Application.StartupPath & "\ReportsOT"
-            ControlBtnLang.Image = Image.FromFile((Application.StartupPath & "\Language\ot.png"))
+            ControlBtnLang.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Language", "ot.png"))
 
         End If
         Call ReadLanguageFile()
+    End Sub
+    ''' <summary>
+    ''' TimerShowLang calls this every 1.5 s: the status bar shows myLanguage, and when
+    ''' Frm_setlanguage has changed it the captions are read again.
+    ''' </summary>
+    Public Sub ShowLang()
+        If LangStatus.Text = myLanguage Then Exit Sub
+        LangStatus.Text = myLanguage
+        Call SetLanguage()
     End Sub
     ''' <summary>
     ''' Captions come from Language\&lt;form name&gt;.ns. When that file is missing nothing changes,

@@ -310,8 +310,8 @@ Mline:
                     mOpendoc = dtTemp.Rows(0).Item("Docno")
                     mLocationcode = dtTemp.Rows(0).Item("Locationcode")
                     mLocationdes = dtTemp.Rows(0).Item("Locationdes")
-                    If dtTemp.Rows(0).Item("Closeacc") = "Frm_recv" Then
-                        mStatus = "I"
+                    If dtTemp.Rows(0).Item("Closeacc") <> "Frm_recv" Then
+                        mStatus = "O"
                     End If
                 End If
 

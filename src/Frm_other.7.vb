@@ -268,9 +268,9 @@ Partial Public Class Frm_other
                 .Open()
             End With
 
-            ' The table follows the first character of the type: "2" reads loan contracts,
+            ' The table follows the first character of the type: "3" reads loan contracts,
             ' anything else reads receivable contracts.
-            If Mid(ComboArcardtype.Text, 1, 1) = "2" Then
+            If Mid(ComboArcardtype.Text, 1, 1) = "3" Then
 
                 myStrSql = "Select * From Loancardhead Where Contractno=" & mySeekParam
             Else

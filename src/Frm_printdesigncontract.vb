@@ -24,8 +24,12 @@ Public Class Frm_printdesigncontract
     Private Sub Frm_printdesigncontract_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The language file is created before SetLanguage reads it, and the title is captured
         ' afterwards so mFormtext holds the localized text.
+        Dim mCardtype As String = LbCardtype.Text
         CreateLanguageFileNoGrid(Me, TabControl)
         SetLanguage()
+        ' The hidden LbCardtype sits in GroupBox, so the language file holds it as an RBT line and
+        ' SetLanguage writes that text over the contract type the caller set; it is put back.
+        LbCardtype.Text = mCardtype
         mFormtext = Me.Text
     End Sub
     Private Sub SetLanguage()

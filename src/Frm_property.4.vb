@@ -424,4 +424,178 @@ Partial Public Class Frm_property
 
     End Sub
 
+    Private Sub EditData()
+
+        Dim mSql As String
+        Dim I As Integer
+
+        If mCanedit = "N" Then Exit Sub
+
+        If Trim(TxtPropertyID.Text).Length = 0 Then
+            MessageBox.Show(mWarningMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+
+        If MessageBox.Show(mEditMsg, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+
+        Select Case myDatabasetype
+            Case 0  'Access
+                myConn = New OleDbConnection
+                myCmd = New OleDbCommand
+            Case 1  'SQLServer
+                myConn = New SqlConnection
+                myCmd = New SqlCommand
+            Case 2  'MySQL
+                myConn = New MySqlConnection
+                myCmd = New MySqlCommand
+        End Select
+
+        mSql = ""
+        Try
+            With myConn
+                If .State = ConnectionState.Open Then .Close()
+                .ConnectionString = myStrConn
+                .Open()
+            End With
+
+            mSql = "Select * From Property Where PropertyID=@PropertyID "
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mSql
+                .Connection = myConn
+                .Parameters.Clear()
+                .Parameters.AddWithValue("@PropertyID", TxtPropertyID.Text)
+                mySqldr = .ExecuteReader
+            End With
+            mySqldr.Read()
+            If mySqldr.HasRows = False Then
+                MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                mySqldr.Close()
+                myConn.Close()
+                Exit Sub
+            End If
+            mySqldr.Close()
+
+            myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
+
+            mSql = "Update Property Set Property_code=@Property_code,Property_part=@Property_part,Property_no=@Property_no,"
+            mSql = mSql & " Property_page=@Property_page,Property_zone=@Property_zone,Property_province=@Property_province,"
+            mSql = mSql & " Property_area=@Property_area,Property_day=@Property_day,Property_estprice=@Property_estprice,"
+            mSql = mSql & " Property_bank=@Property_bank,Property_bankday=@Property_bankday,Bank_estprice=@Bank_estprice,"
+            mSql = mSql & " Bank_estdes=@Bank_estdes,Landdes1=@Landdes1,Landdes2=@Landdes2,Landdes3=@Landdes3,Landdes4=@Landdes4,"
+            mSql = mSql & " Landdes5=@Landdes5,Landzone=@Landzone,Landdes=@Landdes,Owncode=@Owncode,Owntitle=@Owntitle,"
+            mSql = mSql & " Ownname=@Ownname,Ownaddr1=@Ownaddr1,Ownaddr2=@Ownaddr2,Owntel=@Owntel,Comments=@Comments,"
+            mSql = mSql & " Refproduct=@Refproduct,Arcardtype=@Arcardtype,Property_cost=@Property_cost,"
+            mSql = mSql & " Property_price=@Property_price,Property_pricedes=@Property_pricedes,Profit=@Profit,"
+            mSql = mSql & " Property_stock=@Property_stock,Latitude=@Latitude,Longitude=@Longitude"
+            mSql = mSql & " Where PropertyID=@PropertyID"
+
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mSql
+                .Connection = myConn
+                .Transaction = myTr
+                .Parameters.Clear()
+                .Parameters.AddWithValue("@Property_code", TxtProperty_code.Text)
+                .Parameters.AddWithValue("@Property_part", TxtProperty_part.Text)
+                .Parameters.AddWithValue("@Property_no", TxtProperty_no.Text)
+                .Parameters.AddWithValue("@Property_page", TxtProperty_page.Text)
+                .Parameters.AddWithValue("@Property_zone", TxtProperty_zone.Text)
+                .Parameters.AddWithValue("@Property_province", TxtProperty_province.Text)
+                .Parameters.AddWithValue("@Property_area", TxtProperty_area.Text)
+                .Parameters.AddWithValue("@Property_day", TxtProperty_day.Text)
+                .Parameters.AddWithValue("@Property_estprice", TxtProperty_estprice.Value)
+                .Parameters.AddWithValue("@Property_bank", TxtProperty_bank.Text)
+                .Parameters.AddWithValue("@Property_bankday", TxtProperty_bankday.Text)
+                .Parameters.AddWithValue("@Bank_estprice", TxtBank_estprice.Value)
+                .Parameters.AddWithValue("@Bank_estdes", TxtBank_estdes.Text)
+                .Parameters.AddWithValue("@Landdes1", TxtLanddes1.Text)
+                .Parameters.AddWithValue("@Landdes2", TxtLanddes2.Text)
+                .Parameters.AddWithValue("@Landdes3", TxtLanddes3.Text)
+                .Parameters.AddWithValue("@Landdes4", TxtLanddes4.Text)
+                .Parameters.AddWithValue("@Landdes5", TxtLanddes5.Text)
+                .Parameters.AddWithValue("@Landzone", TxtLandzone.Text)
+                .Parameters.AddWithValue("@Landdes", TxtLanddes.Text)
+                .Parameters.AddWithValue("@Owncode", TxtOwncode.Text)
+                .Parameters.AddWithValue("@Owntitle", TxtOwntitle.Text)
+                .Parameters.AddWithValue("@Ownname", TxtOwnname.Text)
+                .Parameters.AddWithValue("@Ownaddr1", TxtOwnaddr1.Text)
+                .Parameters.AddWithValue("@Ownaddr2", TxtOwnaddr2.Text)
+                .Parameters.AddWithValue("@Owntel", TxtOwntel.Text)
+                .Parameters.AddWithValue("@Comments", TxtComments.Text)
+                .Parameters.AddWithValue("@Refproduct", TxtRefproduct.Text)
+                .Parameters.AddWithValue("@Arcardtype", Mid(ComboArcardtype.Text, 1, 1))
+                .Parameters.AddWithValue("@Property_cost", TxtProperty_cost.Value)
+                .Parameters.AddWithValue("@Property_price", TxtProperty_price.Value)
+                .Parameters.AddWithValue("@Property_pricedes", TxtProperty_pricedes.Text)
+                .Parameters.AddWithValue("@Profit", TxtProfit.Value)
+                .Parameters.AddWithValue("@Property_stock", Mid(ComboProperty_stock.Text, 1, 1))
+                .Parameters.AddWithValue("@Latitude", TxtLatitude.Text)
+                .Parameters.AddWithValue("@Longitude", TxtLongitude.Text)
+                .Parameters.AddWithValue("@PropertyID", TxtPropertyID.Text)
+                .ExecuteNonQuery()
+            End With
+
+            mSql = "Delete From Propertypicture Where PropertyID=@PropertyID"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mSql
+                .Connection = myConn
+                .Transaction = myTr
+                .Parameters.Clear()
+                .Parameters.AddWithValue("@PropertyID", TxtPropertyID.Text)
+                .ExecuteNonQuery()
+            End With
+
+            GridView.MoveFirst()
+            For I = 0 To GridView.RowCount - 1
+                If GridView.GetFocusedRowCellValue("Picturedes") <> "" Then
+                    mSql = "Insert Into Propertypicture(PropertyID,Item,Picturedes,Picturepath)"
+                    mSql = mSql & " Values (@PropertyID,@Item,@Picturedes,@Picturepath)"
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mSql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .Parameters.Clear()
+                        .Parameters.AddWithValue("@PropertyID", TxtPropertyID.Text)
+                        .Parameters.AddWithValue("@Item", I + 1)
+                        .Parameters.AddWithValue("@Picturedes", GridView.GetFocusedRowCellValue("Picturedes") & "")
+                        .Parameters.AddWithValue("@Picturepath", GridView.GetFocusedRowCellValue("Picturepath") & "")
+                        .ExecuteNonQuery()
+                    End With
+                End If
+                GridView.MoveNext()
+            Next I
+            GridView.MoveFirst()
+
+            myCmd.Parameters.Clear()
+
+            Select Case myDatabasetype
+                Case 0  'Access
+                    Call SaveLogAccess(Me.Text, Me.Name, TxtPropertyID.Text, "E", "", myConn, myCmd, myTr)
+                Case 1  'SQLServer
+                    Call SaveLogSQLServer(Me.Text, Me.Name, TxtPropertyID.Text, "E", "", myConn, myCmd, myTr)
+                Case 2  'MySQL
+                    Call SaveLogMySQL(Me.Text, Me.Name, TxtPropertyID.Text, "E", "", myConn, myCmd, myTr)
+            End Select
+
+            myTr.Commit()
+            myConn.Close()
+
+            If myClearText = "Y" Then ClearText()
+
+        Catch Ex As Exception
+            MessageBox.Show(mErrorMsg & Ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Try
+                myTr.Rollback()
+            Catch
+            End Try
+        Finally
+            Me.Text = SetMode(mFormtext, "Add")
+            myConn.Close()
+        End Try
+
+    End Sub
+
 End Class

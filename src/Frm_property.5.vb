@@ -7,6 +7,9 @@ Imports System.Data.OleDb
 Partial Public Class Frm_property
     Inherits System.Windows.Forms.Form
 
+    Private Sub ToolStripDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripDel.Click
+        DeleteData()
+    End Sub
 
     ''' <summary>
     ''' Deletes the property and its pictures, and writes a "D" audit entry, in one transaction. It

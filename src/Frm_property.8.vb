@@ -151,8 +151,8 @@ Partial Public Class Frm_property
             End With
 
             If myDatabasetype = 0 Then myParam = "?"
-            ' Only type "2" reads Loancardhead. Every other type reads Arcardhead.
-            If Mid(ComboArcardtype.Text, 1, 1) = "2" Then
+            ' Only type "3" reads Loancardhead. Every other type reads Arcardhead.
+            If Mid(ComboArcardtype.Text, 1, 1) = "3" Then
                 SqlStr = "Select * From Loancardhead Where Contractno=" & myParam & " "
             Else
                 SqlStr = "Select * From Arcardhead Where Contractno=" & myParam & " "

@@ -12,8 +12,8 @@ Partial Public Class Frm_recv
 
 #Region "General procedures"
     ''' <summary>
-    ''' Looks up an opening document. If a receipt already refers to it, the user is warned and the
-    ''' lines are not loaded. An empty code returns before any database work.
+    ''' Looks up an opening document. If another receipt already refers to it, the user is warned and
+    ''' the lines are not loaded. An empty code returns before any database work.
     ''' </summary>
     Private Sub ShowOpen(ByVal SeekDoc As String)
         If SeekDoc.Length = 0 Then Exit Sub
@@ -63,6 +63,13 @@ Partial Public Class Frm_recv
             ' used on it.
             mySqldr.Read()
             If mySqldr.HasRows = True Then
+                ' The receipt on screen is the one that holds it: nothing to warn of or load.
+                If mySqldr.Item("Docno") = TxtDocno.Text Then
+                    mySqldr.Close()
+                    myConn.Close()
+                    mChkLoop = True
+                    Exit Sub
+                End If
                 ' The reference box is cleared so the already-received document is not kept. The
                 ' message names the receipt that already holds it.
                 TxtRefdoc.Text = ""

@@ -283,7 +283,7 @@ Partial Public Class Frm_recv
                     m1Docno = m1table.Rows(0).Item("Docno")
                     m1Locationcode = m1table.Rows(0).Item("Locationcode")
                     m1Locationdes = m1table.Rows(0).Item("Locationdes")
-                    If m1table.Rows(0).Item("Opentype") <> "Frm_recv" Then mOpenclose = "O"
+                    If m1table.Rows(0).Item("Opentype") = "Frm_recv" Then mOpenclose = "I"
                 End If
 
                 ' The vehicle was removed from this document, so its Vehiclereg row is pointed

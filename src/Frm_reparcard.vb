@@ -3,6 +3,7 @@ Imports System.Data.OleDb
 Imports System.Data.SqlClient
 Imports MySql.Data.MySqlClient
 Imports System.IO
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Frm_reparcard
     Inherits System.Windows.Forms.Form
 
@@ -30,7 +31,31 @@ Partial Public Class Frm_reparcard
     Friend WithEvents ComboTaxcalctype2 As System.Windows.Forms.ComboBox
     Friend WithEvents RadioButton27 As System.Windows.Forms.RadioButton
 
-    Private Sub Frm_reparcard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private components As System.ComponentModel.IContainer
+
+    Dim mCanopen As String = "Y"
+    Dim mCanprint As String = "Y"
+    Dim mCandesign As String = "Y"
+    Dim mFormtext As String = ""
+    Dim mDes As String
+    Dim mErrorMsg As String = "ไม่สามารถจัดการข้อมูล เนื่องจาก "
+    Dim mWarningMsg As String = "ไม่มีการป้อนข้อมูลโปรดตรวจสอบ !"
+    Dim mNotFoundMsg As String = "ไม่พบข้อมูล โปรดตรวจสอบ !"
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private Sub Frm_reparcard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call CreateLanguageFileNoGrid(Me, TabControl)
         ' The language file must be read before the title is captured, before the permission check
         ' (which shows mErrorMsg) and before ClearText, which sets SelectedIndex 0 on combos this
@@ -186,7 +211,7 @@ Partial Public Class Frm_reparcard
         End Try
     End Sub
 
-    Private Sub Frm_reparcard_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Frm_reparcard_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter and Down move to the next control and Up to the previous one, so the form can
             ' be filled in without the mouse.
@@ -221,7 +246,7 @@ Partial Public Class Frm_reparcard
     End Sub
 
 
-    Private Sub Frm_reparcard_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Frm_reparcard_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Swallows the Enter character after KeyDown has already moved focus.
         If e.KeyChar = Chr(Keys.Enter) Then e.Handled = True
     End Sub

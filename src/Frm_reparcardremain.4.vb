@@ -162,12 +162,12 @@ Partial Public Class Frm_reparcardremain
                     If ComboCardstatus.SelectedIndex <> 7 And ComboArtype.SelectedIndex = 0 Then
                         mCommand = "Select  *  From View_arcard "
                         ' The contract list above is picked with the on-screen begin date, but
-                        ' this detail query starts at mDatebegin. Amounts are therefore summed
-                        ' from mDatebegin up to the end date. Only rows with Status 'N' are read,
+                        ' this detail query starts at myDatebegin. Amounts are therefore summed
+                        ' from myDatebegin up to the end date. Only rows with Status 'N' are read,
                         ' while the list query has no Status filter, so a contract whose rows in
                         ' range carry no Status 'N' gets no report row. Order By Item sets the
                         ' order the grid walk below depends on.
-                        mCommand = mCommand & " Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                        mCommand = mCommand & " Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                         mCommand = mCommand & " And Cardstatus ='" & Mid(ComboCardstatus.Text, 1, 1) & "' "
                         mCommand = mCommand & " And Contractno ='" & Arrreportno(x) & "' "
                         mCommand = mCommand & " And Status ='N' "
@@ -175,7 +175,7 @@ Partial Public Class Frm_reparcardremain
                     End If
                     If ComboCardstatus.SelectedIndex = 7 And ComboArtype.SelectedIndex <> 0 Then
                         mCommand = "Select  *  From View_arcard "
-                        mCommand = mCommand & " Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                        mCommand = mCommand & " Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                         mCommand = mCommand & " And Artype ='" & Mid(ComboArtype.Text, 1, 1) & "' "
                         mCommand = mCommand & " And Contractno ='" & Arrreportno(x) & "' "
                         mCommand = mCommand & " And Status ='N' "
@@ -183,14 +183,14 @@ Partial Public Class Frm_reparcardremain
                     End If
                     If ComboCardstatus.SelectedIndex = 7 And ComboArtype.SelectedIndex = 0 Then
                         mCommand = "Select  *  From View_arcard "
-                        mCommand = mCommand & " Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                        mCommand = mCommand & " Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                         mCommand = mCommand & " And Contractno ='" & Arrreportno(x) & "' "
                         mCommand = mCommand & " And Status ='N' "
                         mCommand = mCommand & " Order By Item "
                     End If
                     If ComboCardstatus.SelectedIndex <> 7 And ComboArtype.SelectedIndex <> 0 Then
                         mCommand = "Select  *  From View_arcard "
-                        mCommand = mCommand & " Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                        mCommand = mCommand & " Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                         mCommand = mCommand & " And Cardstatus ='" & Mid(ComboCardstatus.Text, 1, 1) & "' "
                         mCommand = mCommand & " And Artype ='" & Mid(ComboArtype.Text, 1, 1) & "' "
                         mCommand = mCommand & " And Contractno ='" & Arrreportno(x) & "' "
@@ -451,7 +451,7 @@ Partial Public Class Frm_reparcardremain
 
                     If ComboArtype.SelectedIndex = 0 And ComboCardstatus.SelectedIndex <> 7 Then
                         mCommand = "Select  *  From View_arcard "
-                        mCommand = mCommand & " Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                        mCommand = mCommand & " Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                         mCommand = mCommand & " And Cardstatus ='" & Mid(ComboCardstatus.Text, 1, 1) & "' "
                         mCommand = mCommand & " And Contractno ='" & Arrreportno1(x) & "' "
                         ' The person filter is repeated on the detail query. Only instalments
@@ -463,7 +463,7 @@ Partial Public Class Frm_reparcardremain
                     End If
                     If ComboCardstatus.SelectedIndex = 7 And ComboArtype.SelectedIndex <> 0 Then
                         mCommand = "Select  *  From View_arcard "
-                        mCommand = mCommand & " Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                        mCommand = mCommand & " Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                         mCommand = mCommand & " And Artype ='" & Mid(ComboArtype.Text, 1, 1) & "' "
                         mCommand = mCommand & " And Contractno ='" & Arrreportno1(x) & "' "
                         mCommand = mCommand & "  And Personcode Like " & QueryParamMark("code") & " "
@@ -472,7 +472,7 @@ Partial Public Class Frm_reparcardremain
                     End If
                     If ComboCardstatus.SelectedIndex = 7 And ComboArtype.SelectedIndex = 0 Then
                         mCommand = "Select  *  From View_arcard "
-                        mCommand = mCommand & " Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                        mCommand = mCommand & " Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                         mCommand = mCommand & " And Contractno ='" & Arrreportno1(x) & "' "
                         mCommand = mCommand & "  And Personcode Like " & QueryParamMark("code") & " "
                         mCommand = mCommand & " And Status ='N' "
@@ -480,7 +480,7 @@ Partial Public Class Frm_reparcardremain
                     End If
                     If ComboCardstatus.SelectedIndex <> 7 And ComboArtype.SelectedIndex <> 0 Then
                         mCommand = "Select  *  From View_arcard "
-                        mCommand = mCommand & " Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                        mCommand = mCommand & " Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                         mCommand = mCommand & " And Cardstatus ='" & Mid(ComboCardstatus.Text, 1, 1) & "' "
                         mCommand = mCommand & " And Artype ='" & Mid(ComboArtype.Text, 1, 1) & "' "
                         mCommand = mCommand & " And Contractno ='" & Arrreportno1(x) & "' "
@@ -708,7 +708,7 @@ Partial Public Class Frm_reparcardremain
                     Sumpay2 = 0
                     If ComboCardstatus.SelectedIndex <> 7 And ComboArtype.SelectedIndex = 0 Then
                         mCommand = "Select  *  From View_arcard "
-                        mCommand = mCommand & " Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                        mCommand = mCommand & " Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                         mCommand = mCommand & " And Cardstatus ='" & Mid(ComboCardstatus.Text, 1, 1) & "' "
                         mCommand = mCommand & " And Contractno ='" & Arrreportno2(x) & "' "
                         ' The zone filter is repeated on the detail, so only instalments under a
@@ -719,7 +719,7 @@ Partial Public Class Frm_reparcardremain
                     End If
                     If ComboCardstatus.SelectedIndex = 7 And ComboArtype.SelectedIndex <> 0 Then
                         mCommand = "Select  *  From View_arcard "
-                        mCommand = mCommand & " Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                        mCommand = mCommand & " Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                         mCommand = mCommand & " And Artype ='" & Mid(ComboArtype.Text, 1, 1) & "' "
                         mCommand = mCommand & " And Contractno ='" & Arrreportno2(x) & "' "
                         mCommand = mCommand & "  And Zonecode Like " & QueryParamMark("code") & " "
@@ -728,7 +728,7 @@ Partial Public Class Frm_reparcardremain
                     End If
                     If ComboCardstatus.SelectedIndex = 7 And ComboArtype.SelectedIndex = 0 Then
                         mCommand = "Select  *  From View_arcard "
-                        mCommand = mCommand & " Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                        mCommand = mCommand & " Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                         mCommand = mCommand & " And Contractno ='" & Arrreportno2(x) & "' "
                         mCommand = mCommand & "  And Zonecode Like " & QueryParamMark("code") & " "
                         mCommand = mCommand & " And Status ='N' "
@@ -736,7 +736,7 @@ Partial Public Class Frm_reparcardremain
                     End If
                     If ComboCardstatus.SelectedIndex <> 7 And ComboArtype.SelectedIndex <> 0 Then
                         mCommand = "Select  *  From View_arcard "
-                        mCommand = mCommand & " Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                        mCommand = mCommand & " Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                         mCommand = mCommand & " And Cardstatus ='" & Mid(ComboCardstatus.Text, 1, 1) & "' "
                         mCommand = mCommand & " And Artype ='" & Mid(ComboArtype.Text, 1, 1) & "' "
                         mCommand = mCommand & " And Contractno ='" & Arrreportno2(x) & "' "
@@ -908,33 +908,33 @@ Partial Public Class Frm_reparcardremain
                 mContract2 = ""
                 If ComboCardstatus.SelectedIndex <> 7 And ComboArtype.SelectedIndex = 0 Then
                     mCommand = "Select  Contractno,IDCard,Artitle,Arname,Artype,Payday , Sum(Paymoney) As Paymoneys,Count(Item) As Itemremain  "
-                    ' This window runs from mDatebegin to the begin-date box, Txtdaybegin, not to
+                    ' This window runs from myDatebegin to the begin-date box, Txtdaybegin, not to
                     ' Txtdayend. The ShowCondition text for this report shows only the begin date.
                     ' Grouping by contract and customer fields gives one row per contract:
                     ' Count(Item) is the number of Status 'N' instalments in the window and
                     ' Sum(Paymoney) is their total. There is no Order By, so rows follow the order
                     ' the database returns.
-                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdaybegin.DateTime) & " "
+                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdaybegin.DateTime) & " "
                     mCommand = mCommand & " And Cardstatus ='" & Mid(ComboCardstatus.Text, 1, 1) & "' "
                     mCommand = mCommand & " And Status ='N' "
                     mCommand = mCommand & " Group By Contractno,IDCard,Artitle,Arname,Artype,Payday  "
                 End If
                 If ComboCardstatus.SelectedIndex = 7 And ComboArtype.SelectedIndex <> 0 Then
                     mCommand = "Select  Contractno,IDCard,Artitle,Arname,Artype,Payday , Sum(Paymoney) As Paymoneys,Count(Item) As Itemremain  "
-                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdaybegin.DateTime) & " "
+                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdaybegin.DateTime) & " "
                     mCommand = mCommand & " And Artype ='" & Mid(ComboArtype.Text, 1, 1) & "' "
                     mCommand = mCommand & " And Status ='N' "
                     mCommand = mCommand & " Group By Contractno,IDCard,Artitle,Arname,Artype,Payday  "
                 End If
                 If ComboCardstatus.SelectedIndex = 7 And ComboArtype.SelectedIndex = 0 Then
                     mCommand = "Select  Contractno,IDCard,Artitle,Arname,Artype,Payday , Sum(Paymoney) As Paymoneys,Count(Item) As Itemremain  "
-                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdaybegin.DateTime) & " "
+                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdaybegin.DateTime) & " "
                     mCommand = mCommand & " And Status ='N' "
                     mCommand = mCommand & " Group By Contractno,IDCard,Artitle,Arname,Artype,Payday  "
                 End If
                 If ComboCardstatus.SelectedIndex <> 7 And ComboArtype.SelectedIndex <> 0 Then
                     mCommand = "Select  Contractno,IDCard,Artitle,Arname,Artype,Payday , Sum(Paymoney) As Paymoneys,Count(Item) As Itemremain  "
-                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdaybegin.DateTime) & " "
+                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdaybegin.DateTime) & " "
                     mCommand = mCommand & " And Cardstatus ='" & Mid(ComboCardstatus.Text, 1, 1) & "' "
                     mCommand = mCommand & " And Artype ='" & Mid(ComboArtype.Text, 1, 1) & "' "
                     mCommand = mCommand & " And Status ='N' "
@@ -1109,29 +1109,29 @@ Partial Public Class Frm_reparcardremain
                 mContract3 = ""
                 If ComboCardstatus.SelectedIndex <> 7 And ComboArtype.SelectedIndex = 0 Then
                     mCommand = "Select  Contractno,IDCard,Artitle,Arname,Artype,Payday , Sum(Paymoney) As Paymoneys,Count(Item) As Itemremain  "
-                    ' This report's window runs from mDatebegin to Txtdayend. Count(Item) per
+                    ' This report's window runs from myDatebegin to Txtdayend. Count(Item) per
                     ' contract is the number of Status 'N' instalments in it.
-                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                     mCommand = mCommand & " And Cardstatus ='" & Mid(ComboCardstatus.Text, 1, 1) & "' "
                     mCommand = mCommand & " And Status ='N' "
                     mCommand = mCommand & " Group By Contractno,IDCard,Artitle,Arname,Artype,Payday  "
                 End If
                 If ComboCardstatus.SelectedIndex = 7 And ComboArtype.SelectedIndex <> 0 Then
                     mCommand = "Select  Contractno,IDCard,Artitle,Arname,Artype,Payday , Sum(Paymoney) As Paymoneys,Count(Item) As Itemremain  "
-                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                     mCommand = mCommand & " And Artype ='" & Mid(ComboArtype.Text, 1, 1) & "' "
                     mCommand = mCommand & " And Status ='N' "
                     mCommand = mCommand & " Group By Contractno,IDCard,Artitle,Arname,Artype,Payday  "
                 End If
                 If ComboCardstatus.SelectedIndex = 7 And ComboArtype.SelectedIndex = 0 Then
                     mCommand = "Select  Contractno,IDCard,Artitle,Arname,Artype,Payday , Sum(Paymoney) As Paymoneys,Count(Item) As Itemremain  "
-                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                     mCommand = mCommand & " And Status ='N' "
                     mCommand = mCommand & " Group By Contractno,IDCard,Artitle,Arname,Artype,Payday  "
                 End If
                 If ComboCardstatus.SelectedIndex <> 7 And ComboArtype.SelectedIndex <> 0 Then
                     mCommand = "Select  Contractno,IDCard,Artitle,Arname,Artype,Payday , Sum(Paymoney) As Paymoneys,Count(Item) As Itemremain  "
-                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
+                    mCommand = mCommand & "  From View_arcard Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(Txtdayend.DateTime) & " "
                     mCommand = mCommand & " And Cardstatus ='" & Mid(ComboCardstatus.Text, 1, 1) & "' "
                     mCommand = mCommand & " And Artype ='" & Mid(ComboArtype.Text, 1, 1) & "' "
                     mCommand = mCommand & " And Status ='N' "
@@ -1683,8 +1683,8 @@ Partial Public Class Frm_reparcardremain
                 ' report.
                 mCommand = " SELECT View_arcard.*, Arname AS Araddr1, Arname AS Araddr2, Arname AS Artel, Arname As Thaibaht "
                 mCommand = mCommand & " FROM View_arcard "
-                ' The window runs from mDatebegin to the TxtDays box.
-                mCommand = mCommand & " Where Dateline Between" & SeekDate(mDatebegin) & " And " & SeekDate(TxtDays.DateTime) & " "
+                ' The window runs from myDatebegin to the TxtDays box.
+                mCommand = mCommand & " Where Dateline Between" & SeekDate(myDatebegin) & " And " & SeekDate(TxtDays.DateTime) & " "
                 ' Contract range rule: both boxes filled gives a Between range, one box filled
                 ' gives an exact match on that number, and neither filled gives no contract
                 ' filter.
@@ -1772,7 +1772,7 @@ Partial Public Class Frm_reparcardremain
                     ' contract in the filter, Group By returns at most one row. No row or a null
                     ' sum leaves the text empty.
                     mCommand = " SELECT Sum(Paymoney) As Paymoneys  FROM View_arcard "
-                    mCommand = mCommand & " Where Dateline Between " & SeekDate(mDatebegin) & " And " & SeekDate(TxtDays.DateTime) & " "
+                    mCommand = mCommand & " Where Dateline Between " & SeekDate(myDatebegin) & " And " & SeekDate(TxtDays.DateTime) & " "
                     mCommand = mCommand & " And Contractno='" & Mydataset.Tables("View_arcard").Rows(i).Item("Contractno") & "' "
                     mCommand = mCommand & " And Status ='N' "
                     mCommand = mCommand & " Group By Contractno "

@@ -88,14 +88,12 @@ Partial Public Class Frm_repbill
             Call ShowData(myFormParameterStrA)
         End If
         If RadioButton18.Checked = True Then
-            ' ComboCardtype is tested before ComboCardtype2. For example, if ComboCardtype is 2
-            ' and ComboCardtype2 is 1, the card lookup opens, not the credit lookup.
-            If Me.ComboCardtype.SelectedIndex = 1 Or Me.ComboCardtype2.SelectedIndex = 1 Then
+            If Me.ComboCardtype2.SelectedIndex = 1 Then
                 Dim frm As New Frm_seekarcard
                 frm.Location = New Point(129, 101)
                 frm.ShowDialog(Me)
                 Call ShowData(myFormParameterStrA)
-            ElseIf Me.ComboCardtype.SelectedIndex = 2 Or Me.ComboCardtype2.SelectedIndex = 2 Then
+            ElseIf Me.ComboCardtype2.SelectedIndex = 2 Then
                 Dim frm As New Frm_seekarcredit
                 frm.Location = New Point(129, 101)
                 frm.ShowDialog(Me)

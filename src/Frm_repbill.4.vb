@@ -239,7 +239,7 @@ Partial Public Class Frm_repbill
 
                 If RadioButton18.Checked Then
 
-                    If ComboCardtype.SelectedIndex = 1 Then
+                    If ComboCardtype2.SelectedIndex = 1 Then
 
                         _Query = "Select * From Arcardhead Where Contractno=" & SeekPlaceholder()
 
@@ -255,9 +255,9 @@ Partial Public Class Frm_repbill
 
                         If mySqldr.HasRows = True Then
 
-                            TxtCodebegin.Text = mySqldr.Item("Contractno")
+                            TxtCodebegin2.Text = mySqldr.Item("Contractno")
 
-                            If TxtCodebegin.Text <> "" Then
+                            If TxtCodebegin2.Text <> "" Then
                                 mDes = mySqldr.Item("Artitle") & " " & mySqldr.Item("Arname")
                             Else
                                 mDes = ""
@@ -267,7 +267,7 @@ Partial Public Class Frm_repbill
 
                         mySqldr.Close()
 
-                    ElseIf ComboCardtype.SelectedIndex = 2 Then
+                    ElseIf ComboCardtype2.SelectedIndex = 2 Then
 
                         _Query = "Select * From Arcredithead Where Contractno=" & SeekPlaceholder()
 
@@ -283,9 +283,9 @@ Partial Public Class Frm_repbill
 
                         If mySqldr.HasRows = True Then
 
-                            TxtCodebegin.Text = mySqldr.Item("Contractno")
+                            TxtCodebegin2.Text = mySqldr.Item("Contractno")
 
-                            If TxtCodebegin.Text <> "" Then
+                            If TxtCodebegin2.Text <> "" Then
                                 mDes = mySqldr.Item("Artitle") & " " & mySqldr.Item("Arname")
                             Else
                                 mDes = ""

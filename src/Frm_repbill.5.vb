@@ -922,7 +922,7 @@ Partial Public Class Frm_repbill
                 End If
                 '-------------------------------------------------------------------------------------
                 If RadioButton18.Checked = True Then
-                    Call ShowData(TxtCodebegin.Text)
+                    Call ShowData(TxtCodebegin2.Text)
                     mSql = " Select View_bill.* , Contractno As ARCardtype From View_bill "
                     mSql += " Where Days Between" & SeekDate(TxtDaybegin2.DateTime) & " And " & SeekDate(TxtDayend2.DateTime) & " "
                     mSql += " And Contractno =@Codebegin "
@@ -1400,9 +1400,8 @@ Partial Public Class Frm_repbill
             End If
             '**************************************************************************
 
-            If RadioButton26.Checked = True Then
-                ' This option sits outside the tab chain, so it is tested whatever tab is selected
-                ' and runs after any report the chosen tab produced. It reads the first tab's date
+            If TabControl.SelectedIndex = 0 And RadioButton26.Checked = True Then
+                ' This option sits outside the tab chain, so it tests the first tab itself. It reads the first tab's date
                 ' boxes and fixes Paytype '01' and Cardtype '2' in the text, so the combos play no
                 ' part. Totalall is aliased three times only to create the Mulctmoney, Tagmoney
                 ' and Othermoney columns, which the loop below overwrites row by row.

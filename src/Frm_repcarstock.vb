@@ -2,6 +2,7 @@ Imports System.IO
 Imports System.Data.OleDb
 Imports MySql.Data.MySqlClient
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Frm_repcarstock
     Inherits System.Windows.Forms.Form
 
@@ -49,7 +50,29 @@ Partial Public Class Frm_repcarstock
     Friend WithEvents ComboCardstatus As System.Windows.Forms.ComboBox
     Friend WithEvents LbCardstatus As System.Windows.Forms.Label
 
-  Private Sub Frm_repcarstock_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private components As System.ComponentModel.IContainer
+
+  Dim mCanopen As String = "Y"
+  Dim mCanprint As String = "Y"
+  Dim mCandesign As String = "Y"
+  Dim mFormtext As String = ""
+  Dim mWarningMsg As String = "ไม่มีการป้อนข้อมูลโปรดตรวจสอบ !"
+  Dim mNotFoundMsg As String = "ไม่พบข้อมูล โปรดตรวจสอบ !"
+
+  Public Sub New()
+    InitializeComponent()
+  End Sub
+
+  'Form overrides dispose to clean up the component list.
+  <System.Diagnostics.DebuggerNonUserCode()> _
+  Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+    If disposing AndAlso components IsNot Nothing Then
+      components.Dispose()
+    End If
+    MyBase.Dispose(disposing)
+  End Sub
+
+  Private Sub Frm_repcarstock_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     ' The language file is created before SetLanguage reads it. SetLanguage must run before
     ' CleckPermission, because the permission check shows mErrorMsg if it fails.
     CreateLanguageFileNoGrid(Me, TabControl)
@@ -183,7 +206,7 @@ Partial Public Class Frm_repcarstock
     End Try
   End Sub
 
-  Private Sub Frm_repcarstock_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+  Private Sub Frm_repcarstock_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
     ' Enter and Down move to the next control and Up to the previous one. They return early, so
     ' the function keys are not tested.
     If e.KeyCode = Keys.Enter Then
@@ -218,7 +241,7 @@ Partial Public Class Frm_repcarstock
     End If
   End Sub
 
-  Private Sub Frm_repcarstock_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+  Private Sub Frm_repcarstock_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
     ' The Enter character is discarded, because KeyDown has already moved focus.
     If e.KeyChar = Chr(13) Then e.Handled = True
   End Sub

@@ -740,8 +740,7 @@ Public Class Frm_reprecvopen
                 report.Compile()
                 report("Companyname") = myCompanyName
                 report("Printname") = myUserName
-                ' ChkClose.Text is printed whether or not the box is checked.
-                report("ShowCondition") = LbBeginday.Text & ": " & Txtdaybegin.Text & "  " & LbEndday.Text & ": " & Txtdayend.Text & "  " & ChkClose.Text
+                report("ShowCondition") = LbBeginday.Text & ": " & Txtdaybegin.Text & "  " & LbEndday.Text & ": " & Txtdayend.Text & "  " & If(ChkClose.Checked, ChkClose.Text, "")
                 report.RegData(ds)
                 If mChkprintdata = "P" Then
                     report.Show()

@@ -717,27 +717,19 @@ Partial Public Class Frm_repvehiclereg
                 Dim mMonth As Integer
                 Dim myDay As Integer
                 ' Works out the time from Refdays to today as years, months and days. DateDiff
-                ' counts year boundaries crossed, so a year is taken back when the month of
-                ' Refdays is later in the year than today's month. In the same way, a month is
-                ' taken back when the day of Refdays is later than today's day. Example: Refdays
-                ' on month 3 day 5, and today on month 5 day 10, four years later, gives years 4,
-                ' months |3-5| = 2, days |5-10| = 5.
+                ' counts year (month) boundaries crossed, so one is taken back when the anniversary
+                ' (monthly date) has not come yet this year (month). Example: Refdays 15 Mar 2020
+                ' and today 10 Jan 2026 give 5 years, 9 months and 26 days.
                 For ia = 0 To mDataset.Tables("Vehiclereg").Rows.Count - 1
                     mDate = mDataset.Tables("Vehiclereg").Rows(ia).Item("Refdays")
                     myYear = 0
                     mMonth = 0
                     myDay = 0
                     myYear = DateDiff(DateInterval.Year, mDataset.Tables("Vehiclereg").Rows(ia).Item("Refdays"), Date.Now.Date)
-                    mMonth = mDate.Month - Date.Now.Date.Month
-                    If mMonth > 0 Then
-                        myYear = myYear - 1
-                    End If
-                    mMonth = Math.Abs(mMonth)
-                    myDay = mDate.Day - Date.Now.Date.Day
-                    If myDay > 0 Then
-                        mMonth = mMonth - 1
-                    End If
-                    myDay = Math.Abs(myDay)
+                    If mDate.AddYears(myYear) > Date.Now.Date Then myYear = myYear - 1
+                    mMonth = DateDiff(DateInterval.Month, mDate.AddYears(myYear), Date.Now.Date)
+                    If mDate.AddYears(myYear).AddMonths(mMonth) > Date.Now.Date Then mMonth = mMonth - 1
+                    myDay = DateDiff(DateInterval.Day, mDate.AddYears(myYear).AddMonths(mMonth), Date.Now.Date)
                     mDataset.Tables("Vehiclereg").Rows(ia).Item("mYear") = myYear
                     mDataset.Tables("Vehiclereg").Rows(ia).Item("mMonth") = mMonth
                     mDataset.Tables("Vehiclereg").Rows(ia).Item("mDays") = myDay

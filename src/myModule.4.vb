@@ -451,4 +451,138 @@ Partial Module myModule
     End Function
 #End Region
 
+#Region "create function to Set Mode of form"
+    ' The Add/Edit mode is kept only in the window title: SetMode puts a mark after the title,
+    ' ChkMode reads it back, SwitchMode (F12) turns it over and ShowFormText takes it off.
+    Public Function SetMode(ByVal mFormtext As String, ByVal mMode As String) As String
+        If mMode = "Add" Then
+            Return ShowFormText(mFormtext) & " [Add]"
+        Else
+            Return ShowFormText(mFormtext) & " [Edit]"
+        End If
+    End Function
+    Public Function ChkMode(ByVal mFormtext As String) As String
+        If Trim(mFormtext).EndsWith(" [Add]") Then
+            Return "A"
+        Else
+            Return "E"
+        End If
+    End Function
+    Public Function SwitchMode(ByVal mFormtext As String) As String
+        If ChkMode(mFormtext) = "A" Then
+            Return SetMode(mFormtext, "Edit")
+        Else
+            Return SetMode(mFormtext, "Add")
+        End If
+    End Function
+    Public Function ShowFormText(ByVal mFormtext As String) As String
+        Dim mText As String = Trim(mFormtext)
+        If mText.EndsWith(" [Add]") Then mText = mText.Substring(0, mText.Length - 6)
+        If mText.EndsWith(" [Edit]") Then mText = mText.Substring(0, mText.Length - 7)
+        Return mText
+    End Function
+#End Region
+
+#Region "create function to Check Duplicate in Grid"
+    ''' <summary>
+    ''' True when a row other than the focused one holds mValue in column mFieldname.
+    ''' </summary>
+    Public Function CheckDup(ByVal mValue As String, ByVal mFieldname As String, ByVal mGridView As DevExpress.XtraGrid.Views.Grid.GridView) As Boolean
+        For i As Integer = 0 To mGridView.RowCount - 1
+            If i <> mGridView.FocusedRowHandle Then
+                If Trim(mGridView.GetRowCellValue(i, mGridView.Columns(mFieldname)) & "") = Trim(mValue) Then Return True
+            End If
+        Next
+        Return False
+    End Function
+#End Region
+
+#Region "create function to Change Number to Text"
+    ''' <summary>
+    ''' 1234.50 gives "หนึ่งพันสองร้อยสามสิบสี่บาทห้าสิบสตางค์", 21 gives "ยี่สิบเอ็ดบาทถ้วน".
+    ''' </summary>
+    Public Function ThaiBaht(ByVal mAmount As Decimal) As String
+        Dim mBaht As Decimal = Math.Floor(Math.Abs(Math.Round(mAmount, 2)))
+        Dim mSatang As Integer = CInt((Math.Abs(Math.Round(mAmount, 2)) - mBaht) * 100)
+        Dim mText As String = ""
+        If mAmount < 0 Then mText = "ลบ"
+        If mBaht = 0 And mSatang > 0 Then
+            mText = mText & ThaiNumber(mSatang.ToString) & "สตางค์"
+        ElseIf mSatang > 0 Then
+            mText = mText & ThaiNumber(mBaht.ToString) & "บาท" & ThaiNumber(mSatang.ToString) & "สตางค์"
+        Else
+            mText = mText & ThaiNumber(mBaht.ToString) & "บาทถ้วน"
+        End If
+        Return mText
+    End Function
+    Private Function ThaiNumber(ByVal mDigit As String) As String
+        Dim mNum() As String = {"ศูนย์", "หนึ่ง", "สอง", "สาม", "สี่", "ห้า", "หก", "เจ็ด", "แปด", "เก้า"}
+        Dim mUnit() As String = {"", "สิบ", "ร้อย", "พัน", "หมื่น", "แสน"}
+        Dim mText As String = ""
+        If mDigit.Length > 6 Then
+            ' Every six digits from the right end in ล้าน.
+            mText = ThaiNumber(mDigit.Substring(0, mDigit.Length - 6)) & "ล้าน"
+            mDigit = mDigit.Substring(mDigit.Length - 6)
+        ElseIf CInt(mDigit) = 0 Then
+            Return mNum(0)
+        End If
+        For i As Integer = 0 To mDigit.Length - 1
+            Dim n As Integer = CInt(mDigit.Substring(i, 1))
+            Dim u As Integer = mDigit.Length - 1 - i
+            If n = 0 Then Continue For
+            If u = 0 And n = 1 And mText.Length > 0 Then
+                mText = mText & "เอ็ด"
+            ElseIf u = 1 And n = 1 Then
+                mText = mText & "สิบ"
+            ElseIf u = 1 And n = 2 Then
+                mText = mText & "ยี่สิบ"
+            Else
+                mText = mText & mNum(n) & mUnit(u)
+            End If
+        Next
+        Return mText
+    End Function
+    ''' <summary>
+    ''' 1234.50 with "BAHT", "SATANG" gives "ONE THOUSAND TWO HUNDRED THIRTY FOUR BAHT AND FIFTY SATANG".
+    ''' </summary>
+    Public Function EngBaht(ByVal mAmount As Decimal, ByVal mMaincurrency As String, ByVal mSubcurrency As String) As String
+        Dim mBaht As Decimal = Math.Floor(Math.Abs(Math.Round(mAmount, 2)))
+        Dim mCent As Integer = CInt((Math.Abs(Math.Round(mAmount, 2)) - mBaht) * 100)
+        Dim mText As String = ""
+        If mAmount < 0 Then mText = "MINUS "
+        mText = mText & EngNumber(mBaht) & " " & mMaincurrency
+        If mCent > 0 Then
+            mText = mText & " AND " & EngNumber(mCent) & " " & mSubcurrency
+        Else
+            mText = mText & " ONLY"
+        End If
+        Return mText
+    End Function
+    Private Function EngNumber(ByVal mNumber As Decimal) As String
+        Dim mOne() As String = {"", "ONE", "TWO", "THREE", "FOUR", "FIVE", "SIX", "SEVEN", "EIGHT", "NINE", "TEN", "ELEVEN", "TWELVE", "THIRTEEN", "FOURTEEN", "FIFTEEN", "SIXTEEN", "SEVENTEEN", "EIGHTEEN", "NINETEEN"}
+        Dim mTen() As String = {"", "", "TWENTY", "THIRTY", "FORTY", "FIFTY", "SIXTY", "SEVENTY", "EIGHTY", "NINETY"}
+        Dim mScale() As String = {"", " THOUSAND", " MILLION", " BILLION", " TRILLION"}
+        Dim mText As String = ""
+        Dim s As Integer = 0
+        If mNumber = 0 Then Return "ZERO"
+        Do While mNumber > 0
+            Dim n As Integer = CInt(mNumber Mod 1000)
+            mNumber = Math.Floor(mNumber / 1000)
+            If n > 0 Then
+                Dim mPart As String = ""
+                If n >= 100 Then mPart = mOne(n \ 100) & " HUNDRED "
+                n = n Mod 100
+                If n >= 20 Then
+                    mPart = mPart & mTen(n \ 10) & " " & mOne(n Mod 10)
+                Else
+                    mPart = mPart & mOne(n)
+                End If
+                mText = Trim(Trim(mPart) & mScale(s) & " " & mText)
+            End If
+            s = s + 1
+        Loop
+        Return mText
+    End Function
+#End Region
+
 End Module

@@ -59,8 +59,9 @@ Partial Module myModule
         Using FS As System.IO.StreamWriter = System.IO.File.CreateText(ALanguageFileName)
 
             ' Rows are comma-separated with no quoting, so a comma inside a caption shifts every
-            ' later field of that row.
-            FS.WriteLine("FRM," & mCurrentForm.Name & ",,," & mCurrentForm.Text & ",,")
+            ' later field of that row. Every row is KIND,name,parent,TH,EN,OT: the designer caption
+            ' goes in the fourth field, which the readers take as TH.
+            FS.WriteLine("FRM," & mCurrentForm.Name & ",," & mCurrentForm.Text & ",,")
 
             ' Controls placed directly on the form, other than tab controls and tool strips, are
             ' not listed.
@@ -72,8 +73,8 @@ Partial Module myModule
 
                     For i As Integer = 0 To mTab.Controls.Count - 1
 
-                        ' TAB rows put the tab control name in the third field and the caption in
-                        ' the fourth.
+                        ' TAB rows put the tab control name in the third field; the caption is in
+                        ' the fourth, as in every row.
                         FS.WriteLine("TAB," & mTab.Controls(i).Name & "," & mTab.Name & "," & mTab.Controls(i).Text & ",,")
 
                         Dim aPage As Object = mTab.Controls(i)
@@ -88,20 +89,20 @@ Partial Module myModule
                                 ' Label, while CheckBox and RadioButton do not count as Button.
                                 If TypeOf tmp Is Label Then
                                     Dim obj As Label = CType(tmp, Label)
-                                    FS.WriteLine("LAB," & obj.Name & ",,," & obj.Text & ",,")
+                                    FS.WriteLine("LAB," & obj.Name & ",," & obj.Text & ",,")
                                 End If
 
                                 ' start with button
                                 If TypeOf tmp Is Button Then
                                     Dim aButton As Button = CType(tmp, Button)
-                                    FS.WriteLine("BTN," & aButton.Name & ",,," & aButton.Text & ",,")
+                                    FS.WriteLine("BTN," & aButton.Name & ",," & aButton.Text & ",,")
 
                                     ' add on 09-APR-2013
                                     Dim aTooltip As ToolTip = New ToolTip
                                     ' A newly created ToolTip has no texts registered, so
                                     ' GetToolTip returns an empty string and the TOT row always
                                     ' has an empty caption.
-                                    FS.WriteLine("TOT," & aButton.Name & ",,," & aTooltip.GetToolTip(aButton) & ",,")
+                                    FS.WriteLine("TOT," & aButton.Name & ",," & aTooltip.GetToolTip(aButton) & ",,")
                                     ' end add 09-APR-2013
 
                                 End If
@@ -113,7 +114,7 @@ Partial Module myModule
                                     ' item order tells the rows apart, and duplicate items give
                                     ' duplicate rows.
                                     For Each riEdit As Object In aComboBox.Items
-                                        FS.WriteLine("CMB," & aComboBox.Name & ",,," & riEdit.ToString & ",,")
+                                        FS.WriteLine("CMB," & aComboBox.Name & ",," & riEdit.ToString & ",,")
                                     Next
                                 End If
 
@@ -121,7 +122,7 @@ Partial Module myModule
                                 If TypeOf tmp Is GroupBox Then
 
                                     Dim mGroupBox As GroupBox = CType(tmp, GroupBox)
-                                    FS.WriteLine("GRB," & mGroupBox.Name & ",,," & mGroupBox.Text & ",,")
+                                    FS.WriteLine("GRB," & mGroupBox.Name & ",," & mGroupBox.Text & ",,")
 
                                     ' Every child of the group box is written as RBT with the
                                     ' group box as parent, whatever its type.
@@ -134,7 +135,7 @@ Partial Module myModule
                                 ' start with checkbox
                                 If TypeOf tmp Is CheckBox Then
                                     Dim aCheckbox As CheckBox = CType(tmp, CheckBox)
-                                    FS.WriteLine("CHB," & aCheckbox.Name & ",,," & aCheckbox.Text & ",,")
+                                    FS.WriteLine("CHB," & aCheckbox.Name & ",," & aCheckbox.Text & ",,")
                                 End If
 
                             Next
@@ -156,8 +157,8 @@ Partial Module myModule
                             Dim aBtn As ToolStripButton = CType(obj, ToolStripButton)
                             ' The same button name gets two rows: TST for its text and TSP for its
                             ' tooltip.
-                            FS.WriteLine("TST," & aBtn.Name & ",,," & aBtn.Text & ",,")
-                            FS.WriteLine("TSP," & aBtn.Name & ",,," & aBtn.ToolTipText & ",,")
+                            FS.WriteLine("TST," & aBtn.Name & ",," & aBtn.Text & ",,")
+                            FS.WriteLine("TSP," & aBtn.Name & ",," & aBtn.ToolTipText & ",,")
                         End If
 
                     Next
@@ -194,7 +195,7 @@ Partial Module myModule
 
         Using FS As System.IO.StreamWriter = System.IO.File.CreateText(ALanguageFileName)
 
-            FS.WriteLine("FRM," & mCurrentForm.Name & ",,," & mCurrentForm.Text & ",,")
+            FS.WriteLine("FRM," & mCurrentForm.Name & ",," & mCurrentForm.Text & ",,")
 
             For Each alist In mCurrentForm.Controls
 
@@ -216,18 +217,18 @@ Partial Module myModule
 
                                 If TypeOf tmp Is Label Then
                                     Dim obj As Label = CType(tmp, Label)
-                                    FS.WriteLine("LAB," & obj.Name & ",,," & obj.Text & ",,")
+                                    FS.WriteLine("LAB," & obj.Name & ",," & obj.Text & ",,")
                                 End If
 
                                 ' start with button
                                 If TypeOf tmp Is Button Then
 
                                     Dim aButton As Button = CType(tmp, Button)
-                                    FS.WriteLine("BTN," & aButton.Name & ",,," & aButton.Text & ",,")
+                                    FS.WriteLine("BTN," & aButton.Name & ",," & aButton.Text & ",,")
 
                                     ' add on 09-APR-2013
                                     Dim aTooltip As ToolTip = New ToolTip
-                                    FS.WriteLine("TOT," & aButton.Name & ",,," & aTooltip.GetToolTip(aButton) & ",,")
+                                    FS.WriteLine("TOT," & aButton.Name & ",," & aTooltip.GetToolTip(aButton) & ",,")
                                     ' end add 09-APR-2013
 
                                 End If
@@ -236,7 +237,7 @@ Partial Module myModule
                                 If TypeOf tmp Is ComboBox Then
                                     Dim aComboBox As ComboBox = CType(tmp, ComboBox)
                                     For Each riEdit As Object In aComboBox.Items
-                                        FS.WriteLine("CMB," & aComboBox.Name & ",,," & riEdit.ToString & ",,")
+                                        FS.WriteLine("CMB," & aComboBox.Name & ",," & riEdit.ToString & ",,")
                                     Next
                                 End If
 
@@ -244,7 +245,7 @@ Partial Module myModule
                                 If TypeOf tmp Is GroupBox Then
 
                                     Dim mGroupBox As GroupBox = CType(tmp, GroupBox)
-                                    FS.WriteLine("GRB," & mGroupBox.Name & ",,," & mGroupBox.Text & ",,")
+                                    FS.WriteLine("GRB," & mGroupBox.Name & ",," & mGroupBox.Text & ",,")
 
                                     For k As Integer = 0 To mGroupBox.Controls.Count - 1
                                         FS.WriteLine("RBT," & mGroupBox.Controls(k).Name & "," & mGroupBox.Name & "," & mGroupBox.Controls(k).Text & ",,")
@@ -255,7 +256,7 @@ Partial Module myModule
                                 ' start with checkbox
                                 If TypeOf tmp Is CheckBox Then
                                     Dim aCheckbox As CheckBox = CType(tmp, CheckBox)
-                                    FS.WriteLine("CHB," & aCheckbox.Name & ",,," & aCheckbox.Text & ",,")
+                                    FS.WriteLine("CHB," & aCheckbox.Name & ",," & aCheckbox.Text & ",,")
                                 End If
 
                                 ' start with gridcontrol
@@ -266,16 +267,6 @@ Partial Module myModule
                                         ' A view that is not a GridView throws
                                         ' InvalidCastException here. This method does not catch
                                         ' it, so it reaches the caller.
-                                        Dim GridView1 As GridView = CType(aView, GridView)
-                                        For xLoop As Integer = 0 To GridView1.Columns.Count - 1
-                                            FS.WriteLine("GRD," & GridView1.Name & "," & GridView1.Columns(xLoop).Name & "," & GridView1.Columns(xLoop).Caption & ",,")
-                                        Next
-                                    Next
-                                End If
-
-                                ' start with gridcontrol
-                                If TypeOf tmp Is GridControl Then
-                                    For Each aView As Object In mGridControl.MainView.GridControl.Views
                                         Dim GridView1 As GridView = CType(aView, GridView)
                                         For xLoop As Integer = 0 To GridView1.Columns.Count - 1
                                             FS.WriteLine("GRD," & GridView1.Name & "," & GridView1.Columns(xLoop).Name & "," & GridView1.Columns(xLoop).Caption & ",,")
@@ -313,8 +304,8 @@ Partial Module myModule
 
                         If TypeOf obj Is ToolStripButton Then
                             Dim aBtn As ToolStripButton = CType(obj, ToolStripButton)
-                            FS.WriteLine("TST," & aBtn.Name & ",,," & aBtn.Text & ",,")
-                            FS.WriteLine("TSP," & aBtn.Name & ",,," & aBtn.ToolTipText & ",,")
+                            FS.WriteLine("TST," & aBtn.Name & ",," & aBtn.Text & ",,")
+                            FS.WriteLine("TSP," & aBtn.Name & ",," & aBtn.ToolTipText & ",,")
                         End If
 
                     Next

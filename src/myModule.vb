@@ -121,4 +121,57 @@ Partial Module myModule
     Public myReportPath As String
 #End Region
 
+#Region "databasetype"
+    ' The names the forms compare with myDatabasetype: 0 = Access (OleDb), 1 = SQL Server, 2 = MySQL.
+    Public Enum DatabaseType
+        Access = 0
+        AccessType = 0
+        MsSqlAccess = 0
+        Ado = 0
+        MicrosoftAccess = 0
+        Access2007ToLower = 0
+        SqlServer = 1
+        Sql = 1
+        MySql = 2
+        MySqlserver = 2
+    End Enum
+    ' Also DBTYPE (names ignore case); being in the module it is found before System.Data.DbType.
+    Public Enum DbType
+        OLEDB = 0
+        MSAccess = 0
+        MSSQL = 1
+        MYSQL = 2
+    End Enum
+    Public Enum Enum_DatabaseType
+        mAccess = 0
+        mSqlServer = 1
+        mMySQL = 2
+    End Enum
+    Public Enum DatabaseEnum
+        Access_DB = 0
+        MsSQL_DB = 1
+        MySQL_DB = 2
+    End Enum
+    Public Enum eDatabaseType
+        Access = 0
+        SQLServer = 1
+        MySQL = 2
+    End Enum
+    Public Enum enumDatabasetype
+        Access2003 = 0
+        SqlServer = 1
+        MySql = 2
+    End Enum
+    Public Enum DatabaseTypeX
+        Access = 0
+        MsSql2k = 1
+        MySql = 2
+    End Enum
+    Public Enum ConnState
+        SQLOLE = 0
+        SQL = 1
+        MySQL = 2
+    End Enum
+#End Region
+
 End Module

@@ -1,0 +1,317 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_seekarcredit
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.ToolStrip = New System.Windows.Forms.ToolStrip()
+        Me.ToolStripClear = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripExit = New System.Windows.Forms.ToolStripButton()
+        Me.TabControl = New System.Windows.Forms.TabControl()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.GridControl = New DevExpress.XtraGrid.GridControl()
+        Me.GridView = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.Contractno = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Days = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.IDCard = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Artitle = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Arname = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Refproduct = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Loan = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.TxtSeek = New System.Windows.Forms.TextBox()
+        Me.BtnSeek = New System.Windows.Forms.Button()
+        Me.GroupBox = New System.Windows.Forms.GroupBox()
+        Me.RadioButton1 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton2 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton3 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton4 = New System.Windows.Forms.RadioButton()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.ToolStrip.SuspendLayout()
+        Me.TabControl.SuspendLayout()
+        Me.TabPage1.SuspendLayout()
+        CType(Me.GridControl, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridView, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'ToolStrip
+        '
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripClear, Me.ToolStripExit})
+        Me.ToolStrip.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip.Name = "ToolStrip"
+        Me.ToolStrip.Size = New System.Drawing.Size(804, 25)
+        Me.ToolStrip.TabIndex = 2
+        '
+        'ToolStripClear
+        '
+        Me.ToolStripClear.Name = "ToolStripClear"
+        Me.ToolStripClear.Size = New System.Drawing.Size(80, 22)
+        Me.ToolStripClear.Text = "ล้าง (F4)  "
+        Me.ToolStripClear.ToolTipText = "ล้างข้อความ"
+        '
+        'ToolStripExit
+        '
+        Me.ToolStripExit.Name = "ToolStripExit"
+        Me.ToolStripExit.Size = New System.Drawing.Size(80, 22)
+        Me.ToolStripExit.Text = "ออก (F9) "
+        Me.ToolStripExit.ToolTipText = "กลับสู่โปรแกรมหลัก"
+        '
+        'TabControl
+        '
+        Me.TabControl.Controls.Add(Me.TabPage1)
+        Me.TabControl.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControl.Location = New System.Drawing.Point(0, 25)
+        Me.TabControl.Name = "TabControl"
+        Me.TabControl.SelectedIndex = 0
+        Me.TabControl.Size = New System.Drawing.Size(804, 451)
+        Me.TabControl.TabIndex = 3
+        Me.TabControl.TabStop = False
+        '
+        'TabPage1
+        '
+        Me.TabPage1.BackColor = System.Drawing.SystemColors.Control
+        Me.TabPage1.Controls.Add(Me.GridControl)
+        Me.TabPage1.Controls.Add(Me.Label1)
+        Me.TabPage1.Controls.Add(Me.TxtSeek)
+        Me.TabPage1.Controls.Add(Me.BtnSeek)
+        Me.TabPage1.Controls.Add(Me.GroupBox)
+        Me.TabPage1.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage1.Size = New System.Drawing.Size(796, 425)
+        Me.TabPage1.TabIndex = 0
+        Me.TabPage1.Text = "เงื่อนไขการค้นหา"
+        '
+        'GridControl
+        '
+        Me.GridControl.Location = New System.Drawing.Point(8, 100)
+        Me.GridControl.MainView = Me.GridView
+        Me.GridControl.Name = "GridControl"
+        Me.GridControl.Size = New System.Drawing.Size(780, 318)
+        Me.GridControl.TabIndex = 597
+        Me.GridControl.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GridView})
+        '
+        'GridView
+        '
+        Me.GridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.Contractno, Me.Days, Me.IDCard, Me.Artitle, Me.Arname, Me.Refproduct, Me.Loan})
+        Me.GridView.GridControl = Me.GridControl
+        Me.GridView.Name = "GridView"
+        Me.GridView.OptionsBehavior.AutoPopulateColumns = False
+        Me.GridView.OptionsView.ShowGroupPanel = False
+        '
+        'Contractno
+        '
+        Me.Contractno.Caption = "เลขที่สัญญา"
+        Me.Contractno.FieldName = "Contractno"
+        Me.Contractno.Name = "Contractno"
+        Me.Contractno.OptionsColumn.AllowEdit = False
+        Me.Contractno.Visible = True
+        Me.Contractno.VisibleIndex = 0
+        Me.Contractno.Width = 120
+        '
+        'Days
+        '
+        Me.Days.Caption = "วันที่ทำสัญญา"
+        Me.Days.FieldName = "Days"
+        Me.Days.Name = "Days"
+        Me.Days.OptionsColumn.AllowEdit = False
+        Me.Days.Visible = True
+        Me.Days.VisibleIndex = 1
+        Me.Days.Width = 90
+        '
+        'IDCard
+        '
+        Me.IDCard.Caption = "รหัสลูกหนี้"
+        Me.IDCard.FieldName = "IDCard"
+        Me.IDCard.Name = "IDCard"
+        Me.IDCard.OptionsColumn.AllowEdit = False
+        Me.IDCard.Visible = True
+        Me.IDCard.VisibleIndex = 2
+        Me.IDCard.Width = 130
+        '
+        'Artitle
+        '
+        Me.Artitle.Caption = "คำนำหน้าชื่อ"
+        Me.Artitle.FieldName = "Artitle"
+        Me.Artitle.Name = "Artitle"
+        Me.Artitle.OptionsColumn.AllowEdit = False
+        Me.Artitle.Visible = True
+        Me.Artitle.VisibleIndex = 3
+        Me.Artitle.Width = 80
+        '
+        'Arname
+        '
+        Me.Arname.Caption = "ชื่อผู้ทำสัญญา"
+        Me.Arname.FieldName = "Arname"
+        Me.Arname.Name = "Arname"
+        Me.Arname.OptionsColumn.AllowEdit = False
+        Me.Arname.Visible = True
+        Me.Arname.VisibleIndex = 4
+        Me.Arname.Width = 200
+        '
+        'Refproduct
+        '
+        Me.Refproduct.Caption = "อ้างอิงสินค้า"
+        Me.Refproduct.FieldName = "Refproduct"
+        Me.Refproduct.Name = "Refproduct"
+        Me.Refproduct.OptionsColumn.AllowEdit = False
+        Me.Refproduct.Visible = True
+        Me.Refproduct.VisibleIndex = 5
+        Me.Refproduct.Width = 130
+        '
+        'Loan
+        '
+        Me.Loan.Caption = "เงินต้น"
+        Me.Loan.DisplayFormat.FormatString = "n2"
+        Me.Loan.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.Loan.FieldName = "Loan"
+        Me.Loan.Name = "Loan"
+        Me.Loan.OptionsColumn.AllowEdit = False
+        Me.Loan.Visible = True
+        Me.Loan.VisibleIndex = 6
+        Me.Loan.Width = 100
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(349, 48)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(131, 13)
+        Me.Label1.TabIndex = 595
+        Me.Label1.Text = "รายละเอียดที่ต้องการค้นหา"
+        '
+        'TxtSeek
+        '
+        Me.TxtSeek.Location = New System.Drawing.Point(349, 74)
+        Me.TxtSeek.Name = "TxtSeek"
+        Me.TxtSeek.Size = New System.Drawing.Size(355, 20)
+        Me.TxtSeek.TabIndex = 594
+        '
+        'BtnSeek
+        '
+        Me.BtnSeek.Location = New System.Drawing.Point(713, 59)
+        Me.BtnSeek.Name = "BtnSeek"
+        Me.BtnSeek.Size = New System.Drawing.Size(75, 35)
+        Me.BtnSeek.TabIndex = 596
+        Me.BtnSeek.Text = "ค้น (F7)"
+        Me.BtnSeek.UseVisualStyleBackColor = True
+        '
+        'GroupBox
+        '
+        Me.GroupBox.Controls.Add(Me.RadioButton1)
+        Me.GroupBox.Controls.Add(Me.RadioButton2)
+        Me.GroupBox.Controls.Add(Me.RadioButton3)
+        Me.GroupBox.Controls.Add(Me.RadioButton4)
+        Me.GroupBox.Location = New System.Drawing.Point(8, 6)
+        Me.GroupBox.Name = "GroupBox"
+        Me.GroupBox.Size = New System.Drawing.Size(335, 88)
+        Me.GroupBox.TabIndex = 593
+        Me.GroupBox.TabStop = False
+        '
+        'RadioButton1
+        '
+        Me.RadioButton1.AutoSize = True
+        Me.RadioButton1.Checked = True
+        Me.RadioButton1.Location = New System.Drawing.Point(15, 20)
+        Me.RadioButton1.Name = "RadioButton1"
+        Me.RadioButton1.Size = New System.Drawing.Size(140, 17)
+        Me.RadioButton1.TabIndex = 0
+        Me.RadioButton1.TabStop = True
+        Me.RadioButton1.Text = "ค้นจากเลขที่สัญญา"
+        Me.RadioButton1.UseVisualStyleBackColor = True
+        '
+        'RadioButton2
+        '
+        Me.RadioButton2.AutoSize = True
+        Me.RadioButton2.Location = New System.Drawing.Point(15, 45)
+        Me.RadioButton2.Name = "RadioButton2"
+        Me.RadioButton2.Size = New System.Drawing.Size(140, 17)
+        Me.RadioButton2.TabIndex = 1
+        Me.RadioButton2.Text = "ค้นจากรหัสลูกหนี้"
+        Me.RadioButton2.UseVisualStyleBackColor = True
+        '
+        'RadioButton3
+        '
+        Me.RadioButton3.AutoSize = True
+        Me.RadioButton3.Location = New System.Drawing.Point(170, 20)
+        Me.RadioButton3.Name = "RadioButton3"
+        Me.RadioButton3.Size = New System.Drawing.Size(140, 17)
+        Me.RadioButton3.TabIndex = 2
+        Me.RadioButton3.Text = "ค้นจากชื่อผู้ทำสัญญา"
+        Me.RadioButton3.UseVisualStyleBackColor = True
+        '
+        'RadioButton4
+        '
+        Me.RadioButton4.AutoSize = True
+        Me.RadioButton4.Location = New System.Drawing.Point(170, 45)
+        Me.RadioButton4.Name = "RadioButton4"
+        Me.RadioButton4.Size = New System.Drawing.Size(140, 17)
+        Me.RadioButton4.TabIndex = 3
+        Me.RadioButton4.Text = "ค้นจากอ้างอิงสินค้า"
+        Me.RadioButton4.UseVisualStyleBackColor = True
+        '
+        'Frm_seekarcredit
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(804, 476)
+        Me.Controls.Add(Me.TabControl)
+        Me.Controls.Add(Me.ToolStrip)
+        Me.KeyPreview = True
+        Me.Name = "Frm_seekarcredit"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "ค้นหาการ์ดสินเชื่อ"
+        Me.ToolStrip.ResumeLayout(False)
+        Me.ToolStrip.PerformLayout()
+        Me.TabControl.ResumeLayout(False)
+        Me.TabPage1.ResumeLayout(False)
+        Me.TabPage1.PerformLayout()
+        CType(Me.GridControl, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridView, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox.ResumeLayout(False)
+        Me.GroupBox.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents GridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents Contractno As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Days As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents IDCard As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Artitle As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Arname As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Refproduct As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Loan As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TxtSeek As System.Windows.Forms.TextBox
+    Friend WithEvents BtnSeek As System.Windows.Forms.Button
+    Friend WithEvents GroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+End Class

@@ -1,0 +1,339 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_seekopen
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.ToolStrip = New System.Windows.Forms.ToolStrip()
+        Me.ToolStripClear = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripExit = New System.Windows.Forms.ToolStripButton()
+        Me.TabControl = New System.Windows.Forms.TabControl()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.GroupBox = New System.Windows.Forms.GroupBox()
+        Me.RadioButton1 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton2 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton3 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton4 = New System.Windows.Forms.RadioButton()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.TxtSeek = New System.Windows.Forms.TextBox()
+        Me.BtnSeek = New System.Windows.Forms.Button()
+        Me.LbBeginday = New System.Windows.Forms.Label()
+        Me.TxtBeginday = New DevExpress.XtraEditors.DateEdit()
+        Me.LbEndday = New System.Windows.Forms.Label()
+        Me.TxtEndday = New DevExpress.XtraEditors.DateEdit()
+        Me.GridControl = New DevExpress.XtraGrid.GridControl()
+        Me.GridView = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.Days = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Docno = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Openname = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Reasoncode = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Reasondes = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.Totalall = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.ToolStrip.SuspendLayout()
+        Me.TabControl.SuspendLayout()
+        Me.TabPage1.SuspendLayout()
+        Me.GroupBox.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'ToolStrip
+        '
+        Me.ToolStrip.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripClear, Me.ToolStripExit})
+        Me.ToolStrip.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip.Name = "ToolStrip"
+        Me.ToolStrip.Size = New System.Drawing.Size(1004, 31)
+        Me.ToolStrip.TabIndex = 2
+        '
+        'ToolStripClear
+        '
+        Me.ToolStripClear.Name = "ToolStripClear"
+        Me.ToolStripClear.Size = New System.Drawing.Size(80, 28)
+        Me.ToolStripClear.Text = "ล้าง (F4)  "
+        Me.ToolStripClear.ToolTipText = "ล้างข้อความ"
+        '
+        'ToolStripExit
+        '
+        Me.ToolStripExit.Name = "ToolStripExit"
+        Me.ToolStripExit.Size = New System.Drawing.Size(80, 28)
+        Me.ToolStripExit.Text = "ออก (F9) "
+        Me.ToolStripExit.ToolTipText = "กลับสู่โปรแกรมหลัก"
+        '
+        'TabControl
+        '
+        Me.TabControl.Controls.Add(Me.TabPage1)
+        Me.TabControl.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControl.Location = New System.Drawing.Point(0, 31)
+        Me.TabControl.Name = "TabControl"
+        Me.TabControl.SelectedIndex = 0
+        Me.TabControl.Size = New System.Drawing.Size(1004, 545)
+        Me.TabControl.TabIndex = 3
+        Me.TabControl.TabStop = False
+        '
+        'TabPage1
+        '
+        Me.TabPage1.BackColor = System.Drawing.SystemColors.Control
+        Me.TabPage1.Controls.Add(Me.LbEndday)
+        Me.TabPage1.Controls.Add(Me.TxtEndday)
+        Me.TabPage1.Controls.Add(Me.LbBeginday)
+        Me.TabPage1.Controls.Add(Me.TxtBeginday)
+        Me.TabPage1.Controls.Add(Me.GridControl)
+        Me.TabPage1.Controls.Add(Me.Label1)
+        Me.TabPage1.Controls.Add(Me.TxtSeek)
+        Me.TabPage1.Controls.Add(Me.BtnSeek)
+        Me.TabPage1.Controls.Add(Me.GroupBox)
+        Me.TabPage1.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage1.Size = New System.Drawing.Size(996, 519)
+        Me.TabPage1.TabIndex = 0
+        Me.TabPage1.Text = "เงื่อนไขการค้นหา"
+        '
+        'GroupBox
+        '
+        Me.GroupBox.Controls.Add(Me.RadioButton1)
+        Me.GroupBox.Controls.Add(Me.RadioButton2)
+        Me.GroupBox.Controls.Add(Me.RadioButton3)
+        Me.GroupBox.Controls.Add(Me.RadioButton4)
+        Me.GroupBox.Location = New System.Drawing.Point(8, 6)
+        Me.GroupBox.Name = "GroupBox"
+        Me.GroupBox.Size = New System.Drawing.Size(335, 88)
+        Me.GroupBox.TabIndex = 593
+        Me.GroupBox.TabStop = False
+        '
+        'RadioButton1
+        '
+        Me.RadioButton1.AutoSize = True
+        Me.RadioButton1.Checked = True
+        Me.RadioButton1.Location = New System.Drawing.Point(15, 20)
+        Me.RadioButton1.Name = "RadioButton1"
+        Me.RadioButton1.TabIndex = 0
+        Me.RadioButton1.TabStop = True
+        Me.RadioButton1.Text = "ค้นจากวันที่"
+        Me.RadioButton1.UseVisualStyleBackColor = True
+        '
+        'RadioButton2
+        '
+        Me.RadioButton2.AutoSize = True
+        Me.RadioButton2.Location = New System.Drawing.Point(15, 42)
+        Me.RadioButton2.Name = "RadioButton2"
+        Me.RadioButton2.TabIndex = 1
+        Me.RadioButton2.Text = "ค้นจากเลขที่เอกสาร"
+        Me.RadioButton2.UseVisualStyleBackColor = True
+        '
+        'RadioButton3
+        '
+        Me.RadioButton3.AutoSize = True
+        Me.RadioButton3.Location = New System.Drawing.Point(15, 64)
+        Me.RadioButton3.Name = "RadioButton3"
+        Me.RadioButton3.TabIndex = 2
+        Me.RadioButton3.Text = "ค้นจากรหัสเหตุผลการเบิก"
+        Me.RadioButton3.UseVisualStyleBackColor = True
+        '
+        'RadioButton4
+        '
+        Me.RadioButton4.AutoSize = True
+        Me.RadioButton4.Location = New System.Drawing.Point(184, 20)
+        Me.RadioButton4.Name = "RadioButton4"
+        Me.RadioButton4.TabIndex = 3
+        Me.RadioButton4.Text = "ค้นจากชื่อผู้เบิก"
+        Me.RadioButton4.UseVisualStyleBackColor = True
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(349, 48)
+        Me.Label1.Name = "Label1"
+        Me.Label1.TabIndex = 595
+        Me.Label1.Text = "รายละเอียดที่ต้องการค้นหา"
+        '
+        'TxtSeek
+        '
+        Me.TxtSeek.Location = New System.Drawing.Point(349, 74)
+        Me.TxtSeek.Name = "TxtSeek"
+        Me.TxtSeek.Size = New System.Drawing.Size(558, 20)
+        Me.TxtSeek.TabIndex = 594
+        '
+        'BtnSeek
+        '
+        Me.BtnSeek.Location = New System.Drawing.Point(913, 59)
+        Me.BtnSeek.Name = "BtnSeek"
+        Me.BtnSeek.Size = New System.Drawing.Size(75, 35)
+        Me.BtnSeek.TabIndex = 596
+        Me.BtnSeek.Text = "ค้น (F7)"
+        Me.BtnSeek.UseVisualStyleBackColor = True
+        '
+        'LbBeginday
+        '
+        Me.LbBeginday.AutoSize = True
+        Me.LbBeginday.Location = New System.Drawing.Point(349, 77)
+        Me.LbBeginday.Name = "LbBeginday"
+        Me.LbBeginday.TabIndex = 599
+        Me.LbBeginday.Text = "ตั้งแต่วันที่"
+        '
+        'LbEndday
+        '
+        Me.LbEndday.AutoSize = True
+        Me.LbEndday.Location = New System.Drawing.Point(563, 77)
+        Me.LbEndday.Name = "LbEndday"
+        Me.LbEndday.TabIndex = 601
+        Me.LbEndday.Text = "ถึงวันที่"
+        '
+        'TxtBeginday
+        '
+        Me.TxtBeginday.Location = New System.Drawing.Point(423, 74)
+        Me.TxtBeginday.Name = "TxtBeginday"
+        Me.TxtBeginday.Size = New System.Drawing.Size(120, 20)
+        Me.TxtBeginday.TabIndex = 598
+        '
+        'TxtEndday
+        '
+        Me.TxtEndday.Location = New System.Drawing.Point(627, 74)
+        Me.TxtEndday.Name = "TxtEndday"
+        Me.TxtEndday.Size = New System.Drawing.Size(120, 20)
+        Me.TxtEndday.TabIndex = 600
+        '
+        'GridControl
+        '
+        Me.GridControl.Location = New System.Drawing.Point(8, 100)
+        Me.GridControl.MainView = Me.GridView
+        Me.GridControl.Name = "GridControl"
+        Me.GridControl.Size = New System.Drawing.Size(980, 410)
+        Me.GridControl.TabIndex = 597
+        Me.GridControl.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GridView})
+        '
+        'GridView
+        '
+        Me.GridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.Days, Me.Docno, Me.Openname, Me.Reasoncode, Me.Reasondes, Me.Totalall})
+        Me.GridView.GridControl = Me.GridControl
+        Me.GridView.Name = "GridView"
+        Me.GridView.OptionsBehavior.AutoPopulateColumns = False
+        Me.GridView.OptionsView.ShowGroupPanel = False
+        '
+        'Days
+        '
+        Me.Days.Caption = "วันที่"
+        Me.Days.FieldName = "Days"
+        Me.Days.Name = "Days"
+        Me.Days.OptionsColumn.AllowEdit = False
+        Me.Days.Visible = True
+        Me.Days.VisibleIndex = 0
+        Me.Days.Width = 92
+        '
+        'Docno
+        '
+        Me.Docno.Caption = "เลขที่เอกสาร"
+        Me.Docno.FieldName = "Docno"
+        Me.Docno.Name = "Docno"
+        Me.Docno.OptionsColumn.AllowEdit = False
+        Me.Docno.Visible = True
+        Me.Docno.VisibleIndex = 1
+        Me.Docno.Width = 125
+        '
+        'Openname
+        '
+        Me.Openname.Caption = "ชื่อผู้เบิก"
+        Me.Openname.FieldName = "Openname"
+        Me.Openname.Name = "Openname"
+        Me.Openname.OptionsColumn.AllowEdit = False
+        Me.Openname.Visible = True
+        Me.Openname.VisibleIndex = 2
+        Me.Openname.Width = 157
+        '
+        'Reasoncode
+        '
+        Me.Reasoncode.Caption = "รหัสเหตุผลการเบิก"
+        Me.Reasoncode.FieldName = "Reasoncode"
+        Me.Reasoncode.Name = "Reasoncode"
+        Me.Reasoncode.OptionsColumn.AllowEdit = False
+        Me.Reasoncode.Visible = True
+        Me.Reasoncode.VisibleIndex = 3
+        Me.Reasoncode.Width = 100
+        '
+        'Reasondes
+        '
+        Me.Reasondes.Caption = "รายละเอียดการเบิก"
+        Me.Reasondes.FieldName = "Reasondes"
+        Me.Reasondes.Name = "Reasondes"
+        Me.Reasondes.OptionsColumn.AllowEdit = False
+        Me.Reasondes.Visible = True
+        Me.Reasondes.VisibleIndex = 4
+        Me.Reasondes.Width = 151
+        '
+        'Totalall
+        '
+        Me.Totalall.Caption = "รวมเงินค่าดำเนินการ"
+        Me.Totalall.DisplayFormat.FormatString = "n2"
+        Me.Totalall.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+        Me.Totalall.FieldName = "Totalall"
+        Me.Totalall.Name = "Totalall"
+        Me.Totalall.OptionsColumn.AllowEdit = False
+        Me.Totalall.Visible = True
+        Me.Totalall.VisibleIndex = 5
+        Me.Totalall.Width = 118
+        '
+        'Frm_seekopen
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1004, 576)
+        Me.Controls.Add(Me.TabControl)
+        Me.Controls.Add(Me.ToolStrip)
+        Me.KeyPreview = True
+        Me.Name = "Frm_seekopen"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "ค้นหาการเบิกหลักทรัพย์เล่มทะเบียนรถ"
+        Me.ToolStrip.ResumeLayout(False)
+        Me.ToolStrip.PerformLayout()
+        Me.TabControl.ResumeLayout(False)
+        Me.TabPage1.ResumeLayout(False)
+        Me.TabPage1.PerformLayout()
+        Me.GroupBox.ResumeLayout(False)
+        Me.GroupBox.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TxtSeek As System.Windows.Forms.TextBox
+    Friend WithEvents BtnSeek As System.Windows.Forms.Button
+    Friend WithEvents LbBeginday As System.Windows.Forms.Label
+    Friend WithEvents TxtBeginday As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents LbEndday As System.Windows.Forms.Label
+    Friend WithEvents TxtEndday As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents GridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents Days As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Docno As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Openname As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Reasoncode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Reasondes As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Totalall As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+End Class

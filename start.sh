@@ -1,0 +1,14 @@
+#!/usr/bin/env bash
+# Starts the program: builds it, brings up its MariaDB (src/Database/startdb.sh, data in run/db),
+# then runs the exe under Mono (under Xvfb where there is no display).
+set -e
+cd "$(dirname "$0")"
+dotnet build src/NorsaTorNET.vbproj -nologo -v q
+bash src/Database/startdb.sh "$PWD/run/db"
+if [ -z "${DISPLAY:-}" ]; then
+  Xvfb :98 -screen 0 1600x1000x24 >/dev/null 2>&1 &
+  export DISPLAY=:98
+  sleep 1
+fi
+cd src/bin/Debug/net48
+MONO_IOMAP=all exec mono NorsaTorNET.exe

@@ -1,0 +1,364 @@
+Imports System.Reflection
+Imports Stimulsoft.Report
+
+' Billing: Frm_bill, Frm_billtax, Frm_billtaxcalc and the look-ups Frm_seekbill and Frm_seekbilltax,
+' driven through the forms' own handlers against the test database. Keys start with "B8"; the
+' instalments fall due in 2000, so no other test's contract is due on the dates used here.
+Public Class BillingTests
+    Implements IDisposable
+
+    Private ReadOnly Msgs As New List(Of String)
+    Private Pick As Action(Of Form)
+    Private WithEvents Clicker As New Timer With {.Interval = 30}
+    Private Shared ReadOnly Day As New Date(2000, 3, 1)
+
+    Public Sub New()
+        TestDb.Use()
+        myUserCode = "001" : myUserName = "Admin" : mySeekauto = "Y" : myClearText = "N" : myRunDoc = "Y"
+        myLanguage = "TH" : myDayadj = 0 : myTaxrate = 7
+        myFormParameterStrA = "" : myFormParameterStrB = "" : myFormParameterStrC = "" : myFormParameterStrD = ""
+        Clicker.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Clicker.Dispose()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If f.Text.EndsWith(".mrt") Then f.Close()
+        Next
+    End Sub
+
+    ' Message boxes are answered Yes; any other modal dialog (a look-up) goes to Pick once.
+    Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If f.GetType().Name = "MessageBoxForm" Then
+                Msgs.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+                f.DialogResult = DialogResult.Yes
+            ElseIf f.Modal AndAlso Pick IsNot Nothing Then
+                Dim p As Action(Of Form) = Pick
+                Pick = Nothing
+                p(f)
+            End If
+        Next
+    End Sub
+
+    ' Runs a form's own (private) handler as its event would.
+    Private Shared Sub Run(target As Object, name As String)
+        Dim m As MethodInfo = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        m.Invoke(target, If(m.GetParameters().Length = 0, Nothing, New Object() {target, EventArgs.Empty}))
+    End Sub
+
+    ' The next look-up is used as a person does: choose the search, type, search, double-click.
+    Private Sub Seek(radio As String, text As String)
+        Pick = Sub(d)
+                   CType(d.Controls.Find(radio, True)(0), RadioButton).Checked = True
+                   CType(d.Controls.Find("TxtSeek", True)(0), TextBox).Text = text
+                   Run(d, "BtnSeek_Click")
+                   Run(d, "GridView_DoubleClick")
+               End Sub
+    End Sub
+
+    ' The program's default Frm_main (My.Forms.Frm_main), whose TimerShow opens the card.
+    Private Shared Function Main() As Frm_main
+        Dim forms As Object = GetType(Frm_main).Assembly.GetType("NorsaTor.NET.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        Return CType(forms.GetType().GetProperty("Frm_main").GetValue(forms), Frm_main)
+    End Function
+
+    Private Shared Function Sql(text As String, ParamArray values() As Object) As Object
+        Return TestDb.Scalar(text, values)
+    End Function
+
+    ' A hire-purchase (card "1") or leasing (credit "2") contract of three instalments of 1,070
+    ' (900 principal, 100 interest, 70 VAT) due at the ends of January, February and March of year;
+    ' the first instalment is number first.
+    Private Shared Sub Contract(no As String, Optional credit As Boolean = False, Optional first As Integer = 1, Optional year As Integer = 2000)
+        Sql("INSERT INTO Arhistory (IDCard, Arname, Araddr1, Araddr2, Artel, Artaxid, Arbranchcode) VALUES (@p0, 'Buyer', 'A1', 'A2', 'T', 'TX', '00000')", no & "-ID")
+        Dim head As String = If(credit, "Arcredithead", "Arcardhead")
+        Sql("INSERT INTO " & head & " (Contractno, IDCard, Artitle, Arname, Artaxid, Arbranchcode, Artype, Cardstatus, Taxtype, Taxrate, Taxcalctype) VALUES (@p0, @p1, 'Mr', 'Buyer', 'TX', '00000', 'Y', '1', '1', 7, '1')", no, no & "-ID")
+        If credit Then
+            Sql("UPDATE Arcredithead SET Monthpayment=1070 WHERE Contractno=@p0", no)
+        Else
+            Sql("UPDATE Arcardhead SET Loan_pay=900, Interres_pay=100, Vat_pay=70, Payround=1070 WHERE Contractno=@p0", no)
+        End If
+        For i As Integer = 0 To 2
+            Dim due As Date = New Date(year, 2, 1).AddMonths(i).AddDays(-1)
+            If credit Then
+                Sql("INSERT INTO Arcreditdetail (Contractno, Item, Dateline, Loanpay, Interrespay, Taxpay, Paymoney, Interresremain) VALUES (@p0, @p1, @p2, 900, 100, 70, 1070, @p3)", no, first + i, due, 300 - 100 * i)
+            Else
+                Sql("INSERT INTO Arcarddetail (Contractno, Item, Dateline, Paymoney) VALUES (@p0, @p1, @p2, 1070)", no, first + i, due)
+            End If
+        Next
+    End Sub
+
+    ' A bill form on the contract, with the amounts due on 1 Mar 2000 calculated (BtnCalmoney) and
+    ' the receipt number typed.
+    Private Function NewBill(no As String, Optional credit As Boolean = False) As Frm_bill
+        Dim f As New Frm_bill
+        f.Show()
+        f.ComboCardtype.SelectedIndex = If(credit, 1, 0)
+        f.TxtContractno.Text = no : Run(f, "TxtContractno_Leave")
+        f.TxtRefNo.Text = no & "-R" : f.TxtDays.DateTime = Day
+        Run(f, "BtnCalmoney_Click")
+        f.TxtDocno.Text = no & "-D"
+        Return f
+    End Function
+
+    Private Sub SaveBill(no As String)
+        Contract(no)
+        Using f As Frm_bill = NewBill(no)
+            Run(f, "ToolStripSave_Click")
+        End Using
+    End Sub
+
+    Private Function OpenBill(no As String) As Frm_bill
+        Dim f As New Frm_bill
+        f.Show()
+        f.TxtRefNo.Text = no & "-R" : Run(f, "TxtRefNo_Leave")
+        Return f
+    End Function
+
+#Region "Frm_bill"
+    <Fact>
+    Public Sub BillSaveMarksInstalmentsPaid()
+        SaveBill("B8A")
+        ' Instalments 1-2 were due on 1 Mar: 2 x 1,070, paid in cash.
+        Assert.Equal(2140D, CDec(Sql("SELECT Realpay FROM Billhead WHERE RefNo='B8A-R'")))
+        Assert.Equal("B8A-D", Sql("SELECT Docno FROM Billhead WHERE RefNo='B8A-R'"))
+        Assert.Equal(2140D, CDec(Sql("SELECT SUM(Paybymoney) FROM Billpay WHERE RefNo='B8A-R'")))
+        Assert.Equal("01", Sql("SELECT Paytype FROM Billdetail WHERE RefNo='B8A-R'"))
+        Assert.Equal(2L, CLng(Sql("SELECT COUNT(*) FROM Arcarddetail WHERE Contractno='B8A' AND Status='Y' AND RefNo='B8A-R'")))
+        Assert.Equal("N", Sql("SELECT Status FROM Arcarddetail WHERE Contractno='B8A' AND Item=3"))
+    End Sub
+
+    <Fact>
+    Public Sub BillOpenAndChange()
+        SaveBill("B8B")
+        Using f As Frm_bill = OpenBill("B8B")
+            Assert.Equal("B8B", f.TxtContractno.Text)
+            Assert.Equal(2140D, f.TxtRealpay.Value)
+            f.TxtComments.Text = "changed"
+            Run(f, "ToolStripSave_Click")
+        End Using
+        Assert.Equal("changed", Sql("SELECT Comments FROM Billhead WHERE RefNo='B8B-R'"))
+        Assert.Equal(2L, CLng(Sql("SELECT COUNT(*) FROM Arcarddetail WHERE Contractno='B8B' AND Status='Y'")))
+    End Sub
+
+    <Fact>
+    Public Sub BillCancelReopensInstalments()
+        SaveBill("B8C")
+        Using f As Frm_bill = OpenBill("B8C")
+            Run(f, "ToolStripDel_Click")
+        End Using
+        Assert.Equal("2", Sql("SELECT Billstatus FROM Billhead WHERE RefNo='B8C-R'"))
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM Arcarddetail WHERE Contractno='B8C' AND Status='Y'")))
+    End Sub
+
+    <Fact>
+    Public Sub BillPrintShowsAmountInWords()
+        SaveBill("B8D")
+        Using f As Frm_bill = OpenBill("B8D")
+            Run(f, "ToolStripPrint_Click")
+        End Using
+        Assert.EndsWith("Rep_bill.mrt", StiReport.LastReport.ReportFile)
+        Assert.Equal(ThaiBaht(2140D), StiReport.LastReport("Thaibaht"))
+        Assert.Equal(1, StiReport.LastReport.DataSources.Tables("View_bill").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub BillLookUps()
+        SaveBill("B8E")
+        Using f As New Frm_bill
+            f.Show()
+            Seek("RadioButton2", "B8E-R")
+            Run(f, "BtnSeekDoc_Click")
+            Assert.Equal("B8E", f.TxtContractno.Text)
+            Assert.Equal("B8E-D", myFormParameterStrB)
+            Run(f, "ToolStripClear_Click")
+            Seek("RadioButton1", "B8E")
+            Run(f, "BtnSeek_Click")
+            Assert.Equal("B8E-ID", f.TxtIDCard.Text)
+            Seek("RadioButton1", "001")
+            Run(f, "BtnArsector_Click")
+            Assert.Equal("Admin", f.TxtUsername.Text)
+            Run(f, "BtnViewcard_Click")
+            Assert.Equal("Frm_arcard", myFormParameterStrA)
+            Assert.Equal("B8E", myFormParameterStrB)
+            Assert.True(Main().TimerShow.Enabled)
+            Main().TimerShow.Enabled = False
+        End Using
+    End Sub
+
+    ' Frm_arcardcalulate opens the bill for instalments DecA to DecB through Frm_main's timer.
+    <Fact>
+    Public Sub BillAutoRunForInstalments()
+        Contract("B8F")
+        myFormParameterStrA = "Frm_bill" : myFormParameterStrB = "B8F" : myFormParameterDecA = 2 : myFormParameterDecB = 3
+        Using f As New Frm_bill
+            f.Show()
+            Assert.Equal(3, CInt(f.GridViewDetail.GetRowCellValue(0, "Itemend")))
+            Assert.Equal(2D, CDec(f.GridViewDetail.GetRowCellValue(0, "Itemquan")))
+            Assert.Equal("", myFormParameterStrA)
+        End Using
+    End Sub
+
+    ' Frm_deposit shows the card with StrD "D": the deposit pays whole instalments, once.
+    <Fact>
+    Public Sub BillFromDepositPaysWholeInstalments()
+        Contract("B8G")
+        Sql("INSERT INTO Deposithead (Contractno, Cardtype) VALUES ('B8G', '1')")
+        Sql("INSERT INTO Depositdetail (Contractno, Item, Deposit, Depositremain) VALUES ('B8G', 1, 2500, 2500)")
+        Using f As New Frm_bill
+            f.Show()
+            myFormParameterStrD = "D"
+            f.ShowCard("B8G", "")
+            Assert.Equal(2D, CDec(f.GridViewDetail.GetRowCellValue(0, "Itemquan")))
+            ' The deposit covers the whole bill, so only the bill's total is taken from it.
+            Assert.Equal(2140D, f.TxtDepositmoney.Value)
+            Assert.Equal("", myFormParameterStrD)
+        End Using
+    End Sub
+
+    ' A deposit typed above what is open is cut only from the open deposit lines.
+    <Fact>
+    Public Sub BillDepositCutsOnlyOpenDeposits()
+        Contract("B8H")
+        Sql("INSERT INTO Deposithead (Contractno, Cardtype) VALUES ('B8H', '1')")
+        Sql("INSERT INTO Depositdetail (Contractno, Item, Deposit, Depositremain) VALUES ('B8H', 1, 300, 300)")
+        Using f As Frm_bill = NewBill("B8H")
+            f.TxtDepositmoney.Value = 500 : Run(f, "TxtDepositmoney_Leave")
+            Run(f, "ToolStripSave_Click")
+        End Using
+        Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM Depositref WHERE RefNo='B8H-R'")))
+        Assert.Equal("Y", Sql("SELECT Status FROM Depositdetail WHERE Contractno='B8H'"))
+    End Sub
+
+    ' Widening the instalment range re-prices the line from the instalments it covers.
+    <Fact>
+    Public Sub BillItemendRepricesLine()
+        Contract("B8I")
+        Using f As Frm_bill = NewBill("B8I")
+            f.GridViewDetail.MoveFirst()
+            f.GridViewDetail.SetFocusedRowCellValue(f.GridViewDetail.Columns("Itemend"), 3)
+            Assert.Equal(3D, CDec(f.GridViewDetail.GetRowCellValue(0, "Itemquan")))
+            Assert.Equal(3210D, CDec(f.GridViewDetail.GetRowCellValue(0, "Paymoney")))
+            Assert.Equal(3210D, f.TxtRealpay.Value)
+        End Using
+    End Sub
+
+    ' Closing a leasing contract early takes the discount of its own remaining interest.
+    <Fact>
+    Public Sub BillCreditEarlyCloseDiscount()
+        Contract("B8J", True, 81)
+        Sql("INSERT INTO Reduce (Item, Interres, Vat) VALUES (81, 50, 0)")
+        Using f As Frm_bill = NewBill("B8J", True)
+            f.GridViewDetail.MoveFirst()
+            f.GridViewDetail.SetFocusedRowCellValue(f.GridViewDetail.Columns("Itemend"), 83)
+            Assert.Equal(150D, f.TxtReduceclose.Value)
+            Assert.Equal(2850D, f.TxtTotalamount.Value)
+        End Using
+    End Sub
+
+    ' Tax type 1 adds VAT on the interest and other charges; type 2 takes it out of them.
+    <Fact>
+    Public Sub BillTaxAddedOrIncluded()
+        Contract("B8K", True)
+        Using f As Frm_bill = NewBill("B8K", True)
+            Run(f, "BtnAddDetail_Click")
+            f.GridViewDetail.SetFocusedRowCellValue(f.GridViewDetail.Columns("Paytype"), "02 = ค่าปรับ")
+            f.GridViewDetail.SetFocusedRowCellValue(f.GridViewDetail.Columns("Paymoney"), 50D)
+            f.ComboTaxtype.SelectedIndex = 0
+            Assert.Equal(250D, f.TxtTaxcalc.Value)
+            Assert.Equal(17.5D, f.TxtTotaltax.Value)
+            Assert.Equal(2067.5D, f.TxtTotalall.Value)
+            f.ComboTaxtype.SelectedIndex = 1
+            Assert.Equal(16.36D, f.TxtTotaltax.Value)
+            Assert.Equal(233.64D, f.TxtTotaltrade.Value)
+            Assert.Equal(2050D, f.TxtTotalall.Value)
+        End Using
+    End Sub
+#End Region
+
+#Region "Frm_billtax"
+    Private Function NewBilltax(no As String) As Frm_billtax
+        Dim f As New Frm_billtax
+        f.Show()
+        f.TxtContractno.Text = no : Run(f, "TxtContractno_Leave")
+        f.TxtDocno.Text = no & "-T" : f.TxtDays.DateTime = Day
+        Run(f, "BtnCalmoney_Click")
+        Return f
+    End Function
+
+    Private Sub SaveBilltax(no As String)
+        Contract(no)
+        Using f As Frm_billtax = NewBilltax(no)
+            Run(f, "ToolStripSave_Click")
+        End Using
+    End Sub
+
+    Private Function OpenBilltax(no As String) As Frm_billtax
+        Dim f As New Frm_billtax
+        f.Show()
+        f.TxtDocno.Text = no & "-T" : Run(f, "TxtDocno_Leave")
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub BilltaxSaveStampsInstalments()
+        SaveBilltax("B8L")
+        ' VAT 7% on the 2 x 100 interest, added to 2 x 1,000.
+        Assert.Equal(2014D, CDec(Sql("SELECT Totalall FROM Billtaxhead WHERE Docno='B8L-T'")))
+        Assert.Equal(2L, CLng(Sql("SELECT COUNT(*) FROM Arcarddetail WHERE Contractno='B8L' AND Refdoctax='B8L-T'")))
+    End Sub
+
+    <Fact>
+    Public Sub BilltaxOpenChangeAndCancel()
+        SaveBilltax("B8M")
+        Using f As Frm_billtax = OpenBilltax("B8M")
+            Assert.Equal("B8M", f.TxtContractno.Text)
+            f.TxtComments.Text = "changed"
+            Run(f, "ToolStripSave_Click")
+        End Using
+        Assert.Equal("changed", Sql("SELECT Comments FROM Billtaxhead WHERE Docno='B8M-T'"))
+        Using f As Frm_billtax = OpenBilltax("B8M")
+            Run(f, "ToolStripDel_Click")
+        End Using
+        Assert.Equal("2", Sql("SELECT Billstatus FROM Billtaxhead WHERE Docno='B8M-T'"))
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM Arcarddetail WHERE Contractno='B8M' AND Refdoctax='B8M-T'")))
+    End Sub
+
+    <Fact>
+    Public Sub BilltaxPrintAndLookUps()
+        SaveBilltax("B8N")
+        Using f As New Frm_billtax
+            f.Show()
+            Seek("RadioButton2", "B8N-T")
+            Run(f, "BtnSeekDoc_Click")
+            Assert.Equal("B8N", f.TxtContractno.Text)
+            Run(f, "ToolStripPrint_Click")
+            Assert.EndsWith("Rep_billtax.mrt", StiReport.LastReport.ReportFile)
+            Assert.Equal(ThaiBaht(2014D), StiReport.LastReport("Thaibaht"))
+        End Using
+    End Sub
+#End Region
+
+#Region "Frm_billtaxcalc"
+    <Fact>
+    Public Sub BilltaxcalcIssuesTheDaysInvoices()
+        Contract("B8P", year:=1990)
+        Using f As New Frm_billtaxcalc
+            f.Show()
+            f.TxtDays.DateTime = New Date(1990, 2, 15)
+            Run(f, "BtnCalmoney_Click")
+            Assert.Equal(1, f.GridView.RowCount)
+            ' Instalment 1 alone: 1,000 and VAT 7% on its 100 interest.
+            Assert.Equal(1007D, CDec(f.GridView.GetRowCellValue(0, "Totalall")))
+            Run(f, "ToolStripSave_Click")
+            Run(f, "ToolStripPrint_Click")
+        End Using
+        Assert.Equal("B8P", Sql("SELECT Contractno FROM Billtaxhead WHERE Days='1990-02-15'"))
+        Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM Arcarddetail WHERE Contractno='B8P' AND Refdoctax<>''")))
+        Assert.EndsWith("Rep_billtaxcalc.mrt", StiReport.LastReport.ReportFile)
+        Assert.Equal(ThaiBaht(1007D), StiReport.LastReport.DataSources.Tables("View_billtax").Rows(0)("Textbaht"))
+    End Sub
+#End Region
+
+End Class

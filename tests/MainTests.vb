@@ -1,0 +1,32 @@
+Imports DevComponents.DotNetBar
+
+Public Class MainTests
+    ''' <summary>The program's start: the default instance of Frm_main loads to its last step.</summary>
+    <Fact>
+    Public Sub MainWindowLoadsToItsEnd()
+        TestDb.Use()
+        Dim f As Frm_main = Global.NorsaTor.NET.My.MyProject.Forms.Frm_main
+        f.Show()
+        Application.DoEvents()
+        Assert.True(f.TimerLogin.Enabled)
+        f.TimerLogin.Enabled = False
+        Assert.True(f.RibbonTabItem1.Checked)
+        Assert.Equal(IO.Path.Combine(Application.StartupPath, "ReportsTH").Replace("/", "\"), myReportPath.Replace("/", "\"))
+    End Sub
+
+    ''' <summary>A menu item of the ribbon reaches its handler, which opens the form inside the main window.</summary>
+    <Fact>
+    Public Sub RibbonItemOpensItsForm()
+        TestDb.Use()
+        Dim f As Frm_main = Global.NorsaTor.NET.My.MyProject.Forms.Frm_main
+        f.Show()
+        f.TimerLogin.Enabled = False
+        f.DataStatus.Text = "C-Database Status : Connected"
+        f.mnuReasoncode.RaiseClick()
+        Application.DoEvents()
+        Assert.Contains(f.MdiChildren, Function(c) c.Name = "Frm_reasoncode")
+        For Each c As Form In f.MdiChildren
+            c.Close()
+        Next
+    End Sub
+End Class

@@ -1,0 +1,415 @@
+Imports System.Reflection
+Imports Stimulsoft.Report
+
+' The forms' own handlers driven as a person does: each MessageBox is answered Yes and its text kept
+' in Msgs; any other modal dialog (a look-up) is handed to Pick once. Used by StockTests and SettingsTests.
+Public MustInherit Class StockDriver
+    Implements IDisposable
+
+    Protected ReadOnly Msgs As New List(Of String)
+    Protected Pick As Action(Of Form)
+    Private WithEvents Clicker As New Timer With {.Interval = 30}
+
+    Public Sub New()
+        TestDb.Use()
+        IO.Directory.CreateDirectory(Application.StartupPath & "\Language\")
+        myUserCode = "" : mySeekauto = "Y" : myClearText = "Y" : myLanguage = "TH" : myFormParameterStrA = ""
+        Clicker.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Clicker.Dispose()
+    End Sub
+
+    Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If f.GetType().Name = "MessageBoxForm" Then
+                Msgs.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+                f.DialogResult = DialogResult.Yes
+            ElseIf f.Modal AndAlso Pick IsNot Nothing Then
+                Dim p As Action(Of Form) = Pick
+                Pick = Nothing
+                p(f)
+            End If
+        Next
+    End Sub
+
+    ' Runs a form's own (private) handler as its event would: Run(f, "BtnSeekCar_code_Click").
+    Protected Shared Sub Run(target As Object, name As String)
+        Dim m As MethodInfo = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        Dim args As New List(Of Object)
+        For Each p As ParameterInfo In m.GetParameters()
+            args.Add(If(args.Count = 0, target, If(p.ParameterType.IsAssignableFrom(GetType(EventArgs)), EventArgs.Empty, Nothing)))
+        Next
+        m.Invoke(target, args.ToArray())
+    End Sub
+
+    ' Presses a look-up button and uses the dialog as a person does: type the key, search, double-click.
+    Protected Sub LookUp(f As Form, handler As String, key As String)
+        Pick = Sub(d)
+                   Assert.Equal("", myFormParameterStrA)
+                   CType(d.Controls.Find("TxtSeek", True)(0), TextBox).Text = key
+                   Run(d, "BtnSeek_Click")
+                   Run(d, "GridView_DoubleClick")
+               End Sub
+        Run(f, handler)
+        Assert.Null(Pick)
+    End Sub
+
+    Protected Shared Function Sql(text As String, ParamArray values() As Object) As Object
+        Return TestDb.Scalar(text, values)
+    End Function
+
+    Protected Shared Function Count(table As String, keyField As String, key As String) As Long
+        Return CLng(Sql("SELECT COUNT(*) FROM " & table & " WHERE " & keyField & "=@p0", key))
+    End Function
+
+    Protected Shared Function Logged(form As String, refdoc As String, ev As String) As Long
+        Return CLng(Sql("SELECT COUNT(*) FROM Programlog WHERE Formname=@p0 AND Refdoc=@p1 AND Eventdata=@p2", form, refdoc, ev))
+    End Function
+End Class
+
+' Stock: Frm_car, Frm_other, Frm_property, Frm_assetcode and their look-ups, driven through the
+' forms' own handlers against the test database. Keys start with "S1" so the rows of one test never
+' meet another's.
+Public Class StockTests
+    Inherits StockDriver
+
+    ' A picture file as a person picks it (the grids show the picked file).
+    Private Shared ReadOnly Pic As String = IO.Path.Combine(IO.Path.GetTempPath(), "S1-pic.png")
+
+    Public Sub New()
+        Sql("INSERT IGNORE INTO Accessorycode (Accscode, Accsdes, Accscount) VALUES ('S1-A', 'กันชน', 'ชิ้น')")
+        Sql("INSERT IGNORE INTO Car_part (Car_code, Car_part) VALUES ('S1-CP', 'รถเก๋ง')")
+        Sql("INSERT IGNORE INTO Car_brand (Car_brandcode, Car_brand) VALUES ('S1-CB', 'ฮอนด้า')")
+        Sql("INSERT IGNORE INTO Locationcode (Locationcode, Locationdes) VALUES ('S1-L', 'โกดัง')")
+        Sql("INSERT IGNORE INTO Arhistory (IDCard, Artitle, Arname, Araddr1, Araddr2, Artel) VALUES ('S1-ID', 'นาย', 'เจ้าของ', 'ที่อยู่ 1', 'ที่อยู่ 2', '0800')")
+        Sql("INSERT IGNORE INTO Arcardhead (Contractno, IDCard, Arname) VALUES ('S1-K', 'S1-ID', 'เจ้าของ')")
+        Sql("INSERT IGNORE INTO Loancardhead (Contractno, IDCard, Arname) VALUES ('S1-LK', 'S1-ID', 'เจ้าของ')")
+        Sql("INSERT IGNORE INTO Other_part (Other_code, Other_part) VALUES ('S1-OP', 'ทองคำ')")
+        Sql("INSERT IGNORE INTO Other_brand (Other_brandcode, Other_brand) VALUES ('S1-OB', 'ตราช้าง')")
+        Sql("INSERT IGNORE INTO Property_part (Property_code, Property_part) VALUES ('S1-PP', 'ที่ดินเปล่า')")
+        Sql("INSERT IGNORE INTO Landzone (Landzone, Landdes) VALUES ('S1-Z', 'เขตเมือง')")
+        If Not IO.File.Exists(Pic) Then
+            Using b As New Bitmap(4, 4)
+                b.Save(Pic, Drawing.Imaging.ImageFormat.Png)
+            End Using
+        End If
+    End Sub
+
+#Region "Frm_car"
+    ' A car as a person enters it: details, costs, one picture, one accessory (2 x 150) and the owner.
+    Private Function NewCar(no As String) As Frm_car
+        Dim f As New Frm_car
+        f.Show()
+        f.TxtCar_machineno.Text = no : f.TxtCar_model.Text = "City" : f.TxtCar_regno.Text = "กข 1234"
+        f.TxtCar_cost.Value = 40000 : f.TxtOther_cost.Value = 500 : Run(f, "TxtCar_cost_Leave")
+        f.TxtTotalprice.Value = 50000 : Run(f, "TxtTotalprice_Leave")
+        f.GridView.SetRowCellValue(0, f.GridView.Columns("Picturedes"), "หน้ารถ")
+        f.GridView.SetRowCellValue(0, f.GridView.Columns("Picturepath"), Pic)
+        f.GridViewCaraccs.SetRowCellValue(0, f.GridViewCaraccs.Columns("Accscode"), "S1-A")
+        f.GridViewCaraccs.SetRowCellValue(0, f.GridViewCaraccs.Columns("Accsquan"), 2D)
+        f.GridViewCaraccs.SetRowCellValue(0, f.GridViewCaraccs.Columns("Accsprice"), 150D)
+        f.TxtOwnname.Text = "เจ้าของเดิม"
+        Return f
+    End Function
+
+    Private Sub SaveCar(no As String)
+        Using f As Frm_car = NewCar(no)
+            f.ToolStripSave.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CarSaveWritesCarPictureAccessoryAndOwner()
+        SaveCar("S1-C1")
+        Assert.Equal(9500D, CDec(Sql("SELECT Profit FROM Car WHERE Car_machineno='S1-C1'")))
+        Assert.Equal(Pic, Sql("SELECT Picturepath FROM Carpicture WHERE Car_machineno='S1-C1' AND Item=1"))
+        Assert.Equal(300D, CDec(Sql("SELECT Accsamount FROM Caraccs WHERE Car_machineno='S1-C1' AND Accscode='S1-A'")))
+        Assert.Equal("กันชน", Sql("SELECT Accsdes FROM Caraccs WHERE Car_machineno='S1-C1'"))
+        Assert.Equal("เจ้าของเดิม", Sql("SELECT Ownname FROM CarOwn WHERE Car_machineno='S1-C1'"))
+        Assert.Equal(1L, Logged("Frm_car", "S1-C1", "A"))
+    End Sub
+
+    <Fact>
+    Public Sub CarOpenAndChange()
+        SaveCar("S1-C2")
+        Using f As New Frm_car
+            f.Show()
+            f.TxtCar_machineno.Text = "S1-C2"
+            Run(f, "TxtCar_machineno_Leave")
+            Assert.Equal("E", ChkMode(f.Text))
+            Assert.Equal("City", f.TxtCar_model.Text)
+            Assert.Equal("เจ้าของเดิม", f.TxtOwnname.Text)
+            Assert.Equal(1, f.GridViewCaraccs.RowCount)
+            f.TxtCar_model.Text = "Jazz" : f.TxtGivename.Text = "ผู้รับ"
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("A", ChkMode(f.Text))
+        End Using
+        Assert.Equal("Jazz", Sql("SELECT Car_model FROM Car WHERE Car_machineno='S1-C2'"))
+        Assert.Equal("ผู้รับ", Sql("SELECT Givename FROM CarOwn WHERE Car_machineno='S1-C2'"))
+        Assert.Equal(1L, Count("Caraccs", "Car_machineno", "S1-C2"))
+        Assert.Equal(1L, Logged("Frm_car", "S1-C2", "E"))
+    End Sub
+
+    <Fact>
+    Public Sub CarDelete()
+        SaveCar("S1-C3")
+        Using f As New Frm_car
+            f.Show()
+            f.TxtCar_machineno.Text = "S1-C3"
+            f.ToolStripDel.PerformClick()
+        End Using
+        For Each t In {"Car", "Carpicture", "Caraccs", "CarOwn"}
+            Assert.Equal(0L, Count(t, "Car_machineno", "S1-C3"))
+        Next
+        Assert.Equal(1L, Logged("Frm_car", "S1-C3", "D"))
+    End Sub
+
+    <Fact>
+    Public Sub CarPrint()
+        SaveCar("S1-C4")
+        Using f As New Frm_car
+            f.Show()
+            f.TxtCar_machineno.Text = "S1-C4"
+            f.ToolStripPrint.PerformClick()
+        End Using
+        Assert.EndsWith("Rep_car.mrt", StiReport.LastReport.ReportFile)
+        Assert.Equal(1, StiReport.LastReport.DataSources.Tables("Caraccs").Rows.Count)
+        Assert.Equal(1, StiReport.LastReport.DataSources.Tables("CarOwn").Rows.Count)
+        Assert.Equal(1L, Logged("Frm_car", "S1-C4", "P"))
+    End Sub
+
+    <Fact>
+    Public Sub CarLookUps()
+        Using f As New Frm_car
+            f.Show()
+            LookUp(f, "BtnSeekCar_code_Click", "S1-CP")
+            Assert.Equal("รถเก๋ง", f.TxtCar_part.Text)
+            LookUp(f, "BtnSeekCar_brandcode_Click", "S1-CB")
+            Assert.Equal("ฮอนด้า", f.TxtCar_brand.Text)
+            LookUp(f, "BtnSeekCar_locationcode_Click", "S1-L")
+            Assert.Equal("โกดัง", f.TxtCar_locationdes.Text)
+            LookUp(f, "BtnSeekPersonocc_Click", "S1-ID")
+            Assert.Equal("เจ้าของ", f.TxtPersonoccname.Text)
+            f.ComboArcardtype.SelectedIndex = 0
+            LookUp(f, "BtnSeekArcard_Click", "S1-K")
+            Assert.Equal("S1-K", f.TxtRefproduct.Text)
+            LookUp(f, "RepositoryItemAccscode_ButtonClick", "S1-A")
+            Assert.Equal("กันชน", f.GridViewCaraccs.GetRowCellValue(0, "Accsdes"))
+            Assert.Equal(1D, CDec(f.GridViewCaraccs.GetRowCellValue(0, "Accsquan")))
+        End Using
+        SaveCar("S1-C5")
+        Using f As New Frm_car
+            f.Show()
+            LookUp(f, "BtnSeekCar_Click", "S1-C5")
+            Assert.Equal("City", f.TxtCar_model.Text)
+        End Using
+    End Sub
+
+    ' An accessory row's amount is quantity times price whichever of the two is typed last; a key
+    ' pressed in the accessory grid acts once (F12 turns the mode over once).
+    <Fact>
+    Public Sub CarAccessoryAmountAndGridKeys()
+        Using f As Frm_car = NewCar("S1-C6")
+            Assert.Equal(300D, CDec(f.GridViewCaraccs.GetRowCellValue(0, "Accsamount")))
+            f.GridViewCaraccs.SetRowCellValue(0, f.GridViewCaraccs.Columns("Accsquan"), 3D)
+            Assert.Equal(450D, CDec(f.GridViewCaraccs.GetRowCellValue(0, "Accsamount")))
+            Assert.Equal(40500D, f.TxtTotalcost.Value)
+            Dim grid As Control = f.GridControlCaraccs.Controls.OfType(Of DataGridView)().First()
+            grid.GetType().GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.F12)})
+            Assert.Equal("E", ChkMode(f.Text))
+        End Using
+    End Sub
+#End Region
+
+#Region "Frm_other"
+    Private Sub SaveOther(id As String)
+        Using f As New Frm_other
+            f.Show()
+            f.TxtOtherID.Text = id : f.TxtOtherdes1.Text = "สร้อยคอ"
+            f.TxtOther_cost.Value = 1200 : f.TxtOther_price.Value = 1500 : Run(f, "TxtOther_price_Leave")
+            f.GridView.SetRowCellValue(0, f.GridView.Columns("Picturedes"), "รูป 1")
+            f.GridView.SetRowCellValue(0, f.GridView.Columns("Picturepath"), Pic)
+            f.ToolStripSave.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OtherSaveOpenChangeDelete()
+        SaveOther("S1-O1")
+        Assert.Equal(300D, CDec(Sql("SELECT Profit FROM Other WHERE OtherID='S1-O1'")))
+        Assert.Equal(1L, Count("Otherpicture", "OtherID", "S1-O1"))
+        Using f As New Frm_other
+            f.Show()
+            f.TxtOtherID.Text = "S1-O1"
+            Run(f, "TxtOtherID_Leave")
+            Assert.Equal("สร้อยคอ", f.TxtOtherdes1.Text)
+            Assert.Equal(1, f.GridView.RowCount)
+            f.TxtOtherdes1.Text = "แหวน"
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("แหวน", Sql("SELECT Otherdes1 FROM Other WHERE OtherID='S1-O1'"))
+            f.TxtOtherID.Text = "S1-O1"
+            f.ToolStripDel.PerformClick()
+        End Using
+        Assert.Equal(0L, Count("Other", "OtherID", "S1-O1"))
+        Assert.Equal(0L, Count("Otherpicture", "OtherID", "S1-O1"))
+        For Each ev In {"A", "E", "D"}
+            Assert.Equal(1L, Logged("Frm_other", "S1-O1", ev))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub OtherPrintAndLookUps()
+        SaveOther("S1-O2")
+        Using f As New Frm_other
+            f.Show()
+            LookUp(f, "BtnSeek_Click", "S1-O2")
+            Assert.Equal("สร้อยคอ", f.TxtOtherdes1.Text)
+            f.ToolStripPrint.PerformClick()
+            Assert.EndsWith("Rep_Other.mrt", StiReport.LastReport.ReportFile)
+            Assert.Equal(1, StiReport.LastReport.DataSources.Tables("Otherpicture").Rows.Count)
+        End Using
+        Using f As New Frm_other
+            f.Show()
+            LookUp(f, "BtnSeekOther_code_Click", "S1-OP")
+            Assert.Equal("ทองคำ", f.TxtOther_part.Text)
+            LookUp(f, "BtnSeekOther_brandcode_Click", "S1-OB")
+            Assert.Equal("ตราช้าง", f.TxtOther_brand.Text)
+            LookUp(f, "BtnSeekOther_locationcode_Click", "S1-L")
+            Assert.Equal("โกดัง", f.TxtOther_locationdes.Text)
+        End Using
+        Assert.Equal(1L, Logged("Frm_other", "S1-O2", "P"))
+    End Sub
+#End Region
+
+#Region "Frm_property"
+    Private Sub SaveProperty(id As String)
+        Using f As New Frm_property
+            f.Show()
+            f.TxtPropertyID.Text = id : f.TxtProperty_no.Text = "1234" : f.TxtLanddes1.Text = "ติดถนน"
+            f.TxtProperty_cost.Value = 800000 : f.TxtProperty_price.Value = 1000000 : Run(f, "TxtProperty_price_Leave")
+            f.GridView.SetRowCellValue(0, f.GridView.Columns("Picturedes"), "โฉนด")
+            f.GridView.SetRowCellValue(0, f.GridView.Columns("Picturepath"), Pic)
+            f.ToolStripSave.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PropertySaveOpenChange()
+        SaveProperty("S1-P1")
+        Assert.Equal(200000D, CDec(Sql("SELECT Profit FROM Property WHERE PropertyID='S1-P1'")))
+        Using f As New Frm_property
+            f.Show()
+            f.TxtPropertyID.Text = "S1-P1"
+            Run(f, "TxtPropertyID_Leave")
+            Assert.Equal("E", ChkMode(f.Text))
+            Assert.Equal("ติดถนน", f.TxtLanddes1.Text)
+            f.TxtLanddes1.Text = "ริมน้ำ" : f.TxtProperty_price.Value = 1100000 : Run(f, "TxtProperty_price_Leave")
+            f.GridView.SetRowCellValue(0, f.GridView.Columns("Picturedes"), "โฉนดใหม่")
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("A", ChkMode(f.Text))
+        End Using
+        Assert.Equal("ริมน้ำ", Sql("SELECT Landdes1 FROM Property WHERE PropertyID='S1-P1'"))
+        Assert.Equal(300000D, CDec(Sql("SELECT Profit FROM Property WHERE PropertyID='S1-P1'")))
+        Assert.Equal("โฉนดใหม่", Sql("SELECT Picturedes FROM Propertypicture WHERE PropertyID='S1-P1'"))
+        Assert.Equal(1L, Count("Propertypicture", "PropertyID", "S1-P1"))
+        Assert.Equal(1L, Logged("Frm_property", "S1-P1", "E"))
+    End Sub
+
+    <Fact>
+    Public Sub PropertyDeleteFromTheToolbar()
+        SaveProperty("S1-P2")
+        Using f As New Frm_property
+            f.Show()
+            f.TxtPropertyID.Text = "S1-P2"
+            f.ToolStripDel.PerformClick()
+        End Using
+        Assert.Equal(0L, Count("Property", "PropertyID", "S1-P2"))
+        Assert.Equal(0L, Count("Propertypicture", "PropertyID", "S1-P2"))
+        Assert.Equal(1L, Logged("Frm_property", "S1-P2", "D"))
+    End Sub
+
+    <Fact>
+    Public Sub PropertyPrintAndLookUps()
+        SaveProperty("S1-P3")
+        Using f As New Frm_property
+            f.Show()
+            LookUp(f, "BtnSeek_Click", "S1-P3")
+            Assert.Equal("1234", f.TxtProperty_no.Text)
+            f.ToolStripPrint.PerformClick()
+            Assert.EndsWith("Rep_property.mrt", StiReport.LastReport.ReportFile)
+            Assert.Equal(1, StiReport.LastReport.DataSources.Tables("Property").Rows.Count)
+        End Using
+        Using f As New Frm_property
+            f.Show()
+            LookUp(f, "BtnSeekProperty_code_Click", "S1-PP")
+            Assert.Equal("ที่ดินเปล่า", f.TxtProperty_part.Text)
+            LookUp(f, "BtnSeekLandzone_brandcode_Click", "S1-Z")
+            Assert.Equal("เขตเมือง", f.TxtLanddes.Text)
+            LookUp(f, "BtnSeekOwncode_Click", "S1-ID")
+            Assert.Equal("ที่อยู่ 2", f.TxtOwnaddr2.Text)
+        End Using
+        Assert.Equal(1L, Logged("Frm_property", "S1-P3", "P"))
+    End Sub
+#End Region
+
+    ' A loan contract (type 3) picked for a car, other item or property is read from Loancardhead.
+    <Fact>
+    Public Sub LoanContractsAreLookedUpAsLoans()
+        For Each f As Form In {New Frm_car, CType(New Frm_other, Form), New Frm_property}
+            Using f
+                f.Show()
+                CType(f.Controls.Find("ComboArcardtype", True)(0), ComboBox).SelectedIndex = 2
+                LookUp(f, "BtnSeekArcard_Click", "S1-LK")
+                Assert.Equal("S1-LK", f.Controls.Find("TxtRefproduct", True)(0).Text)
+            End Using
+        Next
+    End Sub
+
+#Region "Frm_assetcode"
+    <Fact>
+    Public Sub AssetcodeSaveOpenChangeDeletePrint()
+        Using f As New Frm_assetcode
+            f.Show()
+            f.TxtAssetcode.Text = "S1-AS" : f.TxtAssetdes.Text = "รถยนต์"
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("รถยนต์", Sql("SELECT Assetdes FROM Assetcode WHERE Assetcode='S1-AS'"))
+            LookUp(f, "BtnSeek_Click", "S1-AS")
+            Assert.Equal("E", ChkMode(f.Text))
+            f.TxtAssetdes.Text = "รถจักรยานยนต์"
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("รถจักรยานยนต์", Sql("SELECT Assetdes FROM Assetcode WHERE Assetcode='S1-AS'"))
+            f.ToolStripPrint.PerformClick()
+            Assert.EndsWith("Rep_assetcode.mrt", StiReport.LastReport.ReportFile)
+            Assert.True(StiReport.LastReport.DataSources.Tables("Assetcode").Rows.Count >= 1)
+            f.TxtAssetcode.Text = "S1-AS"
+            f.ToolStripDel.PerformClick()
+        End Using
+        Assert.Equal(0L, Count("Assetcode", "Assetcode", "S1-AS"))
+    End Sub
+#End Region
+
+    ' Each new look-up of this issue lists its table, searches by code or by description and hands
+    ' back the code of the double-clicked row; closing without a pick hands back "".
+    <Fact>
+    Public Sub NewLookUpsListSearchAndPick()
+        For Each c In {({GetType(Frm_seekaccessorycode), "กันชน", "S1-A"}), ({GetType(Frm_seekotherpart), "ทองคำ", "S1-OP"}),
+                       ({GetType(Frm_seekotherbrand), "ตราช้าง", "S1-OB"}), ({GetType(Frm_seekpropertypart), "ที่ดินเปล่า", "S1-PP"}),
+                       ({GetType(Frm_seeklandzone), "เขตเมือง", "S1-Z"})}
+            myFormParameterStrA = "old"
+            Using d As Form = CType(Activator.CreateInstance(CType(c(0), Type)), Form)
+                d.Show()
+                Assert.Equal("", myFormParameterStrA)
+                CType(d.Controls.Find("RadioButton2", True)(0), RadioButton).Checked = True
+                CType(d.Controls.Find("TxtSeek", True)(0), TextBox).Text = CStr(c(1))
+                Run(d, "BtnSeek_Click")
+                Dim gv = CType(d.GetType().GetProperty("GridView", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(d), DevExpress.XtraGrid.Views.Grid.GridView)
+                Assert.Equal(1, gv.RowCount)
+                Run(d, "GridView_DoubleClick")
+                Assert.Equal(CStr(c(2)), myFormParameterStrA)
+            End Using
+        Next
+    End Sub
+
+End Class
