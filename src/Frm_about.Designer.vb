@@ -43,6 +43,7 @@ Partial Class Frm_about
         Me.LbCompany.AutoSize = True
         Me.LbCompany.Location = New System.Drawing.Point(20, 80)
         Me.LbCompany.Name = "LbCompany"
+        Me.LbCompany.UseMnemonic = False
         '
         'BtnOK
         '

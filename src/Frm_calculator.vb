@@ -1,7 +1,8 @@
 Imports System.Globalization
 
 ''' <summary>
-''' A plain four-function calculator: keys by mouse or keyboard (digits, . + - * / = or Enter, and C). Each operator works on the running total, left to right.
+''' A plain four-function calculator: keys by mouse or keyboard (digits, . + - * / = or Enter, and
+''' C). Each operator works on the running total, left to right.
 ''' </summary>
 Public Class Frm_calculator
     Private mTotal As Decimal = 0

@@ -7,7 +7,6 @@ Imports System.Data.SqlClient
 ''' form's CleckPermission read when the form opens. A form with no row allows everything.
 ''' </summary>
 Public Class Frm_permission
-    Private mCanopen As String = "Y"
     Private mCanadd As String = "Y"
     Private mCanedit As String = "Y"
     Private mCandelete As String = "Y"
@@ -119,7 +118,6 @@ Public Class Frm_permission
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                mCanopen = mySqldr.Item("Canopen").ToString.ToUpper
                 mCanadd = mySqldr.Item("Canadd").ToString.ToUpper
                 mCanedit = mySqldr.Item("Canedit").ToString.ToUpper
                 mCandelete = mySqldr.Item("Candelete").ToString.ToUpper

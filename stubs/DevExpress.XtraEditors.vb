@@ -14,6 +14,7 @@ Namespace DevExpress.XtraEditors
 
         Private mEditValue As Object
         Private mShowing As Boolean
+        Private mTyped As Boolean
 
         Public Event EditValueChanged As EventHandler
 
@@ -62,10 +63,12 @@ Namespace DevExpress.XtraEditors
                 MyBase.Text = If(editing, Item.EditFormat, Item.DisplayFormat).GetDisplayText(mEditValue)
             End If
             mShowing = False
+            mTyped = False
         End Sub
 
         ' What a person typed becomes the EditValue (a number as it is typed, a date when it is left).
         Protected Sub Commit()
+            If Not mTyped Then Return
             Dim v As Object = ParseText(MyBase.Text)
             If Not Object.Equals(mEditValue, v) Then
                 mEditValue = v
@@ -80,7 +83,10 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
-            If Not mShowing AndAlso Item IsNot Nothing AndAlso ContainsFocus AndAlso CommitWhileTyping Then Commit()
+            If Not mShowing AndAlso Item IsNot Nothing Then
+                mTyped = True
+                If CommitWhileTyping Then Commit()
+            End If
             MyBase.OnTextChanged(e)
         End Sub
 

@@ -6,6 +6,7 @@ Imports DevExpress.Data
 Imports DevExpress.LookAndFeel
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors
+Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraEditors.Repository
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Base
@@ -568,6 +569,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             mEditButton = Nothing
             If TypeOf e.Control Is TextBox Then
                 CType(e.Control, TextBox).CharacterCasing = If(be Is Nothing, CharacterCasing.Normal, be.CharacterCasing)
+                CType(e.Control, TextBox).ReadOnly = be IsNot Nothing AndAlso be.TextEditStyle <> TextEditStyles.Standard
             End If
             If be Is Nothing OrElse TypeOf be Is RepositoryItemCalcEdit Then Return
             mEditButton = New Button With {.Text = "...", .Dock = DockStyle.Right, .Width = 20, .TabStop = False, .Cursor = Cursors.Default, .Tag = be}

@@ -5,9 +5,11 @@ Public Class MainTests
     <Fact>
     Public Sub MainWindowLoadsToItsEnd()
         TestDb.Use()
+        Global.NorsaTor.NET.My.MyProject.Forms.Frm_main = Nothing
         Dim f As Frm_main = Global.NorsaTor.NET.My.MyProject.Forms.Frm_main
         f.Show()
         Application.DoEvents()
+        TestDb.Use()
         Assert.True(f.TimerLogin.Enabled)
         f.TimerLogin.Enabled = False
         Assert.True(f.RibbonTabItem1.Checked)
@@ -21,6 +23,7 @@ Public Class MainTests
         Dim f As Frm_main = Global.NorsaTor.NET.My.MyProject.Forms.Frm_main
         f.Show()
         f.TimerLogin.Enabled = False
+        TestDb.Use()
         f.DataStatus.Text = "C-Database Status : Connected"
         f.mnuReasoncode.RaiseClick()
         Application.DoEvents()

@@ -24,6 +24,13 @@ Public Module TestDb
         myDatabasetype = 2
         myStrConn = "Server=127.0.0.1;Port=3306;Database=" & Name & ";Uid=norsator;Pwd=norsator;"
         If mReady Then Exit Sub
+        ' The program reads its run-time files next to the running exe (the test host here).
+        Dim lang As String = IO.Path.Combine(Application.StartupPath, "Language")
+        IO.Directory.CreateDirectory(lang)
+        For Each f In {"Language/th.png", "Language/us.png", "Language/ot.png", "DatabaseOption.txt"}
+            Dim target As String = IO.Path.Combine(Application.StartupPath, f)
+            If Not IO.File.Exists(target) Then IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, f), target)
+        Next
         Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until IO.File.Exists(IO.Path.Combine(dir, "src", "Database", "schema.sql"))
             dir = IO.Path.GetDirectoryName(dir.TrimEnd(IO.Path.DirectorySeparatorChar))

@@ -68,6 +68,16 @@ CREATE TABLE Locationcode (Locationcode VARCHAR(50) NOT NULL PRIMARY KEY, Locati
 CREATE TABLE Zonecode (Zonecode VARCHAR(50) NOT NULL PRIMARY KEY, Zonedes VARCHAR(255) DEFAULT '');
 CREATE TABLE Cardtype (Cardtype VARCHAR(50) NOT NULL PRIMARY KEY, Carddes VARCHAR(255) DEFAULT '');
 CREATE TABLE Servicecode (Servicecode VARCHAR(50) NOT NULL PRIMARY KEY, Servicedes VARCHAR(255) DEFAULT '');
+-- Appointments with a customer about a contract (Frm_appoint, Frm_repappoint). Cardtype 1 Arcard, 2 Arcredit.
+CREATE TABLE Appoint (
+  Docno VARCHAR(50) NOT NULL PRIMARY KEY, Days DATE NULL, Cardtype VARCHAR(10) DEFAULT '',
+  Contractno VARCHAR(50) DEFAULT '', IDCard VARCHAR(50) DEFAULT '', Artitle VARCHAR(50) DEFAULT '',
+  Arname VARCHAR(255) DEFAULT '', Appointday DATE NULL, Appointcode VARCHAR(50) DEFAULT '',
+  Appointdes VARCHAR(255) DEFAULT '', Comments VARCHAR(1000) DEFAULT '',
+  Usercode VARCHAR(50) DEFAULT '', Username VARCHAR(255) DEFAULT '',
+  KEY (Contractno), KEY (Appointday)
+);
+
 CREATE TABLE Appointcode (Appointcode VARCHAR(50) NOT NULL PRIMARY KEY, Appointdes VARCHAR(255) DEFAULT '');
 CREATE TABLE Promotioncode (Promotioncode VARCHAR(50) NOT NULL PRIMARY KEY, Promotiondes VARCHAR(255) DEFAULT '');
 CREATE TABLE Assetcode (Assetcode VARCHAR(50) NOT NULL PRIMARY KEY, Assetdes VARCHAR(255) DEFAULT '');
