@@ -153,7 +153,7 @@ Partial Public Class Frm_billtax
                 TxtDocno.Text = mySqldr("Docno")
                 TxtDays.DateTime = mySqldr("Days")
                 ' Cardtype "1" selects the first item, and any other value selects the second.
-                If mySqldr("Cardtype") = "1" Then ComboCardtype.SelectedIndex = 0 Else : ComboCardtype.SelectedIndex = 1
+                If mySqldr("Cardtype") = "1" Then ComboCardtype.SelectedIndex = 0 Else ComboCardtype.SelectedIndex = 1
                 TxtContractno.Text = mySqldr("Contractno")
                 TxtIDCard.Text = mySqldr("IDCard")
                 TxtArtitle.Text = mySqldr("Artitle")

@@ -282,7 +282,7 @@ Namespace DevComponents.DotNetBar
                 Controls.Add(New Label With {.Text = g.Text, .AutoSize = True, .Font = New Drawing.Font(Font, Drawing.FontStyle.Bold)})
                 For Each it As BaseItem In g.SubItems
                     Dim item As BaseItem = it
-                    Dim b As New Button With {.Text = item.Text, .Name = item.Name, .Width = Math.Max(Width - 12, 80), .Visible = item.Visible}
+                    Dim b As New Button With {.Text = item.Text, .Name = item.Name, .Width = Math.Max(Width - 12, 80), .Height = 30, .Visible = item.Visible}
                     AddHandler b.Click, Sub() item.RaiseClick()
                     AddHandler item.Changed, Sub()
                                                  b.Text = item.Text
