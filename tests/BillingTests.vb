@@ -278,9 +278,10 @@ Public Class BillingTests
 #End Region
 
 #Region "Frm_billtax"
-    Private Function NewBilltax(no As String) As Frm_billtax
+    Private Function NewBilltax(no As String, Optional credit As Boolean = False) As Frm_billtax
         Dim f As New Frm_billtax
         f.Show()
+        f.ComboCardtype.SelectedIndex = If(credit, 1, 0)
         f.TxtContractno.Text = no : Run(f, "TxtContractno_Leave")
         f.TxtDocno.Text = no & "-T" : f.TxtDays.DateTime = Day
         Run(f, "BtnCalmoney_Click")
@@ -338,6 +339,17 @@ Public Class BillingTests
             Assert.Equal(ThaiBaht(2014D), StiReport.LastReport("Thaibaht"))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub BilltaxCreditEarlyCloseDiscount()
+        Contract("B8Q", True, 91)
+        Sql("INSERT INTO Reduce (Item, Interres, Vat) VALUES (91, 50, 0)")
+        Using f As Frm_billtax = NewBilltax("B8Q", True)
+            f.GridViewDetail.MoveFirst()
+            f.GridViewDetail.SetFocusedRowCellValue(f.GridViewDetail.Columns("Itemend"), 93)
+            Assert.Equal(150D, f.TxtReduceclose.Value)
+        End Using
+    End Sub
 #End Region
 
 #Region "Frm_billtaxcalc"
@@ -351,6 +363,8 @@ Public Class BillingTests
             Assert.Equal(1, f.GridView.RowCount)
             ' Instalment 1 alone: 1,000 and VAT 7% on its 100 interest.
             Assert.Equal(1007D, CDec(f.GridView.GetRowCellValue(0, "Totalall")))
+            Run(f, "GridView_Click")
+            Assert.Equal(1, f.GridViewDetail.RowCount)
             Run(f, "ToolStripSave_Click")
             Run(f, "ToolStripPrint_Click")
         End Using

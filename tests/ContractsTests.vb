@@ -33,6 +33,8 @@ Public Class ContractsTests
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
             If f.Text.EndsWith(".mrt") Then f.Close()
         Next
+        ' No job may end in an error box ("... เนื่องจาก <exception>").
+        Assert.DoesNotContain(Msgs, Function(m) m.Contains("เนื่องจาก"))
     End Sub
 
     Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
@@ -79,7 +81,14 @@ Public Class ContractsTests
     End Function
 
     Private Shared Sub Customer(id As String)
-        Sql("INSERT INTO Arhistory (IDCard, Artitle, Arname, Artaxid, Arbranchcode) VALUES (@p0, 'Mr', @p1, @p0, '00000')", id, "Name " & id)
+        Sql("INSERT INTO Arhistory (IDCard, Artitle, Arname, Artaxid, Arbranchcode, Cardexp, Arbirthday, Arsex, Armarriestatus, Arhome, Arlevel, Senddoc) " &
+            "VALUES (@p0, 'Mr', @p1, @p0, '00000', '2030-01-01', '1990-01-01', 'M', '1', '1', '1', '1')", id, "Name " & id)
+    End Sub
+
+    ' The pay-off discount on the interest still owed when the account closes at instalment 1 (0: none).
+    Private Shared Sub Discount(percent As Decimal)
+        Sql("DELETE FROM Reduce WHERE Item = 1")
+        If percent > 0 Then Sql("INSERT INTO Reduce (Item, Interres, Vat) VALUES (1, @p0, 0)", percent)
     End Sub
 
     Private Shared Sub Gadget(sn As String)
@@ -180,6 +189,7 @@ Public Class ContractsTests
             Run(f, "BtnOpenFile_Click")
             f.ToolStripSave.PerformClick()
         End Using
+        IO.File.Delete(pic)
     End Sub
 
     Private Function OpenCustomer(id As String) As Frm_arhistory
@@ -554,7 +564,7 @@ Public Class ContractsTests
 
     <Fact>
     Public Sub CreditPayInstalmentsOpensTheCalculatorOnTheCredit()
-        Sql("INSERT INTO Reduce (Item, Interres, Vat) VALUES (1, 50, 0) ON DUPLICATE KEY UPDATE Interres = 50")
+        Discount(50)
         SaveCredit("K7-R6")
         Using f As Frm_arcredit = OpenCredit("K7-R6")
             f.ToolStripPaymoney.PerformClick()
@@ -573,6 +583,7 @@ Public Class ContractsTests
             Assert.Equal(3404.16D, c.TxtTotalpay.Value)
             Assert.Equal(0D, c.TxtReduceclose.Value)
         End Using
+        Discount(0)
         Assert.Equal("", myFormParameterStrC)
     End Sub
 #End Region
@@ -606,7 +617,7 @@ Public Class ContractsTests
 
     <Fact>
     Public Sub CalculatorClosingTheAccountTakesThePayOffDiscount()
-        Sql("INSERT INTO Reduce (Item, Interres, Vat) VALUES (1, 50, 0)")
+        Discount(50)
         SaveCard("K7-P2")
         myFormParameterStrB = "K7-P2"
         Using c As New Frm_arcardcalulate
@@ -621,7 +632,7 @@ Public Class ContractsTests
             Assert.Equal(660D, c.TxtReduceclose.Value)
             Assert.Equal(12780D, c.TxtRealpay.Value)
         End Using
-        Sql("DELETE FROM Reduce WHERE Item = 1")
+        Discount(0)
     End Sub
 #End Region
 
