@@ -11,4 +11,5 @@ if [ -z "${DISPLAY:-}" ]; then
   sleep 1
 fi
 cd src/bin/Debug/net48
-MONO_IOMAP=all exec mono NorsaTorNET.exe
+# The program is written for a Thai Windows: Thai culture, Buddhist-era dates.
+MONO_IOMAP=all LANG=th_TH.UTF-8 exec mono NorsaTorNET.exe
