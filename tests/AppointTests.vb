@@ -1,65 +1,17 @@
-Imports System.Reflection
 Imports Stimulsoft.Report
 
 ' Frm_appoint, Frm_repappoint, Frm_reparcredit, Frm_showanalysis and Frm_directmail, driven through
 ' their own handlers against the test database. Keys start with "AP" and dates lie in 2031, so the
 ' rows of these tests never meet another group's.
 Public Class AppointTests
-    Implements IDisposable
-
-    Private ReadOnly Msgs As New List(Of String)
-    Private Pick As Action(Of Form)
-    Private WithEvents Clicker As New Timer With {.Interval = 30}
+    Inherits FormDriver
 
     Public Sub New()
         TestDb.Use()
-        IO.Directory.CreateDirectory(Application.StartupPath & "\Language\")
         myUserCode = "001" : myUserName = "Admin" : mySeekauto = "Y" : myClearText = "N" : myLanguage = "TH"
         myFormParameterStrA = "" : myReportPath = "Report" : myRunDigit = "5"
         StiReport.LastReport = Nothing
-        Clicker.Start()
     End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Clicker.Dispose()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.Text.Contains(".mrt") Then f.Close()
-        Next
-    End Sub
-
-    ' Each MessageBox is answered Yes and its text kept; any other modal dialog (a look-up) goes to Pick.
-    Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.GetType().Name = "MessageBoxForm" Then
-                Msgs.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
-                f.DialogResult = DialogResult.Yes
-            ElseIf f.Modal AndAlso Pick IsNot Nothing Then
-                Dim p As Action(Of Form) = Pick
-                Pick = Nothing
-                p(f)
-            End If
-        Next
-    End Sub
-
-    Private Shared Sub Run(target As Object, name As String)
-        Dim m As MethodInfo = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-        m.Invoke(target, {target, EventArgs.Empty})
-    End Sub
-
-    ' Presses a look-up button and picks as a person does: type the key, search, double-click.
-    Private Sub LookUp(f As Form, handler As String, key As String)
-        Pick = Sub(d)
-                   CType(d.Controls.Find("TxtSeek", True)(0), TextBox).Text = key
-                   Run(d, "BtnSeek_Click")
-                   Run(d, "GridView_DoubleClick")
-               End Sub
-        Run(f, handler)
-        Assert.Null(Pick)
-    End Sub
-
-    Private Shared Function Sql(text As String, ParamArray values() As Object) As Object
-        Return TestDb.Scalar(text, values)
-    End Function
 
     Private Shared Function Report(table As String) As DataTable
         Return StiReport.LastReport.DataSources.Tables(table)

@@ -1,15 +1,11 @@
-Imports System.Reflection
 Imports Stimulsoft.Report
 
 ' Billing: Frm_bill, Frm_billtax, Frm_billtaxcalc and the look-ups Frm_seekbill and Frm_seekbilltax,
 ' driven through the forms' own handlers against the test database. Keys start with "B8"; the
 ' instalments fall due in 2000, so no other test's contract is due on the dates used here.
 Public Class BillingTests
-    Implements IDisposable
+    Inherits FormDriver
 
-    Private ReadOnly Msgs As New List(Of String)
-    Private Pick As Action(Of Form)
-    Private WithEvents Clicker As New Timer With {.Interval = 30}
     Private Shared ReadOnly Day As New Date(2000, 3, 1)
 
     Public Sub New()
@@ -17,55 +13,7 @@ Public Class BillingTests
         myUserCode = "001" : myUserName = "Admin" : mySeekauto = "Y" : myClearText = "N" : myRunDoc = "Y"
         myLanguage = "TH" : myDayadj = 0 : myTaxrate = 7
         myFormParameterStrA = "" : myFormParameterStrB = "" : myFormParameterStrC = "" : myFormParameterStrD = ""
-        Clicker.Start()
     End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Clicker.Dispose()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.Text.EndsWith(".mrt") Then f.Close()
-        Next
-    End Sub
-
-    ' Message boxes are answered Yes; any other modal dialog (a look-up) goes to Pick once.
-    Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.GetType().Name = "MessageBoxForm" Then
-                Msgs.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
-                f.DialogResult = DialogResult.Yes
-            ElseIf f.Modal AndAlso Pick IsNot Nothing Then
-                Dim p As Action(Of Form) = Pick
-                Pick = Nothing
-                p(f)
-            End If
-        Next
-    End Sub
-
-    ' Runs a form's own (private) handler as its event would.
-    Private Shared Sub Run(target As Object, name As String)
-        Dim m As MethodInfo = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-        m.Invoke(target, If(m.GetParameters().Length = 0, Nothing, New Object() {target, EventArgs.Empty}))
-    End Sub
-
-    ' The next look-up is used as a person does: choose the search, type, search, double-click.
-    Private Sub Seek(radio As String, text As String)
-        Pick = Sub(d)
-                   CType(d.Controls.Find(radio, True)(0), RadioButton).Checked = True
-                   CType(d.Controls.Find("TxtSeek", True)(0), TextBox).Text = text
-                   Run(d, "BtnSeek_Click")
-                   Run(d, "GridView_DoubleClick")
-               End Sub
-    End Sub
-
-    ' The program's default Frm_main (My.Forms.Frm_main), whose TimerShow opens the card.
-    Private Shared Function Main() As Frm_main
-        Dim forms As Object = GetType(Frm_main).Assembly.GetType("NorsaTor.NET.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-        Return CType(forms.GetType().GetProperty("Frm_main").GetValue(forms), Frm_main)
-    End Function
-
-    Private Shared Function Sql(text As String, ParamArray values() As Object) As Object
-        Return TestDb.Scalar(text, values)
-    End Function
 
     ' A hire-purchase (card "1") or leasing (credit "2") contract of three instalments of 1,070
     ' (900 principal, 100 interest, 70 VAT) due at the ends of January, February and March of year;
@@ -168,15 +116,15 @@ Public Class BillingTests
         SaveBill("B8E")
         Using f As New Frm_bill
             f.Show()
-            Seek("RadioButton2", "B8E-R")
+            Seek("B8E-R", "RadioButton2")
             Run(f, "BtnSeekDoc_Click")
             Assert.Equal("B8E", f.TxtContractno.Text)
             Assert.Equal("B8E-D", myFormParameterStrB)
             Run(f, "ToolStripClear_Click")
-            Seek("RadioButton1", "B8E")
+            Seek("B8E", "RadioButton1")
             Run(f, "BtnSeek_Click")
             Assert.Equal("B8E-ID", f.TxtIDCard.Text)
-            Seek("RadioButton1", "001")
+            Seek("001", "RadioButton1")
             Run(f, "BtnArsector_Click")
             Assert.Equal("Admin", f.TxtUsername.Text)
             Run(f, "BtnViewcard_Click")
@@ -331,7 +279,7 @@ Public Class BillingTests
         SaveBilltax("B8N")
         Using f As New Frm_billtax
             f.Show()
-            Seek("RadioButton2", "B8N-T")
+            Seek("B8N-T", "RadioButton2")
             Run(f, "BtnSeekDoc_Click")
             Assert.Equal("B8N", f.TxtContractno.Text)
             Run(f, "ToolStripPrint_Click")

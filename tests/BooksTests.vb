@@ -1,21 +1,13 @@
-Imports System.Reflection
 Imports Stimulsoft.Report
 
 ' Registration books and deposits: Frm_vehiclereg, Frm_open, Frm_recv, Frm_deposit and their look-ups,
 ' driven through the forms' own handlers against the test database. Keys start with "B9" so the rows of
 ' one test never meet another's.
 Public Class BooksTests
-    Implements IDisposable
-
-    ' Each MessageBox is answered Yes and its text kept in Msgs; any other modal dialog (a
-    ' look-up) is handed to Pick once.
-    Private ReadOnly Msgs As New List(Of String)
-    Private Pick As Action(Of Form)
-    Private WithEvents Clicker As New Timer With {.Interval = 30}
+    Inherits FormDriver
 
     Public Sub New()
         TestDb.Use()
-        IO.Directory.CreateDirectory(Application.StartupPath & "\Language\")
         myUserCode = "" : mySeekauto = "Y" : myClearText = "Y" : myLanguage = "TH" : myFormParameterStrA = ""
         myRunDoc = "Y" : myCompanyBranchcode = ""
         ' Frm_deposit writes its language file at its first load; one left by a build before the
@@ -34,57 +26,7 @@ Public Class BooksTests
             Sql("INSERT IGNORE INTO Arcredithead (Contractno, Days, IDCard, Artitle, Arname, Artype, Taxtype, Monthpayment) VALUES (@p0, '2024-03-02', 'B9-ID', 'นาง', 'ผู้เช่า', '1', '1', 500)", k)
         Next
         Sql("INSERT IGNORE INTO Loancardhead (Contractno, Days, IDCard, Artitle, Arname) VALUES ('B9-K3', '2024-03-03', 'B9-ID', 'นาง', 'ผู้เช่า')")
-        Clicker.Start()
     End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Clicker.Dispose()
-    End Sub
-
-    Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.GetType().Name = "MessageBoxForm" Then
-                Msgs.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
-                f.DialogResult = DialogResult.Yes
-            ElseIf f.Modal AndAlso Pick IsNot Nothing Then
-                Dim p As Action(Of Form) = Pick
-                Pick = Nothing
-                p(f)
-            End If
-        Next
-    End Sub
-
-    ' Runs a form's own (private) handler as its event would: Run(f, "BtnSeek_Click").
-    Private Shared Sub Run(target As Object, name As String)
-        Dim m As MethodInfo = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-        Dim args As New List(Of Object)
-        For Each p As ParameterInfo In m.GetParameters()
-            args.Add(If(args.Count = 0, target, If(p.ParameterType.IsAssignableFrom(GetType(EventArgs)), EventArgs.Empty, Nothing)))
-        Next
-        m.Invoke(target, args.ToArray())
-    End Sub
-
-    ' Presses a look-up button and uses the dialog as a person does: pick the search, type the key,
-    ' search, double-click the row.
-    Private Sub LookUp(f As Object, handler As String, key As String, Optional radio As String = "")
-        Pick = Sub(d)
-                   Assert.Equal("", myFormParameterStrA)
-                   If radio <> "" Then CType(d.Controls.Find(radio, True)(0), RadioButton).Checked = True
-                   CType(d.Controls.Find("TxtSeek", True)(0), TextBox).Text = key
-                   Run(d, "BtnSeek_Click")
-                   Run(d, "GridView_DoubleClick")
-               End Sub
-        Run(f, handler)
-        Assert.Null(Pick)
-    End Sub
-
-    Private Shared Function Sql(text As String, ParamArray values() As Object) As Object
-        Return TestDb.Scalar(text, values)
-    End Function
-
-    Private Shared Function Logged(form As String, refdoc As String, ev As String) As Long
-        Return CLng(Sql("SELECT COUNT(*) FROM Programlog WHERE Formname=@p0 AND Refdoc=@p1 AND Eventdata=@p2", form, refdoc, ev))
-    End Function
 
 #Region "Frm_vehiclereg"
     ' A registration book as a person enters it, with its look-ups.
@@ -432,7 +374,7 @@ Public Class BooksTests
     <Fact>
     Public Sub DepositHandsOverToBill()
         SaveDeposit("B9-D3", 1, 700D)
-        Dim bill As Frm_bill = Global.NorsaTor.NET.My.MyProject.Forms.Frm_main.MdiChildren.OfType(Of Frm_bill)().Single()
+        Dim bill As Frm_bill = Main().MdiChildren.OfType(Of Frm_bill)().Single()
         Assert.Equal("B9-D3", bill.TxtContractno.Text)
         Assert.Equal(1, bill.ComboCardtype.SelectedIndex)
         Assert.Equal("", myFormParameterStrD)

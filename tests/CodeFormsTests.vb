@@ -4,64 +4,17 @@ Imports System.Reflection
 ' Frm_seekpromotioncode, driven through the forms' own handlers against the test database. Keys
 ' start with "CF" so the rows of one test never meet another's.
 Public Class CodeFormsTests
-    Implements IDisposable
-
-    ' Each MessageBox is answered Yes and its text kept in Msgs; any other modal dialog (a look-up) is
-    ' handed to Pick once.
-    Private ReadOnly Msgs As New List(Of String)
-    Private Pick As Action(Of Form)
-    Private WithEvents Clicker As New Timer With {.Interval = 30}
+    Inherits FormDriver
 
     Public Sub New()
         TestDb.Use()
         myUserCode = "" : mySeekauto = "Y" : myClearText = "Y" : myLanguage = "TH" : myFormParameterStrA = ""
-        Clicker.Start()
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Clicker.Dispose()
+    ' Presses the form's look-up button and picks by code (or by description).
+    Private Overloads Sub LookUp(f As Form, text As String, Optional byDescription As Boolean = False)
+        MyBase.LookUp(f, "BtnSeek_Click", text, If(byDescription, "RadioButton2", ""))
     End Sub
-
-    Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.GetType().Name = "MessageBoxForm" Then
-                Msgs.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
-                f.DialogResult = DialogResult.Yes
-            ElseIf f.Modal AndAlso Pick IsNot Nothing Then
-                Dim p As Action(Of Form) = Pick
-                Pick = Nothing
-                p(f)
-            End If
-        Next
-    End Sub
-
-    ' Runs a form's own (private) handler as its event would: Run(f, "TxtZonecode_Leave").
-    Private Shared Sub Run(target As Object, name As String)
-        Dim m As MethodInfo = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-        Dim args As New List(Of Object)
-        For Each p As ParameterInfo In m.GetParameters()
-            args.Add(If(args.Count = 0, target, If(p.ParameterType.IsAssignableFrom(GetType(EventArgs)), EventArgs.Empty, Nothing)))
-        Next
-        m.Invoke(target, args.ToArray())
-    End Sub
-
-    ' Presses the form's look-up button and uses the dialog as a person does: pick a field, type,
-    ' search, double-click the row.
-    Private Sub LookUp(f As Form, text As String, Optional byDescription As Boolean = False)
-        Pick = Sub(d)
-                   Assert.Equal("", myFormParameterStrA)
-                   If byDescription Then CType(d.Controls.Find("RadioButton2", True)(0), RadioButton).Checked = True
-                   CType(d.Controls.Find("TxtSeek", True)(0), TextBox).Text = text
-                   Run(d, "BtnSeek_Click")
-                   Run(d, "GridView_DoubleClick")
-               End Sub
-        Run(f, "BtnSeek_Click")
-        Assert.Null(Pick)
-    End Sub
-
-    Private Shared Function Sql(text As String, ParamArray values() As Object) As Object
-        Return TestDb.Scalar(text, values)
-    End Function
 
     <Fact>
     Public Sub ZonecodeSaveTwoEditOneDeleteOne()

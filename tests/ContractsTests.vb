@@ -1,18 +1,10 @@
-Imports System.Reflection
 Imports Stimulsoft.Report
 
 ' Contracts: Frm_arcard, Frm_arcredit, Frm_arcardcalulate, Frm_arhistory and their look-ups, driven
 ' through the forms' own handlers against the test database. Keys start with "K7" so that the rows
 ' of one test never meet another's.
 Public Class ContractsTests
-    Implements IDisposable
-
-    ' Each MessageBox is answered with Answer and its text kept in Msgs; any other modal dialog (a
-    ' look-up) is handed to Pick once.
-    Private ReadOnly Msgs As New List(Of String)
-    Private Answer As DialogResult = DialogResult.Yes
-    Private Pick As Action(Of Form)
-    Private WithEvents Clicker As New Timer With {.Interval = 30}
+    Inherits FormDriver
 
     ' The program is made for a Thai desktop (d/M/yyyy, Buddhist years): the credit schedule builds
     ' its due dates from such text.
@@ -24,61 +16,14 @@ Public Class ContractsTests
         myUserCode = "001" : mySeekauto = "Y" : myClearText = "Y" : myRunDoc = "Y" : myLanguage = "TH"
         myFinetype = 1 : myDayadj = 0 : myRunDigit = "5"
         myFormParameterStrA = "" : myFormParameterStrB = "" : myFormParameterStrC = ""
-        Clicker.Start()
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Clicker.Dispose()
+    Public Overrides Sub Dispose()
         Threading.Thread.CurrentThread.CurrentCulture = Culture
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.Text.EndsWith(".mrt") Then f.Close()
-        Next
+        MyBase.Dispose()
         ' No job may end in an error box ("... เนื่องจาก <exception>").
         Assert.DoesNotContain(Msgs, Function(m) m.Contains("เนื่องจาก"))
     End Sub
-
-    Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.GetType().Name = "MessageBoxForm" Then
-                Msgs.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
-                f.DialogResult = Answer
-            ElseIf f.Modal AndAlso Pick IsNot Nothing Then
-                Dim p As Action(Of Form) = Pick
-                Pick = Nothing
-                p(f)
-            End If
-        Next
-    End Sub
-
-    ' Runs a form's own (private) handler as its event would: Run(f, "BtnSeek_Click").
-    Private Shared Sub Run(target As Object, name As String)
-        Dim m As MethodInfo = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-        Dim args As New List(Of Object)
-        For Each p As ParameterInfo In m.GetParameters()
-            args.Add(If(args.Count = 0, target, If(p.ParameterType.IsAssignableFrom(GetType(EventArgs)), EventArgs.Empty, Nothing)))
-        Next
-        m.Invoke(target, args.ToArray())
-    End Sub
-
-    ' The next look-up dialog is used as a person does: type the text, search, double-click the row.
-    Private Sub Seek(text As String)
-        Pick = Sub(d)
-                   Assert.Equal("", myFormParameterStrA)
-                   CType(d.Controls.Find("TxtSeek", True)(0), TextBox).Text = text
-                   Run(d, "BtnSeek_Click")
-                   Run(d, "GridView_DoubleClick")
-               End Sub
-    End Sub
-
-    ' The program's default instance of Frm_main (My.Forms.Frm_main), whose TimerShow the forms start.
-    Private Shared Function Main() As Frm_main
-        Dim forms As Object = GetType(Frm_main).Assembly.GetType("NorsaTor.NET.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-        Return CType(forms.GetType().GetProperty("Frm_main").GetValue(forms), Frm_main)
-    End Function
-
-    Private Shared Function Sql(text As String, ParamArray values() As Object) As Object
-        Return TestDb.Scalar(text, values)
-    End Function
 
     Private Shared Sub Customer(id As String)
         Sql("INSERT INTO Arhistory (IDCard, Artitle, Arname, Artaxid, Arbranchcode, Cardexp, Arbirthday, Arsex, Armarriestatus, Arhome, Arlevel, Senddoc) " &

@@ -1,47 +1,23 @@
 Imports System.IO
-Imports System.Reflection
 Imports System.Text.RegularExpressions
 Imports MySql.Data.MySqlClient
 
 ' The schema against the program's SQL, and the login and connection dialogs (Frm_login,
 ' Frm_datalogin) as Frm_main joins them.
 Public Class DatabaseTests
-    Implements IDisposable
-
-    ' MessageBoxes are answered OK and their text kept in Msgs; an open Frm_login (with no MessageBox
-    ' over it) is handed to Login, or closed once the test has run 30 s.
-    Private ReadOnly Msgs As New List(Of String)
-    Private ReadOnly Deadline As Date = Now.AddSeconds(30)
-    Private Login As Action(Of Frm_login)
-    Private WithEvents Clicker As New Timer With {.Interval = 30}
+    Inherits FormDriver
 
     Public Sub New()
         TestDb.Use()
-        Clicker.Start()
+        Answer = DialogResult.OK
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Clicker.Dispose()
-    End Sub
-
-    Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
-        Dim forms = Application.OpenForms.Cast(Of Form)().ToArray()
-        For Each f In forms.Where(Function(x) x.GetType().Name = "MessageBoxForm")
-            Msgs.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
-            f.DialogResult = DialogResult.OK
-            Exit Sub
-        Next
-        For Each f In forms.OfType(Of Frm_login)().Where(Function(x) x.Visible)
-            If Now > Deadline Then f.Close() Else If Login IsNot Nothing Then Login(f)
-        Next
-    End Sub
-
-    ' Types a user and password into the dialog and presses its button (posted, so that this tick
+    ' Types a user and password into Frm_login and presses its button (posted, so that this tick
     ' returns and the MessageBox the button may show is answered by the next one).
-    Private Sub Type(f As Frm_login, user As String, password As String)
-        Login = Nothing
-        f.TxtUsercode.Text = user : f.TxtPassword.Text = password
-        f.BeginInvoke(New Action(AddressOf f.BtnLogin.PerformClick))
+    Private Shared Sub Type(f As Form, user As String, password As String)
+        Dim l As Frm_login = CType(f, Frm_login)
+        l.TxtUsercode.Text = user : l.TxtPassword.Text = password
+        l.BeginInvoke(New Action(AddressOf l.BtnLogin.PerformClick))
     End Sub
 
     Private Shared Function SrcDir() As String
@@ -187,14 +163,16 @@ Public Class DatabaseTests
     Public Sub LoginRefusesAWrongPasswordAndLetsTheSeededUserIn()
         myUserCode = "" : myUserName = "" : myFormParameterStrA = Nothing
         Dim nameWhenRefused As String = Nothing
-        Login = Sub(f)
-                    Type(f, "001", "wrong")
-                    Login = Sub(g)
-                                If Msgs.Count = 0 Then Exit Sub
-                                nameWhenRefused = myFormParameterStrA
-                                Type(g, "001", "1234")
-                            End Sub
+        Dim again As Action(Of Form) = Nothing
+        again = Sub(g)
+                    If Msgs.Count = 0 Then Pick = again : Exit Sub
+                    nameWhenRefused = myFormParameterStrA
+                    Type(g, "001", "1234")
                 End Sub
+        Pick = Sub(f)
+                   Type(f, "001", "wrong")
+                   Pick = again
+               End Sub
         Using f As New Frm_login
             f.ShowDialog()
         End Using
@@ -210,9 +188,8 @@ Public Class DatabaseTests
         Dim file = Path.Combine(Application.StartupPath, "DatabaseOption.txt")
         Dim before = If(IO.File.Exists(file), IO.File.ReadAllText(file), Nothing)
         Try
-            ' The program's default instance of Frm_main (My.Forms.Frm_main), which Frm_datalogin starts.
-            Dim forms As Object = GetType(Frm_main).Assembly.GetType("NorsaTor.NET.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-            Dim main = CType(forms.GetType().GetProperty("Frm_main").GetValue(forms), Frm_main)
+            ' The program's default Frm_main, which Frm_datalogin starts.
+            Dim main As Frm_main = FormDriver.Main()
             main.Show()
             main.TimerLogin.Enabled = False : main.UserStatus.Text = ""
             Dim f As New Frm_datalogin With {.MdiParent = main}
@@ -223,7 +200,7 @@ Public Class DatabaseTests
             f.BtnSave.PerformClick()
             Assert.Equal({"2", "", "127.0.0.1", TestDb.Name, "norsator", "norsator", "1", "S", ""}, IO.File.ReadAllLines(file))
             Assert.True(f.IsDisposed)
-            Login = Sub(g) Type(g, "001", "1234")
+            Pick = Sub(g) Type(g, "001", "1234")
             Dim until = Now.AddSeconds(20)
             Do While main.UserStatus.Text = "" AndAlso Now < until
                 Application.DoEvents() : Threading.Thread.Sleep(10)

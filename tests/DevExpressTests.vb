@@ -1,5 +1,6 @@
 ' The grid behaviour the forms rest on, through Frm_deposit's own grids (stubs/DevExpress.XtraGrid.vb).
 Public Class DevExpressTests
+    Inherits FormDriver
 
     Private Shared Function Depositdetail(ParamArray remain As Decimal()) As DataTable
         Dim dt As New DataTable("Depositdetail")

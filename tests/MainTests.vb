@@ -1,12 +1,13 @@
 Imports DevComponents.DotNetBar
 
 Public Class MainTests
+    Inherits FormDriver
+
     ''' <summary>The program's start: the default instance of Frm_main loads to its last step.</summary>
     <Fact>
     Public Sub MainWindowLoadsToItsEnd()
         TestDb.Use()
-        Global.NorsaTor.NET.My.MyProject.Forms.Frm_main = Nothing
-        Dim f As Frm_main = Global.NorsaTor.NET.My.MyProject.Forms.Frm_main
+        Dim f As Frm_main = Main()
         f.Show()
         Application.DoEvents()
         TestDb.Use()
@@ -20,7 +21,7 @@ Public Class MainTests
     <Fact>
     Public Sub RibbonItemOpensItsForm()
         TestDb.Use()
-        Dim f As Frm_main = Global.NorsaTor.NET.My.MyProject.Forms.Frm_main
+        Dim f As Frm_main = Main()
         f.Show()
         f.TimerLogin.Enabled = False
         TestDb.Use()

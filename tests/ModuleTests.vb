@@ -3,6 +3,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraGrid.Columns
 
 Public Class ModuleTests
+    Inherits FormDriver
 
     <Fact>
     Public Sub ModeRoundTripsThroughTheTitle()

@@ -1,77 +1,17 @@
-Imports System.Reflection
 Imports Stimulsoft.Report
 
 ' Frm_electronic, Frm_loancard, Frm_service and Frm_reduce, driven through their own handlers
 ' against the test database, and their rows then read where the program reads them. Keys start with
 ' "NF" so the rows of these tests never meet another group's.
 Public Class NewFormsTests
-    Implements IDisposable
-
-    ' Each MessageBox is answered Yes and its text kept in Msgs; any other modal dialog (a look-up) is
-    ' handed to Pick once.
-    Private ReadOnly Msgs As New List(Of String)
-    Private Pick As Action(Of Form)
-    Private WithEvents Clicker As New Timer With {.Interval = 30}
+    Inherits FormDriver
 
     Public Sub New()
         TestDb.Use()
         myUserCode = "001" : myUserName = "Admin" : mySeekauto = "Y" : myClearText = "Y" : myRunDoc = "Y" : myRunDigit = "5"
         myLanguage = "TH" : myFormParameterStrA = "" : myReportPath = "Report"
         StiReport.LastReport = Nothing
-        Clicker.Start()
     End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Clicker.Dispose()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.Text.Contains(".mrt") Then f.Close()
-        Next
-    End Sub
-
-    Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.GetType().Name = "MessageBoxForm" Then
-                Msgs.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
-                f.DialogResult = DialogResult.Yes
-            ElseIf f.Modal AndAlso Pick IsNot Nothing Then
-                Dim p As Action(Of Form) = Pick
-                Pick = Nothing
-                p(f)
-            End If
-        Next
-    End Sub
-
-    ' Runs a form's own (private) handler as its event would: Run(f, "TxtItem_Leave").
-    Private Shared Sub Run(target As Object, name As String)
-        Dim m As MethodInfo = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-        Dim args As New List(Of Object)
-        For Each p As ParameterInfo In m.GetParameters()
-            args.Add(If(args.Count = 0, target, If(p.ParameterType.IsAssignableFrom(GetType(EventArgs)), EventArgs.Empty, Nothing)))
-        Next
-        m.Invoke(target, args.ToArray())
-    End Sub
-
-    ' Runs a look-up handler and uses the dialog it opens as a person does: type, search, double-click.
-    Private Sub LookUp(f As Object, handler As String, key As String)
-        Pick = Sub(d)
-                   Assert.Equal("", myFormParameterStrA)
-                   CType(d.Controls.Find("TxtSeek", True)(0), TextBox).Text = key
-                   Run(d, "BtnSeek_Click")
-                   Run(d, "GridView_DoubleClick")
-               End Sub
-        Run(f, handler)
-        Assert.Null(Pick)
-    End Sub
-
-    Private Shared Function Sql(text As String, ParamArray values() As Object) As Object
-        Return TestDb.Scalar(text, values)
-    End Function
-
-    ' The program's default instance of Frm_main (My.Forms.Frm_main), the parent of the forms it opens.
-    Private Shared Function Main() As Frm_main
-        Dim forms As Object = GetType(Frm_main).Assembly.GetType("NorsaTor.NET.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-        Return CType(forms.GetType().GetProperty("Frm_main").GetValue(forms), Frm_main)
-    End Function
 
     ' Each form opens from its item of the main window's ribbon, inside the main window.
     <Fact>

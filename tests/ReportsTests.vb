@@ -1,71 +1,17 @@
-Imports System.Reflection
 Imports Stimulsoft.Report
 
 ' Reports: the fifteen Frm_rep* forms and their look-ups. Each test fills a form's filters, presses
 ' Print (or Design) and reads what the form registered with the report stand-in. Keys start with "R4"
 ' so the rows of these tests never meet another group's.
 Public Class ReportsTests
-    Implements IDisposable
-
-    Private ReadOnly Msgs As New List(Of String)
-    Private Pick As Action(Of Form)
-    Private WithEvents Clicker As New Timer With {.Interval = 30}
+    Inherits FormDriver
 
     Public Sub New()
         TestDb.Use()
-        IO.Directory.CreateDirectory(Application.StartupPath & "\Language\")
         myUserCode = "001" : mySeekauto = "Y" : myLanguage = "TH" : myFormParameterStrA = "" : myReportPath = "Report"
         myDatebegin = #1/1/2020# : myDayadj = 0
         StiReport.LastReport = Nothing
-        Clicker.Start()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Clicker.Dispose()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.Text.Contains(".mrt") Then f.Close()
-        Next
-    End Sub
-
-    ' Each MessageBox is answered and its text kept in Msgs; any other modal dialog (a look-up) is
-    ' handed to Pick once.
-    Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.GetType().Name = "MessageBoxForm" Then
-                Msgs.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
-                f.DialogResult = DialogResult.OK
-            ElseIf f.Modal AndAlso Pick IsNot Nothing Then
-                Dim p As Action(Of Form) = Pick
-                Pick = Nothing
-                p(f)
-            End If
-        Next
-    End Sub
-
-    ' Runs a form's own (private) handler as its event would.
-    Private Shared Sub Run(target As Object, name As String)
-        Dim m As MethodInfo = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-        Dim args As New List(Of Object)
-        For Each p As ParameterInfo In m.GetParameters()
-            args.Add(If(args.Count = 0, target, If(p.ParameterType.IsAssignableFrom(GetType(EventArgs)), EventArgs.Empty, Nothing)))
-        Next
-        m.Invoke(target, args.ToArray())
-    End Sub
-
-    ' Presses a look-up button and uses the dialog as a person does: type the key, search, double-click.
-    Private Sub LookUp(f As Form, handler As String, key As String)
-        Pick = Sub(d)
-                   Assert.Equal("", myFormParameterStrA)
-                   CType(d.Controls.Find("TxtSeek", True)(0), TextBox).Text = key
-                   Run(d, "BtnSeek_Click")
-                   Run(d, "GridView_DoubleClick")
-               End Sub
-        Run(f, handler)
-        Assert.Null(Pick)
-    End Sub
-
-    Private Shared Sub Sql(text As String, ParamArray values() As Object)
-        TestDb.Scalar(text, values)
+        Answer = DialogResult.OK
     End Sub
 
     ' A contract of the card table given (Arcard / Arcredit) with its instalments due on the dates

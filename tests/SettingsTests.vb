@@ -3,12 +3,14 @@ Imports Stimulsoft.Report
 
 ' Settings and printing: Frm_company, Frm_docno, Frm_reasoncode, Frm_printcontract,
 ' Frm_printdesigncontract and Frm_printwaring, driven through the forms' own handlers against the test
-' database (StockDriver, in StockTests.vb). Keys start with "S2". Frm_unregister belongs to the
-' trial/activation scheme and is not driven by the tests.
+' database. Keys start with "S2". Frm_unregister belongs to the trial/activation scheme and is not
+' driven by the tests.
 Public Class SettingsTests
-    Inherits StockDriver
+    Inherits FormDriver
 
     Public Sub New()
+        TestDb.Use()
+        myUserCode = "" : mySeekauto = "Y" : myClearText = "Y" : myLanguage = "TH" : myFormParameterStrA = ""
         Sql("INSERT IGNORE INTO Arhistory (IDCard, Artitle, Arname, Araddr1_raw, Araddr2_raw, Arage, Carddes) VALUES ('S2-ID', 'นาย', 'ผู้เช่าซื้อ', 'บ้านเลขที่ 1', 'เมือง', 40, 'บัตรประชาชน')")
         Sql("INSERT IGNORE INTO Arhistory (IDCard, Artitle, Arname, Araddr1_raw, Arage) VALUES ('S2-G', 'นาง', 'ผู้ค้ำ', 'บ้านเลขที่ 2', 50)")
         Sql("INSERT IGNORE INTO Car (Car_machineno, Car_part, Car_brand, Car_model, Car_regno) VALUES ('S2-M', 'รถเก๋ง', 'ฮอนด้า', 'City', 'กข 1')")
@@ -50,9 +52,7 @@ Public Class SettingsTests
                 Assert.Equal(2.5D, CDec(Sql("SELECT Finetype1 FROM Company")))
                 Assert.Equal("ที่อยู่ใหม่", myCompanyAddr1)
                 ' The main window is the program's default instance (My.Forms.Frm_main).
-                Dim forms As Object = GetType(Frm_main).Assembly.GetType("NorsaTor.NET.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-                Dim main As Frm_main = CType(forms.GetType().GetProperty("Frm_main").GetValue(forms), Frm_main)
-                Assert.Equal(DevComponents.DotNetBar.Rendering.eOffice2007ColorScheme.Blue, main.MainRibbonControl.Office2007ColorTable)
+                Assert.Equal(DevComponents.DotNetBar.Rendering.eOffice2007ColorScheme.Blue, Main().MainRibbonControl.Office2007ColorTable)
             End Sub))
     End Sub
 

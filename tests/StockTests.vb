@@ -1,84 +1,18 @@
 Imports System.Reflection
 Imports Stimulsoft.Report
 
-' The forms' own handlers driven as a person does: each MessageBox is answered Yes and its text kept
-' in Msgs; any other modal dialog (a look-up) is handed to Pick once. Used by StockTests and SettingsTests.
-Public MustInherit Class StockDriver
-    Implements IDisposable
-
-    Protected ReadOnly Msgs As New List(Of String)
-    Protected Pick As Action(Of Form)
-    Private WithEvents Clicker As New Timer With {.Interval = 30}
-
-    Public Sub New()
-        TestDb.Use()
-        IO.Directory.CreateDirectory(Application.StartupPath & "\Language\")
-        myUserCode = "" : mySeekauto = "Y" : myClearText = "Y" : myLanguage = "TH" : myFormParameterStrA = ""
-        Clicker.Start()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Clicker.Dispose()
-    End Sub
-
-    Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.GetType().Name = "MessageBoxForm" Then
-                Msgs.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
-                f.DialogResult = DialogResult.Yes
-            ElseIf f.Modal AndAlso Pick IsNot Nothing Then
-                Dim p As Action(Of Form) = Pick
-                Pick = Nothing
-                p(f)
-            End If
-        Next
-    End Sub
-
-    ' Runs a form's own (private) handler as its event would: Run(f, "BtnSeekCar_code_Click").
-    Protected Shared Sub Run(target As Object, name As String)
-        Dim m As MethodInfo = target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-        Dim args As New List(Of Object)
-        For Each p As ParameterInfo In m.GetParameters()
-            args.Add(If(args.Count = 0, target, If(p.ParameterType.IsAssignableFrom(GetType(EventArgs)), EventArgs.Empty, Nothing)))
-        Next
-        m.Invoke(target, args.ToArray())
-    End Sub
-
-    ' Presses a look-up button and uses the dialog as a person does: type the key, search, double-click.
-    Protected Sub LookUp(f As Form, handler As String, key As String)
-        Pick = Sub(d)
-                   Assert.Equal("", myFormParameterStrA)
-                   CType(d.Controls.Find("TxtSeek", True)(0), TextBox).Text = key
-                   Run(d, "BtnSeek_Click")
-                   Run(d, "GridView_DoubleClick")
-               End Sub
-        Run(f, handler)
-        Assert.Null(Pick)
-    End Sub
-
-    Protected Shared Function Sql(text As String, ParamArray values() As Object) As Object
-        Return TestDb.Scalar(text, values)
-    End Function
-
-    Protected Shared Function Count(table As String, keyField As String, key As String) As Long
-        Return CLng(Sql("SELECT COUNT(*) FROM " & table & " WHERE " & keyField & "=@p0", key))
-    End Function
-
-    Protected Shared Function Logged(form As String, refdoc As String, ev As String) As Long
-        Return CLng(Sql("SELECT COUNT(*) FROM Programlog WHERE Formname=@p0 AND Refdoc=@p1 AND Eventdata=@p2", form, refdoc, ev))
-    End Function
-End Class
-
 ' Stock: Frm_car, Frm_other, Frm_property, Frm_assetcode and their look-ups, driven through the
 ' forms' own handlers against the test database. Keys start with "S1" so the rows of one test never
 ' meet another's.
 Public Class StockTests
-    Inherits StockDriver
+    Inherits FormDriver
 
     ' A picture file as a person picks it (the grids show the picked file).
     Private Shared ReadOnly Pic As String = IO.Path.Combine(IO.Path.GetTempPath(), "S1-pic.png")
 
     Public Sub New()
+        TestDb.Use()
+        myUserCode = "" : mySeekauto = "Y" : myClearText = "Y" : myLanguage = "TH" : myFormParameterStrA = ""
         Sql("INSERT IGNORE INTO Accessorycode (Accscode, Accsdes, Accscount) VALUES ('S1-A', 'กันชน', 'ชิ้น')")
         Sql("INSERT IGNORE INTO Car_part (Car_code, Car_part) VALUES ('S1-CP', 'รถเก๋ง')")
         Sql("INSERT IGNORE INTO Car_brand (Car_brandcode, Car_brand) VALUES ('S1-CB', 'ฮอนด้า')")

@@ -1,7 +1,7 @@
 Imports MySql.Data.MySqlClient
 
-' The forms share the program's globals, so tests run one at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+' The forms share the program's globals, so tests run one at a time, all on one thread (FormDriver).
+<Assembly: CollectionBehavior(DisableTestParallelization:=True, MaxParallelThreads:=1)>
 
 ''' <summary>
 ''' Points the program's globals at a MariaDB database of the tests' own (NS_TEST_DB, default ns_test),

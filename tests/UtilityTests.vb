@@ -3,31 +3,17 @@ Imports System.Reflection
 ' The Utilities forms (Frm_permission, Frm_programlog, Frm_backup), Frm_calculator and
 ' Frm_readcpuid, driven through their own controls. Rows belong to user "U18".
 Public Class UtilityTests
-    Implements IDisposable
-
-    Private WithEvents Clicker As New Timer With {.Interval = 30}
+    Inherits FormDriver
 
     Public Sub New()
         TestDb.Use()
         myUserCode = "" : mySeekauto = "Y" : myLanguage = "TH"
-        Clicker.Start()
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Clicker.Dispose()
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         myUserCode = ""
     End Sub
-
-    ' Answers every message box Yes (an OK box closes too).
-    Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.Yes
-        Next
-    End Sub
-
-    Private Shared Function Sql(text As String) As Object
-        Return TestDb.Scalar(text)
-    End Function
 
     <Fact>
     Public Sub PermissionSetNDisablesThatButtonAtTheNextLogin()
