@@ -1,6 +1,6 @@
 ' Stand-in for the Stimulsoft Reports engine (StiReport). No registry here serves it, and a report
 ' engine is a renderer: this plain stand-in takes Load, Compile, the report's variables and RegData,
-' and Show, Print and Design open a plain window titled with the report file's name that lists the
+' and Show and Design open a plain window titled with the report file's name that lists the
 ' variables set and the rows of every registered table. There is no layout engine and no designer.
 ' Written from the program's own calls, with only the members it uses.
 Imports System.Windows.Forms
@@ -13,7 +13,7 @@ Namespace Stimulsoft.Report
     End Enum
 
     Public Class StiReport
-        ''' <summary>The report last shown, printed or opened for design (what a person would see).</summary>
+        ''' <summary>The report last shown or opened for design (what a person would see).</summary>
         Public Shared Property LastReport As StiReport
 
         Public Property ScriptLanguage As StiReportLanguageType
@@ -65,23 +65,6 @@ Namespace Stimulsoft.Report
 
         Public Sub Show()
             ShowWindow("")
-        End Sub
-
-        Public Sub Show(dialogWindow As Boolean)
-            ShowWindow("")
-        End Sub
-
-        ''' <summary>Prints the plain window's contents on the default printer; without one, shows the window.</summary>
-        Public Sub Print()
-            If Drawing.Printing.PrinterSettings.InstalledPrinters.Count = 0 Then
-                ShowWindow("")
-                Exit Sub
-            End If
-            LastReport = Me
-            Dim doc As New Drawing.Printing.PrintDocument
-            Dim text As String = Describe()
-            AddHandler doc.PrintPage, Sub(s, e) e.Graphics.DrawString(text, New Drawing.Font("Tahoma", 8), Drawing.Brushes.Black, e.MarginBounds)
-            doc.Print()
         End Sub
 
         Public Sub Design()
