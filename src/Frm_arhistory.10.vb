@@ -412,7 +412,7 @@ Partial Public Class Frm_arhistory
         Try
             ' The reader's photo is named after the tax ID in the startup folder. Any failure to
             ' read or show it is swallowed by the empty Catch, which leaves the picture empty.
-            mPathfile = Application.StartupPath & "\Img" & Trim(TxtArtaxid.Text) & ".jpg"
+            mPathfile = IO.Path.Combine(Application.StartupPath, "Img" & Trim(TxtArtaxid.Text) & ".jpg")
             If mPathfile.Length > 0 Then 'เป็นที่อยู่แฟ้มหรือไม่
                 Dim barrdata() As Byte = ReadAllBytes(mPathfile) 'อ่านไฟล์ทั้งหมดมาเก็บไว้
                 Dim mErrorTxt As String = "Picture file is too big click ok for resize image ?"

@@ -33,4 +33,24 @@ Public Class MainTests
             c.Close()
         Next
     End Sub
+
+    ''' <summary>With Thai chosen the main window takes its messages in Thai from its language file.</summary>
+    <Fact>
+    Public Sub ThaiMessagesFromTheLanguageFile()
+        Dim ns As String = IO.Path.Combine(Application.StartupPath, "Language", "Frm_main.ns")
+        TestDb.Use()
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Language", "Frm_main.ns"), ns, True)
+        Try
+            myLanguage = "TH"
+            Dim f As Frm_main = Main()
+            f.Show()
+            f.TimerLogin.Enabled = False
+            TestDb.Use()
+            f.DataStatus.Text = "N-Database Status : Not connected"
+            f.mnuReasoncode.RaiseClick()
+            Assert.Equal("ไม่สามารถติดต่อกับฐานข้อมูล โปรดตรวจสอบ !", Msgs.Single())
+        Finally
+            IO.File.Delete(ns)
+        End Try
+    End Sub
 End Class
