@@ -55,6 +55,9 @@ Partial Public Class Frm_billtaxcalc
         mySqldr.Read()
         If mySqldr.HasRows = True Then
             MessageBox.Show(mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            mySqldr.Close()
+            myConn.Close()
+            mChkLoop = True
             Exit Sub
         End If
         mySqldr.Close()

@@ -467,11 +467,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler grid.Leave, Sub(s, e) RaiseEvent LostFocus(Me, e)
         End Sub
 
+        ' The open editor is closed before the rebinding. Mono's BindingSource clears a bound view's
+        ' RowFilter (it sets its own empty Filter on the list), so the view gets its filter back.
         Friend Overrides Sub SetDataSource(ByVal source As Object)
+            CloseEditor()
             If TypeOf source Is DataSet AndAlso CType(source, DataSet).Tables.Count > 0 Then source = CType(source, DataSet).Tables(0)
             If TypeOf source Is DataTable Then source = CType(source, DataTable).DefaultView
             mList = TryCast(source, DataView)
+            Dim filter As String = mList?.RowFilter
             mBinding.DataSource = mList
+            If mList IsNot Nothing Then mList.RowFilter = filter
             If mGrid IsNot Nothing Then
                 mGrid.DataSource = mBinding
                 LayoutChanged()

@@ -10,7 +10,7 @@ Public Class BillingTests
 
     Public Sub New()
         TestDb.Use()
-        myUserCode = "001" : myUserName = "Admin" : mySeekauto = "Y" : myClearText = "N" : myRunDoc = "Y"
+        myUserCode = "001" : myUserName = "Admin" : mySeekauto = "Y" : myClearText = "N" : myRunDoc = "Y" : myRunDigit = "5"
         myLanguage = "TH" : myDayadj = 0 : myTaxrate = 7
         myFormParameterStrA = "" : myFormParameterStrB = "" : myFormParameterStrC = "" : myFormParameterStrD = ""
     End Sub
@@ -320,6 +320,63 @@ Public Class BillingTests
         Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM Arcarddetail WHERE Contractno='B8P' AND Refdoctax<>''")))
         Assert.EndsWith("Rep_billtaxcalc.mrt", StiReport.LastReport.ReportFile)
         Assert.Equal(ThaiBaht(1007D), StiReport.LastReport.DataSources.Tables("View_billtax").Rows(0)("Textbaht"))
+    End Sub
+
+    ' Two contracts due on the same day: each invoice holds its own contract's line and stamps only
+    ' the instalment it bills; the January ones, invoiced before, keep their earlier number.
+    <Fact>
+    Public Sub BilltaxcalcKeepsEachContractsLines()
+        Contract("B8R", first:=2, year:=1991) : Contract("B8S", year:=1991)
+        Sql("UPDATE Arcarddetail SET Refdoctax=CONCAT(Contractno, '-OLD') WHERE Contractno IN ('B8R', 'B8S') AND Dateline='1991-01-31'")
+        Using f As New Frm_billtaxcalc
+            f.Show()
+            f.TxtDays.DateTime = New Date(1991, 2, 28)
+            Run(f, "BtnCalmoney_Click")
+            Run(f, "GridView_Click")
+            Assert.Equal(1, f.GridViewDetail.RowCount)
+            Run(f, "ToolStripSave_Click")
+        End Using
+        For Each no In {"B8R", "B8S"}
+            Dim docno As Object = Sql("SELECT Docno FROM Billtaxhead WHERE Contractno=@p0", no)
+            Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM Billtaxdetail WHERE Docno=@p0", docno)))
+            Assert.Equal(no & "-OLD," & CStr(docno) & ",", Sql("SELECT GROUP_CONCAT(Refdoctax ORDER BY Item) FROM Arcarddetail WHERE Contractno=@p0", no))
+        Next
+    End Sub
+
+    ' After the warning that a day is processed already, another day lists as on a fresh form.
+    <Fact>
+    Public Sub BilltaxcalcListsAnotherDayAfterWarning()
+        Sql("INSERT INTO Billtaxhead (Docno, Days, Contractno) VALUES ('B8T-1', '1992-01-10', 'B8T'), ('B8T-2', '1992-01-20', 'B8T')")
+        Sql("INSERT INTO Billtaxdetail (Docno, Paytype, Item) VALUES ('B8T-1', '01', 1), ('B8T-2', '01', 2)")
+        Using f As New Frm_billtaxcalc
+            f.Show()
+            f.TxtDays.DateTime = New Date(1992, 1, 10)
+            Run(f, "BtnCalmoney_Click")
+            Assert.StartsWith("วันนี้มีการประมวลผลแล้ว", Msgs.Single())
+            f.TxtDays.DateTime = New Date(1992, 1, 20)
+            Assert.Equal(1, f.GridView.RowCount)
+            Assert.Equal("B8T-2", f.GridView.GetRowCellValue(0, "Docno"))
+        End Using
+    End Sub
+#End Region
+
+#Region "Frm_deposit"
+    ' F4 while an amount is still being typed into a deposit line clears the form.
+    <Fact>
+    Public Sub DepositClearWhileLineInEdit()
+        Using f As New Frm_deposit
+            f.Show()
+            Dim grid As DataGridView = f.GridControlDetail.Controls.OfType(Of DataGridView)().First()
+            grid.Focus()
+            grid.CurrentCell = grid.Rows(0).Cells(grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DataPropertyName = "Deposit").Index)
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = "500"
+            grid.EditingControl.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid.EditingControl, {New KeyEventArgs(Keys.F4)})
+            Application.DoEvents()
+            Assert.Empty(Msgs)
+            Assert.Equal(0D, CDec(f.GridViewDetail.GetRowCellValue(0, "Deposit")))
+            Assert.Equal(19, f.GridViewDetail.RowCount)
+        End Using
     End Sub
 #End Region
 
