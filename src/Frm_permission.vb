@@ -152,6 +152,7 @@ Public Class Frm_permission
     End Sub
 
     Private Sub Frm_permission_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F2 And ComboFormname.Focused Then Call ShowPermission()
         If e.KeyCode = Keys.F2 Then Call SaveData()
         If e.KeyCode = Keys.F3 Then Call DeleteData()
         If e.KeyCode = Keys.F4 Then Call ClearText()

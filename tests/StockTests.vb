@@ -141,6 +141,27 @@ Public Class StockTests
         End Using
     End Sub
 
+    ' In Thai culture (as the program runs) a car's registration date comes back as it was saved.
+    <Fact>
+    Public Sub CarRegistrationDateComesBackInThaiCulture()
+        Dim mCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("th-TH")
+        Try
+            Using f As Frm_car = NewCar("S1-C7")
+                f.TxtCar_regis.DateTime = New Date(2026, 12, 15)
+                f.ToolStripSave.PerformClick()
+            End Using
+            Using f As New Frm_car
+                f.Show()
+                f.TxtCar_machineno.Text = "S1-C7"
+                Run(f, "TxtCar_machineno_Leave")
+                Assert.Equal(New Date(2026, 12, 15), f.TxtCar_regis.DateTime)
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = mCulture
+        End Try
+    End Sub
+
     ' An accessory row's amount is quantity times price whichever of the two is typed last; a key
     ' pressed in the accessory grid acts once (F12 turns the mode over once).
     <Fact>

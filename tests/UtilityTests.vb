@@ -37,6 +37,24 @@ Public Class UtilityTests
         End Using
     End Sub
 
+    ' A name typed over a shown row and saved with F2 in that box is a new row.
+    <Fact>
+    Public Sub PermissionF2InTheFormnameBoxAddsTheTypedName()
+        Sql("REPLACE INTO Personcode (Personcode, Personname) VALUES ('U18', 'Tester')")
+        Sql("DELETE FROM Permission WHERE Usercode='U18'")
+        Sql("INSERT INTO Permission (Usercode, Formname, Canopen, Canadd, Canedit, Candelete, Canprint, Candesign) VALUES ('U18', 'Frm_zonecode', 'Y', 'Y', 'Y', 'Y', 'Y', 'Y')")
+        Using f As New Frm_permission
+            f.Show()
+            f.ComboUsercode.SelectedValue = "U18"
+            Run(f, "GridView_Click")
+            Assert.Equal("E", ChkMode(f.Text))
+            f.ComboFormname.Focus()
+            f.ComboFormname.Text = "Frm_calculator"
+            f.GetType().GetMethod("Frm_permission_KeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f, New KeyEventArgs(Keys.F2)})
+        End Using
+        Assert.Equal(1L, Sql("SELECT COUNT(*) FROM Permission WHERE Usercode='U18' AND Formname='Frm_calculator'"))
+    End Sub
+
     <Fact>
     Public Sub ProgramlogListsOneFormAndClearsOlderRows()
         Sql("DELETE FROM Programlog WHERE Usercode='U18'")
