@@ -316,7 +316,11 @@ Partial Public Class Frm_main
     End Sub
 
     Private Sub ButtonItemWeb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItemWeb.Click
-        Process.Start("http://www.software-vendor.example")
+        Try
+            Process.Start("http://www.software-vendor.example")
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
     End Sub
 
     Private Sub ButtonItemExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItemExit.Click
@@ -491,7 +495,11 @@ Partial Public Class Frm_main
     End Sub
 
     Private Sub BtnQWeb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnQWeb.Click
-        Process.Start("http://www.software-vendor.example")
+        Try
+            Process.Start("http://www.software-vendor.example")
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
     End Sub
 
 #End Region

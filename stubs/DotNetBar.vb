@@ -206,6 +206,8 @@ Namespace DevComponents.DotNetBar
             MyBase.OnCreateControl()
             Controls.Add(mTabs)
             Controls.Add(mBar)
+            ' After a modal dialog Mono leaves it to a window manager to give the form back its focus; where there is none, the ribbon (the form's active control) takes it back.
+            AddHandler EnabledChanged, Sub() If Enabled AndAlso FindForm().ActiveControl Is Me Then Focus()
             AddMenuItems(mBar.Items, QuickToolbarItems)
             For Each tab As RibbonTabItem In Items.OfType(Of RibbonTabItem)()
                 Dim t As RibbonTabItem = tab
