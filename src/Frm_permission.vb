@@ -152,7 +152,6 @@ Public Class Frm_permission
     End Sub
 
     Private Sub Frm_permission_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.F2 And ComboFormname.Focused Then Call ShowPermission()
         If e.KeyCode = Keys.F2 Then Call SaveData()
         If e.KeyCode = Keys.F3 Then Call DeleteData()
         If e.KeyCode = Keys.F4 Then Call ClearText()
@@ -160,8 +159,9 @@ Public Class Frm_permission
     End Sub
 
     ' Lists the user's rows in the grid and shows the flags of the chosen form: Edit mode when the
-    ' row exists, else Add mode with every flag "Y" (what a missing row means).
-    Private Sub ShowPermission()
+    ' row exists, else Add mode with every flag "Y" (what a missing row means). A save takes only the
+    ' mode of the typed name (mModeOnly) and keeps the flags as ticked.
+    Private Sub ShowPermission(Optional ByVal mModeOnly As Boolean = False)
         If mLoading Or ComboUsercode.SelectedValue Is Nothing Then Exit Sub
         Try
             Call NewConnection()
@@ -172,6 +172,7 @@ Public Class Frm_permission
             GridControl.DataSource = dt
             Dim dr() As DataRow = dt.Select("Formname='" & Replace(Trim(ComboFormname.Text), "'", "''") & "'")
             Me.Text = SetMode(mFormtext, If(dr.Length > 0, "Edit", "Add"))
+            If mModeOnly Then Exit Sub
             ChkCanopen.Checked = dr.Length = 0 OrElse dr(0)("Canopen").ToString.ToUpper <> "N"
             ChkCanadd.Checked = dr.Length = 0 OrElse dr(0)("Canadd").ToString.ToUpper <> "N"
             ChkCanedit.Checked = dr.Length = 0 OrElse dr(0)("Canedit").ToString.ToUpper <> "N"
@@ -200,6 +201,7 @@ Public Class Frm_permission
 
     Private Sub SaveData()
         If mCanadd = "N" And mCanedit = "N" Then Exit Sub
+        Call ShowPermission(True)
         Dim mAdd As Boolean = ChkMode(Me.Text) = "A"
         If mAdd And mCanadd = "N" Then Exit Sub
         If Not mAdd And mCanedit = "N" Then Exit Sub

@@ -37,23 +37,38 @@ Public Class UtilityTests
         End Using
     End Sub
 
-    ' A name typed over a shown row and saved with F2 in that box is a new row.
+    ' A name typed over a shown row and saved with F2 in that box is a new row with the ticks as set.
     <Fact>
     Public Sub PermissionF2InTheFormnameBoxAddsTheTypedName()
+        Dim f As Frm_permission = PermissionAfterGridPick("Frm_calculator")
+        f.ComboFormname.Focus()
+        f.ChkCanadd.Checked = False
+        f.ChkCandelete.Checked = False
+        f.GetType().GetMethod("Frm_permission_KeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f, New KeyEventArgs(Keys.F2)})
+        Assert.Equal("YNYNYY", Sql("SELECT CONCAT(Canopen, Canadd, Canedit, Candelete, Canprint, Candesign) FROM Permission WHERE Usercode='U18' AND Formname='Frm_calculator'"))
+    End Sub
+
+    ' The toolbar's save takes no focus, so the box is never left: the typed name still decides Add.
+    <Fact>
+    Public Sub PermissionToolbarSaveAddsANameTypedAfterAGridPick()
+        Dim f As Frm_permission = PermissionAfterGridPick("Frm_readcpuid")
+        Run(f, "ToolStripSave_Click")
+        Assert.Equal(1L, Sql("SELECT COUNT(*) FROM Permission WHERE Usercode='U18' AND Formname='Frm_readcpuid'"))
+    End Sub
+
+    ' User U18 with one row (Frm_zonecode), picked in the grid, and then another name typed.
+    Private Function PermissionAfterGridPick(formname As String) As Frm_permission
         Sql("REPLACE INTO Personcode (Personcode, Personname) VALUES ('U18', 'Tester')")
         Sql("DELETE FROM Permission WHERE Usercode='U18'")
         Sql("INSERT INTO Permission (Usercode, Formname, Canopen, Canadd, Canedit, Candelete, Canprint, Candesign) VALUES ('U18', 'Frm_zonecode', 'Y', 'Y', 'Y', 'Y', 'Y', 'Y')")
-        Using f As New Frm_permission
-            f.Show()
-            f.ComboUsercode.SelectedValue = "U18"
-            Run(f, "GridView_Click")
-            Assert.Equal("E", ChkMode(f.Text))
-            f.ComboFormname.Focus()
-            f.ComboFormname.Text = "Frm_calculator"
-            f.GetType().GetMethod("Frm_permission_KeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f, New KeyEventArgs(Keys.F2)})
-        End Using
-        Assert.Equal(1L, Sql("SELECT COUNT(*) FROM Permission WHERE Usercode='U18' AND Formname='Frm_calculator'"))
-    End Sub
+        Dim f As New Frm_permission
+        f.Show()
+        f.ComboUsercode.SelectedValue = "U18"
+        Run(f, "GridView_Click")
+        Assert.Equal("E", ChkMode(f.Text))
+        f.ComboFormname.Text = formname
+        Return f
+    End Function
 
     <Fact>
     Public Sub ProgramlogListsOneFormAndClearsOlderRows()
