@@ -32,7 +32,7 @@ Partial Public Class Frm_billtax
                 .Open()
             End With
             ' When myRunDoc is "N", no number is proposed and TxtDocno keeps its text.
-            If myRunDoc = "N" Then Exit Sub
+            If myRunDoc = "N" Then myConn.Close() : Exit Sub
             mySql = "Select * From Docno"
             With myCmd
                 .CommandType = CommandType.Text
