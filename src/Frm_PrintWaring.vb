@@ -179,10 +179,12 @@ Public Class Frm_printwaring
                     myConn.Close()
                 End If
             End If
+            mySqldr.Close()
             myConn.Close()
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
             myConn.Close()
         End Try
     End Sub
@@ -499,11 +501,11 @@ Public Class Frm_printwaring
                 ' Contracts whose first overdue Item is not above zero are left out of the list.
                 ' That includes contracts with no overdue rows, where SDate stays 0.
                 If SDate > 0 Then
-                    ' Quan counts the span of item numbers, not the number of rows. For items 3 to
-                    ' 5 that gives 5 - 3 + 1 = 3 instalments, and with Payround 1,500 Totalremain
+                    ' Quan counts the unpaid overdue rows, so a paid instalment between them is
+                    ' not counted. For three such rows with Payround 1,500, Totalremain
                     ' becomes 4,500.
-                    mrow("Quan") = EDate - SDate + 1
-                    mrow("Totalremain") = mDataCode.Tables("Card").Rows(i).Item("Payround") * (EDate - SDate + 1)
+                    mrow("Quan") = mDsBookPC.Tables("Card").Rows.Count
+                    mrow("Totalremain") = mDataCode.Tables("Card").Rows(i).Item("Payround") * mDsBookPC.Tables("Card").Rows.Count
                     mDataset.Tables("Card").Rows.Add(mrow)
                 End If
                 ProgressBar.Value = i
@@ -685,10 +687,10 @@ Public Class Frm_printwaring
                 ProgressBar.Maximum = mDataCode.Tables("Card").Rows.Count
                 ProgressBar.Value = mProduct
                 ' The same rules as ShowArcard apply here. The contract is kept only when SDate is
-                ' above zero, and the amount is Monthpayment times the span of item numbers.
+                ' above zero, and the amount is Monthpayment times the number of unpaid overdue rows.
                 If SDate > 0 Then
-                    mrow("Quan") = EDate - SDate + 1
-                    mrow("Totalremain") = mDataCode.Tables("Card").Rows(i).Item("Monthpayment") * (EDate - SDate + 1)
+                    mrow("Quan") = mDsBookPC.Tables("Card").Rows.Count
+                    mrow("Totalremain") = mDataCode.Tables("Card").Rows(i).Item("Monthpayment") * mDsBookPC.Tables("Card").Rows.Count
                     mDataset.Tables("Card").Rows.Add(mrow)
                 End If
                 ProgressBar.Value = i
