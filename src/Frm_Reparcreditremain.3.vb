@@ -226,7 +226,7 @@ Partial Public Class Frm_reparcreditremain
                 mySqldr.Read()
                 If mySqldr.HasRows = True Then
                     TxtCode1.Text = mySqldr.Item("Personcode")
-                    If mySqldr.Item("Personname") <> "" Then
+                    If Not IsDBNull(mySqldr.Item("Personname")) AndAlso mySqldr.Item("Personname") <> "" Then
                         mDes = mySqldr.Item("Personname")
                     Else
                         mDes = ""
@@ -247,7 +247,7 @@ Partial Public Class Frm_reparcreditremain
                 mySqldr.Read()
                 If mySqldr.HasRows = True Then
                     TxtCode1.Text = mySqldr.Item("Zonecode")
-                    If mySqldr.Item("Zonedes") <> "" Then
+                    If Not IsDBNull(mySqldr.Item("Zonedes")) AndAlso mySqldr.Item("Zonedes") <> "" Then
                         mDes = mySqldr.Item("Zonedes")
                     Else
                         mDes = ""
@@ -255,6 +255,7 @@ Partial Public Class Frm_reparcreditremain
                 End If
                 mySqldr.Close()
             End If
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
