@@ -90,6 +90,7 @@ Partial Public Class Frm_arcard
             ' rows here.
             If mySqldr.HasRows = True Then
                 If MessageBox.Show(mWarningMsg7, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                    mySqldr.Close()
                     Exit Sub
                 End If
             End If
@@ -353,6 +354,8 @@ Partial Public Class Frm_arcard
             ' exception text, then closes the connection. Rows added before the failure stay in
             ' the grid.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            myConn.Close()
+        Finally
             myConn.Close()
         End Try
     End Sub
