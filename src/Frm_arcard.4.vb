@@ -111,6 +111,24 @@ Partial Public Class Frm_arcard
                         ' This closes the reader from the update, or the Select reader when Docno
                         ' has no rows.
                         mySqldr.Close()
+                        myCmd.Parameters.Clear()
+                        strsql = "Select * From  Arcardhead Where Contractno=" & AddParam(TxtContractno.Text)
+                        With myCmd
+                            .CommandType = CommandType.Text
+                            .CommandText = strsql
+                            .Connection = myConn
+                            .Transaction = myTr
+                            mySqldr = .ExecuteReader
+                        End With
+                        mySqldr.Read()
+                        If mySqldr.HasRows = True Then
+                            MessageBox.Show(mDupMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            mySqldr.Close()
+                            myTr.Rollback()
+                            myConn.Close()
+                            Exit Sub
+                        End If
+                        mySqldr.Close()
                     End If
                 End If
                 'Insert Update doc find
@@ -130,10 +148,9 @@ Partial Public Class Frm_arcard
                 End With
                 mySqldr.Read()
                 If mySqldr.HasRows = True Then
-                    ' A NULL in either column cannot be assigned to a String, so it raises an
-                    ' error and the whole save is rolled back.
-                    myTaxID = mySqldr("Artaxid")
-                    myBranchCode = mySqldr("Arbranchcode")
+                    ' A NULL in either column is saved as an empty string.
+                    myTaxID = mySqldr("Artaxid").ToString()
+                    myBranchCode = mySqldr("Arbranchcode").ToString()
                 End If
                 mySqldr.Close()
                 'Find tax area
@@ -200,6 +217,7 @@ Partial Public Class Frm_arcard
                 End With
                 If Trim(TxtRefproduct.Text).Length > 0 Then
                     myCmd.Parameters.Clear()
+                    strsql = ""
                     ' The first character of the stock group picks the table: 1 for Electronic, 2
                     ' for Car, 3 for Property and 4 for Other. The item is marked as sold under
                     ' contract and linked back to this contract number.
@@ -219,13 +237,15 @@ Partial Public Class Frm_arcard
                         strsql = "Update Other Set Arcardtype = '1',Other_stock = 'Y',Refproduct=" & AddParam(TxtContractno.Text) & " "
                         strsql += "Where OtherID = " & AddParam(TxtRefproduct.Text)
                     End If
-                    With myCmd
-                        .CommandType = CommandType.Text
-                        .CommandText = strsql
-                        .Connection = myConn
-                        .Transaction = myTr
-                        .ExecuteNonQuery()
-                    End With
+                    If strsql.Length > 0 Then
+                        With myCmd
+                            .CommandType = CommandType.Text
+                            .CommandText = strsql
+                            .Connection = myConn
+                            .Transaction = myTr
+                            .ExecuteNonQuery()
+                        End With
+                    End If
                 End If
                 ' Rows are read through the focused row, so focus has to start at the first row
                 ' and advance once per pass.
@@ -280,7 +300,7 @@ Partial Public Class Frm_arcard
                 GridViewSecure.MoveFirst()
                 For a = 0 To GridViewSecure.RowCount - 1
                     ' Guarantor rows with an empty SecuID are skipped.
-                    If GridViewSecure.GetFocusedRowCellValue("SecuID") <> "" Then
+                    If "" & GridViewSecure.GetFocusedRowCellValue("SecuID") <> "" Then
                         myCmd.Parameters.Clear()
                         strsql = "INSERT INTO Arcardsecure ( Contractno, SecuID,Secutitle, Secuname, Relations)"
                         strsql += " Values (" & AddParam(TxtContractno.Text) & ","
