@@ -134,8 +134,8 @@ Partial Public Class Frm_arcard
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                Artaxid = mySqldr.Item("Artaxid")
-                Artbranchcode = mySqldr.Item("Arbranchcode")
+                Artaxid = mySqldr.Item("Artaxid").ToString()
+                Artbranchcode = mySqldr.Item("Arbranchcode").ToString()
             End If
             mySqldr.Close()
             'Update head file
@@ -293,7 +293,7 @@ Partial Public Class Frm_arcard
             End With
             GridViewSecure.MoveFirst()
             For i = 0 To GridViewSecure.RowCount - 1
-                If GridViewSecure.GetFocusedRowCellValue("SecuID") <> "" Then
+                If SqlText(GridViewSecure.GetFocusedRowCellValue("SecuID")) <> "" Then
                     Sql = "INSERT INTO Arcardsecure ( Contractno, SecuID,Secutitle, Secuname, Relations)"
                     Sql = Sql & " Values ('" & SqlText(TxtContractno.Text) & "',"
                     Sql = Sql & "'" & SqlText(GridViewSecure.GetFocusedRowCellValue("SecuID")) & "',"
