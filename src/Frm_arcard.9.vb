@@ -72,6 +72,7 @@ Partial Public Class Frm_arcard
         ' The seek form hands back its chosen code in myFormParameterStrA, and a blank or
         ' space-only value means no lookup.
         mForm.ShowDialog(Me)
+        mForm.Dispose()
         'Check Null Character
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowArhistory(myFormParameterStrA)
@@ -147,6 +148,7 @@ Partial Public Class Frm_arcard
                 GridViewSecure.SetFocusedRowCellValue(GridViewSecure.Columns("Secuname"), mySqldr.Item("Arname"))
                 mChkLoop = True
             End If
+            mySqldr.Close()
             myConn.Close()
         Catch ex As Exception
             ' The error is shown and not rethrown, so the caller carries on. Cells written before
@@ -160,6 +162,7 @@ Partial Public Class Frm_arcard
         Dim mForm As New Frm_seekpersoncode
         mForm.Location = New Point(129, 101)
         mForm.ShowDialog(Me)
+        mForm.Dispose()
         'Check Null Character
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowPersoncode(myFormParameterStrA)
@@ -235,6 +238,7 @@ Partial Public Class Frm_arcard
         Dim mForm As New Frm_seekpersoncode
         mForm.Location = New Point(129, 101)
         mForm.ShowDialog(Me)
+        mForm.Dispose()
         'Check Null Character
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowSale(myFormParameterStrA)
@@ -309,6 +313,7 @@ Partial Public Class Frm_arcard
         Dim mForm As New Frm_seekzonecode
         mForm.Location = New Point(129, 101)
         mForm.ShowDialog(Me)
+        mForm.Dispose()
         'Check Null Character
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowZonecode(myFormParameterStrA)
@@ -381,6 +386,7 @@ Partial Public Class Frm_arcard
         Dim mForm As New Frm_seekarhistory
         mForm.Location = New Point(129, 101)
         mForm.ShowDialog(Me)
+        mForm.Dispose()
         'Check Null Character
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowIDCard(myFormParameterStrA)
