@@ -62,10 +62,12 @@ Partial Public Class Frm_arcredit
             ' Both a count of zero payments and a zero loan stop before any query or calculation.
             If TxtPayment.Value = 0 Then
                 MessageBox.Show(mWarningMsg3, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                myConn.Close()
                 Exit Sub
             End If
             If TxtLoan.Value = 0 Then
                 MessageBox.Show(mWarningMsg6, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                myConn.Close()
                 Exit Sub
             End If
             ' OleDb takes positional "?" placeholders, while the other providers bind
@@ -87,6 +89,8 @@ Partial Public Class Frm_arcredit
             mySqldr.Read()
             If mySqldr.HasRows = True Then
                 If MessageBox.Show(mWarningMsg7, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                    mySqldr.Close()
+                    myConn.Close()
                     Exit Sub
                 End If
             End If
@@ -137,7 +141,7 @@ Partial Public Class Frm_arcredit
             Else
                 mYear = TxtFirstpayday.DateTime.Year
             End If
-            mTmpDate = CDate(TxtPayday.Value & "/" & TxtFirstpayday.DateTime.Date.Month & "/" & mYear)
+            mTmpDate = CDate(Math.Min(TxtPayday.Value, DateTime.DaysInMonth(mYear - 543, TxtFirstpayday.DateTime.Date.Month)) & "/" & TxtFirstpayday.DateTime.Date.Month & "/" & mYear)
             mPayminusInstru = 0
             mInterresremain = 0
             mTradepay = 0
@@ -215,7 +219,7 @@ Partial Public Class Frm_arcredit
                         mInterresmonth = TxtMonthpayment.Value - mTradepay
                     Else
                         mLoanpay = mLoanremain
-                        mLoanremain = mLoanremain + mInterresmonth
+                        mLoanremain = 0
                     End If
                 Else
                     mLoanpay = 0
@@ -291,12 +295,18 @@ Partial Public Class Frm_arcredit
                 mTmpDate = DateAdd(DateInterval.Month, 1, mTmpDate)
             Next
             mDaysInMonth = DateTime.DaysInMonth(mTmpDate.Date.Year, mTmpDate.Date.Month)
+            If mTmpDate.Year < 2500 Then
+                mYear = mTmpDate.Year + 543
+            Else
+                mYear = mTmpDate.Year
+            End If
+            mTmpDate = CDate(Math.Min(TxtPayday.Value, mDaysInMonth) & "/" & mTmpDate.Month & "/" & mYear)
 
             'Calculate last card
             mInterresmonth = Math.Round(Math.Round(((Math.Round((mLoanremain * mInterestitem) / 100, 2) * mDaysInMonth) / 365), 2), 2, MidpointRounding.AwayFromZero)
             ' The final instalment pays the whole remaining balance plus its interest, and its
             ' Loanremain is set to 0.
-            mLoanpay = Math.Round(mLoanremain - mInterresmonth, 2, MidpointRounding.AwayFromZero)
+            mLoanpay = Math.Round(mLoanremain, 2, MidpointRounding.AwayFromZero)
             If ComboTaxtype.SelectedIndex = 0 Then
                 If ComboTaxcalctype.SelectedIndex = 0 Then
                     mTaxpay = Math.Round((mInterresmonth * TxtTaxrate.Value) / 100, 2, MidpointRounding.AwayFromZero)
