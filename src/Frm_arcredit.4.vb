@@ -28,7 +28,7 @@ Partial Public Class Frm_arcredit
                 .Open()
             End With
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
-            SQL = "Select * From  Arcredithead Where Contractno='" & TxtContractno.Text & "' "
+            SQL = "Select * From  Arcredithead Where Contractno='" & SqlText(TxtContractno.Text) & "' "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = SQL
@@ -73,11 +73,28 @@ Partial Public Class Frm_arcredit
 
                     End If
                     mySqldr.Close()
+                    SQL = "Select * From  Arcredithead Where Contractno='" & SqlText(TxtContractno.Text) & "' "
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = SQL
+                        .Connection = myConn
+                        .Transaction = myTr
+                        mySqldr = .ExecuteReader
+                    End With
+                    mySqldr.Read()
+                    If mySqldr.HasRows = True Then
+                        MessageBox.Show(mDupMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        mySqldr.Close()
+                        myTr.Rollback()
+                        myConn.Close()
+                        Exit Sub
+                    End If
+                    mySqldr.Close()
                 End If
             End If
             Dim artaxid As String = ""
             Dim arbranchcode As String = ""
-            SQL = "Select * From Arhistory Where IDCard='" & TxtIDCard.Text & "' "
+            SQL = "Select * From Arhistory Where IDCard='" & SqlText(TxtIDCard.Text) & "' "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = SQL
@@ -87,25 +104,25 @@ Partial Public Class Frm_arcredit
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                artaxid = mySqldr("Artaxid")
-                arbranchcode = mySqldr("Arbranchcode")
+                artaxid = mySqldr("Artaxid").ToString()
+                arbranchcode = mySqldr("Arbranchcode").ToString()
             End If
             mySqldr.Close()
             SQL = "INSERT INTO Arcredithead ( Contractno , Days , IDCard, Artitle , Arname, Artaxid, Arbranchcode, Artype, Cardstatus, Stgroup, Refproduct, "
             SQL &= " Quan, Amount, Price, Down, Loan, Interestrate, Payment, Taxtype, Taxrate, Taxcalctype, Interesting, Vat, Totalall, "
             SQL &= " Lowpayment, Monthpayment, Payday, Firstpayday, Paytype, Paytypedes, Personcode, Personname, "
             SQL &= " Zonecode, Zonedes, Salecode, Saledes, Comments, Finetype,Assetcode,Assetdes ) VALUES ("
-            SQL &= "'" & TxtContractno.Text & "',"
+            SQL &= "'" & SqlText(TxtContractno.Text) & "',"
             SQL &= "'" & CheckDate(TxtDays.DateTime) & "',"
-            SQL &= "'" & TxtIDCard.Text & "',"
-            SQL &= "'" & TxtArtitle.Text & "',"
-            SQL &= "'" & TxtArname.Text & "',"
-            SQL &= "'" & artaxid & "',"
-            SQL &= "'" & arbranchcode & "',"
+            SQL &= "'" & SqlText(TxtIDCard.Text) & "',"
+            SQL &= "'" & SqlText(TxtArtitle.Text) & "',"
+            SQL &= "'" & SqlText(TxtArname.Text) & "',"
+            SQL &= "'" & SqlText(artaxid) & "',"
+            SQL &= "'" & SqlText(arbranchcode) & "',"
             SQL &= "'" & Mid(ComboArtype.Text, 1, 1) & "',"
             SQL &= "'" & Mid(ComboCardstatus.Text, 1, 1) & "',"
             SQL &= "'" & Mid(ComboStgroup.Text, 1, 1) & "',"
-            SQL &= "'" & TxtRefproduct.Text & "',"
+            SQL &= "'" & SqlText(TxtRefproduct.Text) & "',"
             SQL &= "" & TxtQuan.Value & ","
             SQL &= "" & TxtAmount.Value & ","
             SQL &= "" & TxtPrice.Value & ","
@@ -124,17 +141,17 @@ Partial Public Class Frm_arcredit
             SQL &= "" & TxtPayday.Value & ","
             SQL &= "'" & CheckDate(TxtFirstpayday.DateTime) & "',"
             SQL &= "'" & Mid(ComboPaytype.Text, 1, 1) & "',"
-            SQL &= "'" & TxtPaytypedes.Text & "',"
-            SQL &= "'" & TxtPersoncode.Text & "',"
-            SQL &= "'" & TxtPersonname.Text & "',"
-            SQL &= "'" & TxtZonecode.Text & "',"
-            SQL &= "'" & TxtZonedes.Text & "',"
-            SQL &= "'" & TxtSalecode.Text & "',"
-            SQL &= "'" & TxtSaledes.Text & "',"
-            SQL &= "'" & TxtComments.Text & "',"
+            SQL &= "'" & SqlText(TxtPaytypedes.Text) & "',"
+            SQL &= "'" & SqlText(TxtPersoncode.Text) & "',"
+            SQL &= "'" & SqlText(TxtPersonname.Text) & "',"
+            SQL &= "'" & SqlText(TxtZonecode.Text) & "',"
+            SQL &= "'" & SqlText(TxtZonedes.Text) & "',"
+            SQL &= "'" & SqlText(TxtSalecode.Text) & "',"
+            SQL &= "'" & SqlText(TxtSaledes.Text) & "',"
+            SQL &= "'" & SqlText(TxtComments.Text) & "',"
             SQL &= "'" & Mid(ComboFinetype.Text, 1, 1) & "',"
-            SQL &= "'" & TxtAssetcode.Text & "',"
-            SQL &= "'" & TxtAssetdes.Text & "' ) "
+            SQL &= "'" & SqlText(TxtAssetcode.Text) & "',"
+            SQL &= "'" & SqlText(TxtAssetdes.Text) & "' ) "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = SQL
@@ -142,22 +159,22 @@ Partial Public Class Frm_arcredit
                 .Transaction = myTr
                 .ExecuteNonQuery()
             End With
-            If Trim(TxtRefproduct.Text).Length > 0 Then
+            If Trim(TxtRefproduct.Text).Length > 0 AndAlso Mid(ComboStgroup.Text, 1, 1) Like "[1-4]" Then
                 If (Mid(ComboStgroup.Text, 1, 1) = "1") Then
-                    SQL = "Update Electronic Set Arcardtype = '2',Electronic_stock = 'Y',Refproduct='" & TxtContractno.Text & "' "
-                    SQL &= "Where Electronic_SN = '" & TxtRefproduct.Text & "'"
+                    SQL = "Update Electronic Set Arcardtype = '2',Electronic_stock = 'Y',Refproduct='" & SqlText(TxtContractno.Text) & "' "
+                    SQL &= "Where Electronic_SN = '" & SqlText(TxtRefproduct.Text) & "'"
                 End If
                 If (Mid(ComboStgroup.Text, 1, 1) = "2") Then
-                    SQL = "Update Car Set Arcardtype = '2',Car_stock = 'Y',Refproduct='" & TxtContractno.Text & "' "
-                    SQL &= "Where Car_machineno = '" & TxtRefproduct.Text & "'"
+                    SQL = "Update Car Set Arcardtype = '2',Car_stock = 'Y',Refproduct='" & SqlText(TxtContractno.Text) & "' "
+                    SQL &= "Where Car_machineno = '" & SqlText(TxtRefproduct.Text) & "'"
                 End If
                 If (Mid(ComboStgroup.Text, 1, 1) = "3") Then
-                    SQL = "Update Property Set Arcardtype = '2',Property_stock = 'Y',Refproduct='" & TxtContractno.Text & "' "
-                    SQL &= "Where PropertyID = '" & TxtRefproduct.Text & "'"
+                    SQL = "Update Property Set Arcardtype = '2',Property_stock = 'Y',Refproduct='" & SqlText(TxtContractno.Text) & "' "
+                    SQL &= "Where PropertyID = '" & SqlText(TxtRefproduct.Text) & "'"
                 End If
                 If (Mid(ComboStgroup.Text, 1, 1) = "4") Then
-                    SQL = "Update Other Set Arcardtype = '2',Other_stock = 'Y',Refproduct='" & TxtContractno.Text & "' "
-                    SQL &= "Where OtherID = '" & TxtRefproduct.Text & "'"
+                    SQL = "Update Other Set Arcardtype = '2',Other_stock = 'Y',Refproduct='" & SqlText(TxtContractno.Text) & "' "
+                    SQL &= "Where OtherID = '" & SqlText(TxtRefproduct.Text) & "'"
                 End If
                 With myCmd
                     .CommandType = CommandType.Text
@@ -173,7 +190,7 @@ Partial Public Class Frm_arcredit
                     If IsDBNull(GridViewCard.GetFocusedRowCellValue("Daypay")) Then
                         SQL = "INSERT INTO Arcreditdetail ( Contractno, Item, Dateline, Dayinmonth, Totalday, RefNo, Refdoctax,  "
                         SQL &= " Loanpay, Interrespay, Tradepay, Taxpay, Paymoney, Finemoney, Loanremain,"
-                        SQL &= " Interresremain,Taxremain, Allremain, Status,Interestitem ) Values ('" & TxtContractno.Text & "',"
+                        SQL &= " Interresremain,Taxremain, Allremain, Status,Interestitem ) Values ('" & SqlText(TxtContractno.Text) & "',"
                         SQL &= "" & "" & GridViewCard.GetFocusedRowCellValue("Item") & ","
                         SQL &= "'" & CheckDate(GridViewCard.GetFocusedRowCellValue("Dateline")) & "',"
                         SQL &= "" & "" & GridViewCard.GetFocusedRowCellValue("Dayinmonth") & ","
@@ -195,7 +212,7 @@ Partial Public Class Frm_arcredit
                     Else
                         SQL = "INSERT INTO Arcreditdetail ( Contractno, Item, Dateline, Daypay, Dayinmonth, Totalday,RefNo,Refdoctax, "
                         SQL &= " Loanpay, Interrespay, Tradepay, Taxpay, Paymoney, Finemoney, Loanremain, "
-                        SQL &= " Interresremain,Taxremain, Allremain,Status,Interestitem ) Values ('" & TxtContractno.Text & "',"
+                        SQL &= " Interresremain,Taxremain, Allremain,Status,Interestitem ) Values ('" & SqlText(TxtContractno.Text) & "',"
                         SQL &= "" & "" & GridViewCard.GetFocusedRowCellValue("Item") & ","
                         SQL &= "'" & CheckDate(GridViewCard.GetFocusedRowCellValue("Dateline")) & "',"
                         SQL &= "'" & CheckDate(GridViewCard.GetFocusedRowCellValue("Daypay")) & "',"
@@ -230,13 +247,13 @@ Partial Public Class Frm_arcredit
 
             GridViewSecure.MoveFirst()
             For i As Integer = 0 To GridViewSecure.RowCount - 1
-                If GridViewSecure.GetFocusedRowCellValue("SecuID") <> "" Then
+                If SqlText(GridViewSecure.GetFocusedRowCellValue("SecuID")) <> "" Then
                     SQL = "INSERT INTO Arcreditsecure ( Contractno, SecuID,Secutitle, Secuname, Relations)"
-                    SQL &= " Values ( '" & TxtContractno.Text & "',"
-                    SQL &= "'" & GridViewSecure.GetFocusedRowCellValue("SecuID") & "',"
-                    SQL &= "'" & GridViewSecure.GetFocusedRowCellValue("Secutitle") & "',"
-                    SQL &= "'" & GridViewSecure.GetFocusedRowCellValue("Secuname") & "',"
-                    SQL &= "'" & GridViewSecure.GetFocusedRowCellValue("Relations") & "') "
+                    SQL &= " Values ( '" & SqlText(TxtContractno.Text) & "',"
+                    SQL &= "'" & SqlText(GridViewSecure.GetFocusedRowCellValue("SecuID")) & "',"
+                    SQL &= "'" & SqlText(GridViewSecure.GetFocusedRowCellValue("Secutitle")) & "',"
+                    SQL &= "'" & SqlText(GridViewSecure.GetFocusedRowCellValue("Secuname")) & "',"
+                    SQL &= "'" & SqlText(GridViewSecure.GetFocusedRowCellValue("Relations")) & "') "
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = SQL
@@ -253,7 +270,7 @@ Partial Public Class Frm_arcredit
             For i As Integer = 0 To GridViewInterest.RowCount - 1
                 If GridViewInterest.GetFocusedRowCellValue("Interest") > 0 Then
                     SQL = "INSERT INTO Arcreditinterest ( Contractno, Items,Interest, Itemstart)"
-                    SQL &= " Values ( '" & TxtContractno.Text & "',"
+                    SQL &= " Values ( '" & SqlText(TxtContractno.Text) & "',"
                     SQL &= "" & i + 1 & ","
                     SQL &= "'" & GridViewInterest.GetFocusedRowCellValue("Interest") & "',"
                     SQL &= "'" & GridViewInterest.GetFocusedRowCellValue("Itemstart") & "') "
