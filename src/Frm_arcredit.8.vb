@@ -75,19 +75,20 @@ Partial Public Class Frm_arcredit
                 ' The title switches to Edit mode only when a contract was found.
                 Me.Text = SetMode(mFormtext, "Edit")
 
-                ' Every column is assigned without a DBNull check. A null in any field throws,
-                ' jumps to the Catch, and leaves the form only partly filled.
+                ' Text columns read a null as an empty string. The other columns are assigned
+                ' without a DBNull check; a null in one of them throws, jumps to the Catch, and
+                ' leaves the form only partly filled.
                 TxtContractno.Text = mySqldr.Item("Contractno")
                 TxtDays.DateTime = mySqldr.Item("Days")
-                TxtIDCard.Text = mySqldr.Item("IDCard")
-                TxtArtitle.Text = mySqldr.Item("Artitle")
-                TxtArname.Text = mySqldr.Item("Arname")
-                ComboArtype.Text = mySqldr.Item("Artype")
+                TxtIDCard.Text = mySqldr.Item("IDCard") & ""
+                TxtArtitle.Text = mySqldr.Item("Artitle") & ""
+                TxtArname.Text = mySqldr.Item("Arname") & ""
+                ComboArtype.Text = mySqldr.Item("Artype") & ""
                 ' Stored codes here are 1-based while SelectedIndex is 0-based, so code 1 selects
                 ' the first item. A stored 0 gives index -1, which clears the selection.
                 ComboCardstatus.SelectedIndex = mySqldr.Item("Cardstatus") - 1
                 ComboStgroup.SelectedIndex = mySqldr.Item("Stgroup") - 1
-                TxtRefproduct.Text = mySqldr.Item("Refproduct")
+                TxtRefproduct.Text = mySqldr.Item("Refproduct") & ""
                 TxtQuan.Value = mySqldr.Item("Quan")
                 TxtAmount.Value = mySqldr.Item("Amount")
                 TxtPrice.Value = mySqldr.Item("Price")
@@ -110,21 +111,21 @@ Partial Public Class Frm_arcredit
                 TxtPayday.Value = mySqldr.Item("Payday")
                 TxtFirstpayday.DateTime = mySqldr.Item("Firstpayday")
                 ComboPaytype.SelectedIndex = mySqldr.Item("Paytype") - 1
-                TxtPaytypedes.Text = mySqldr.Item("Paytypedes")
+                TxtPaytypedes.Text = mySqldr.Item("Paytypedes") & ""
 
-                TxtPersoncode.Text = mySqldr.Item("Personcode")
-                TxtPersonname.Text = mySqldr.Item("Personname")
-                TxtZonecode.Text = mySqldr.Item("Zonecode")
-                TxtZonedes.Text = mySqldr.Item("Zonedes")
-                TxtSalecode.Text = mySqldr.Item("Salecode")
-                TxtSaledes.Text = mySqldr.Item("Saledes")
-                TxtComments.Text = mySqldr.Item("Comments")
+                TxtPersoncode.Text = mySqldr.Item("Personcode") & ""
+                TxtPersonname.Text = mySqldr.Item("Personname") & ""
+                TxtZonecode.Text = mySqldr.Item("Zonecode") & ""
+                TxtZonedes.Text = mySqldr.Item("Zonedes") & ""
+                TxtSalecode.Text = mySqldr.Item("Salecode") & ""
+                TxtSaledes.Text = mySqldr.Item("Saledes") & ""
+                TxtComments.Text = mySqldr.Item("Comments") & ""
 
                 ' Finetype is used as the index with no offset, so a stored 0 selects the first
                 ' item.
                 ComboFinetype.SelectedIndex = mySqldr.Item("Finetype")
-                TxtAssetcode.Text = mySqldr.Item("Assetcode")
-                TxtAssetdes.Text = mySqldr.Item("Assetdes")
+                TxtAssetcode.Text = mySqldr.Item("Assetcode") & ""
+                TxtAssetdes.Text = mySqldr.Item("Assetdes") & ""
 
                 ' Command for query data from table ARCREDIT (Detail)
                 mySqldr.Close()
