@@ -13,6 +13,7 @@ Partial Public Class Frm_arhistory
         Dim f As New Frm_seekcardtype
         f.Location = New Point(129, 101)
         f.ShowDialog(Me)
+        f.Dispose()
         ' myFormParameterStrA is read after the dialog closes, and an empty value means nothing
         ' was picked.
         If Trim(myFormParameterStrA).Length > 0 Then
@@ -74,6 +75,7 @@ Partial Public Class Frm_arhistory
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
             myConn.Close()
         End Try
     End Sub
@@ -120,10 +122,9 @@ Partial Public Class Frm_arhistory
 
 #Region "Calculate Age"
     Private Sub TxtArbirthday_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtArbirthday.Leave
-        ' DateDiff with "yyyy" counts calendar-year boundaries crossed, not birthdays passed.
-        ' Someone born in December and checked in January of the next year gets 1 at barely a
-        ' month old.
-        TxtArage.Value = DateDiff("yyyy", TxtArbirthday.DateTime, Now.Date)
+        ' DateDiff with "yyyy" counts calendar-year boundaries crossed, so one year is taken off
+        ' when this year's birthday has not come yet.
+        TxtArage.Value = DateDiff("yyyy", TxtArbirthday.DateTime, Now.Date) - If(TxtArbirthday.DateTime.Date.AddYears(CInt(DateDiff("yyyy", TxtArbirthday.DateTime, Now.Date))) > Now.Date, 1, 0)
     End Sub
 #End Region
 
@@ -148,7 +149,7 @@ Partial Public Class Frm_arhistory
         ' as the pin label.
         If Trim(TxtLatitude.Text).Length > 0 And Trim(TxtLongitude.Text).Length > 0 Then
             If Trim(TxtArname.Text).Length > 0 Then
-                drsURL = "http://maps.google.com/maps?q=" & TxtLatitude.Text & "," & TxtLongitude.Text & "(" & TxtArname.Text & ")"
+                drsURL = "http://maps.google.com/maps?q=" & TxtLatitude.Text & "," & TxtLongitude.Text & "(" & Uri.EscapeDataString(TxtArname.Text) & ")"
             Else
                 drsURL = "http://maps.google.com/maps?q=" & TxtLatitude.Text & "," & TxtLongitude.Text & ""
             End If
@@ -178,6 +179,7 @@ Partial Public Class Frm_arhistory
         If OpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             mPathfile = OpenFileDialog.FileName
             If mPathfile.Length > 0 Then
+                ClearPicture()
                 'อ่านไฟล์ทั้งหมดมาเก็บไว้ 
                 Dim barrdata() As Byte = ReadAllBytes(mPathfile)
                 ' 153600 bytes is 150 x 1024, so larger files get the offer to shrink.
@@ -209,7 +211,7 @@ Partial Public Class Frm_arhistory
         If Picture.Image Is Nothing Then Exit Sub
         ' The question is only asked when a picture is shown.
         If MessageBox.Show(mDeletePicture, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
-        Picture.Image = Nothing
+        ClearPicture()
         mPathfile = ""
     End Sub
 #End Region
@@ -343,7 +345,12 @@ Partial Public Class Frm_arhistory
     Private Sub TimerSmartcard_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerSmartcard.Tick
         ' The timer is stopped first so each reader launch produces a single read.
         TimerSmartcard.Enabled = False
-        ReadTextNationID()
+        Try
+            ReadTextNationID()
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End Try
 
         ' The photo and history are loaded only when the card read gave a tax ID.
         If Trim(TxtArtaxid.Text).Length > 0 Then
@@ -379,7 +386,7 @@ Partial Public Class Frm_arhistory
                 TxtAraddr2_raw.Text = Trim(text_brr(12))
                 TxtAraddr.Text = Trim(text_brr(11))
                 TxtAraddr2.Text = Trim(text_brr(12))
-                TxtArage.Value = DateDiff("yyyy", TxtArbirthday.DateTime, Now.Date)
+                TxtArage.Value = DateDiff("yyyy", TxtArbirthday.DateTime, Now.Date) - If(TxtArbirthday.DateTime.Date.AddYears(CInt(DateDiff("yyyy", TxtArbirthday.DateTime, Now.Date))) > Now.Date, 1, 0)
 
                 ' The card's sex code is 1-based and the combo index is 0-based, so code 1 selects
                 ' the first entry and 2 the second.
@@ -387,14 +394,19 @@ Partial Public Class Frm_arhistory
                 sex_id -= 1
                 ComboArsex.SelectedIndex = Int(sex_id)
             Else
-                ' On an "Error" line only the identity, name and raw address fields are cleared.
-                ' The card-address, birth date and expiry fields keep their previous values.
+                ' On an "Error" line the identity, name, address, birth date, age and expiry
+                ' fields are cleared.
                 TxtIDCard.Text = ""
                 TxtArtaxid.Text = ""
                 TxtArtitle.Text = ""
                 TxtArname.Text = ""
                 TxtAraddr1_raw.Text = ""
                 TxtAraddr2_raw.Text = ""
+                TxtAraddr.Text = ""
+                TxtAraddr2.Text = ""
+                TxtArbirthday.DateTime = Date.Now
+                TxtCardexp.DateTime = Date.Now
+                TxtArage.Value = 0
                 ComboArsex.SelectedIndex = 0
             End If
 
