@@ -359,6 +359,8 @@ Partial Public Class Frm_arhistory
 
                 Else
                     dtr("Interesting") = 0
+                    dtr("Loanpay") = 0
+                    dtr("Interrespay") = 0
                 End If
                 mySqldr.Close()
 
