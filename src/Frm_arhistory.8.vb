@@ -14,7 +14,9 @@ Partial Public Class Frm_arhistory
         Dim serializedImageData() As Byte = CType(imageObj, Byte())
         Dim MemoryStream As System.IO.MemoryStream = New System.IO.MemoryStream(serializedImageData)
         Using MemoryStream
-            Return Image.FromStream(MemoryStream)
+            Using loadedImage As Image = Image.FromStream(MemoryStream)
+                Return New Bitmap(loadedImage)
+            End Using
         End Using
     End Function
     Private Sub ToolStripPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripPrint.Click
