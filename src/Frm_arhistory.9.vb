@@ -411,6 +411,8 @@ Partial Public Class Frm_arhistory
                     Else
 
                         myrow("Interesting") = 0
+                        myrow("Loanpay") = 0
+                        myrow("Interrespay") = 0
 
                     End If
                     mySqldr.Close()
