@@ -35,7 +35,7 @@ Partial Public Class Frm_bill
             myConn.ConnectionString = myStrConn : myConn.Open()
 
             ' With myRunDoc "N", TxtDocno keeps whatever it already holds.
-            If myRunDoc = "N" Then Exit Sub
+            If myRunDoc = "N" Then myConn.Close() : Exit Sub
 
             mySql$ = "Select * From Docno"
             With myCmd
