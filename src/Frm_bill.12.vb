@@ -4,7 +4,7 @@ Partial Public Class Frm_bill
     Private Sub GridViewDetail_CellValueChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GridViewDetail.CellValueChanged
         If mChkLoop = False  Then Exit Sub
 
-        If e.Column.Name = "Paytype" Then
+        If e.Column.Name = "Paytype" AndAlso Me.GridViewDetail.GetFocusedRowCellValue("Paytype") IsNot Nothing AndAlso Not IsDBNull(Me.GridViewDetail.GetFocusedRowCellValue("Paytype")) Then
             Dim i As Integer = 0
             Dim str As String = ""
             ' Finds the leftmost "=" in the value, ignoring the last character, and keeps
