@@ -733,6 +733,7 @@ Partial Public Class Frm_bill
             myConn.Close()
         Finally
             mChkLoop = True
+            myConn.Close()
         End Try
 
     End Sub
