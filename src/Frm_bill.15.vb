@@ -613,6 +613,7 @@ Partial Public Class Frm_bill
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
         Finally
+            myConn.Close()
             mChkLoop = True
         End Try
     End Sub
