@@ -123,7 +123,7 @@ Partial Public Class Frm_bill
             End With
             Dim TotalDepositAmt, TmpDepositAmt, TmpCutDepositAmt, TmpDepositRemainAmt As Decimal
             Dim TmpDepositSta As String = ""
-            For j = 0 To i
+            For j = 0 To i - 1
                 SqlStr = "Select * From Depositdetail Where Contractno=@Contractno And Item=" & TmpItemref(j) & " "
                 With myModule.myCmd
                     .CommandType = CommandType.Text
