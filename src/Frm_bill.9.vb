@@ -235,7 +235,8 @@ Partial Public Class Frm_bill
 
                 ' The first row gives the start item and the per-installment amounts used for the
                 ' whole range. The end item is the Item of row Qend2 - 1, or of the last row when
-                ' there are fewer rows. So the range never runs past what the deposit covers.
+                ' there are fewer rows, and never below the first row. So the range never runs
+                ' past what the deposit covers, except that the first row is always included.
                 For i As Integer = 0 To vwChk.Rows.Count - 1
                     If i = 0 Then
                         mBegin = vwChk.Rows(i)("Item")
@@ -244,7 +245,7 @@ Partial Public Class Frm_bill
                         Interrespay = vwChk.Rows(i)("Interres_pay")
                         Taxpay = vwChk.Rows(i)("Vat_pay")
                     End If
-                    If i <= Qend2 - 1 Then
+                    If i = 0 OrElse i <= Qend2 - 1 Then
                         mEnd = vwChk.Rows(i)("Item")
                         GridViewDetail.SetFocusedRowCellValue(GridViewDetail.Columns("Itemend"), mEnd)
                     End If
@@ -494,7 +495,7 @@ Partial Public Class Frm_bill
                         Interrespay = vwChk.Rows(i)("Interrespay")
                         Taxpay = vwChk.Rows(i)("Taxpay")
                     End If
-                    If i <= Qend2 - 1 Then
+                    If i = 0 OrElse i <= Qend2 - 1 Then
                         mEnd = vwChk.Rows(i)("Item")
                         GridViewDetail.SetFocusedRowCellValue(GridViewDetail.Columns("Itemend"), mEnd)
                     End If
@@ -643,6 +644,7 @@ Partial Public Class Frm_bill
             myConn.Close()
         Finally
             mChkLoop = True
+            myConn.Close()
         End Try
     End Sub
 
