@@ -86,7 +86,9 @@ Partial Public Class Frm_bill
             End If
             '-------------------------------
 
-            decTmp = Math.Round(MyDs.Tables("View_bill").Rows(0).Item("Totalall"), 2)
+            If MyDs.Tables("View_bill").Rows.Count > 0 Then
+                decTmp = Math.Round(MyDs.Tables("View_bill").Rows(0).Item("Totalall"), 2)
+            End If
             ' ComboArtype "N" uses the Rep_billtmp template; any other value uses Rep_bill.
             If ComboArtype.Text = "N" Then
                 myFile = myReportPath & "\Rep_billtmp.mrt"
@@ -306,7 +308,10 @@ Partial Public Class Frm_bill
                 .Open()
             End With
             '------------
-            If myRunDoc = "N" Then Exit Sub
+            If myRunDoc = "N" Then
+                myConn.Close()
+                Exit Sub
+            End If
 
             ' This point is reached only when myRunDoc is not "N".
             mySql = "Select * From Docno"
