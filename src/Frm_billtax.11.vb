@@ -637,6 +637,7 @@ Partial Public Class Frm_billtax
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
         Finally
+            If myConn.State = ConnectionState.Open Then myConn.Close()
             mChkLoop = True
         End Try
     End Sub
