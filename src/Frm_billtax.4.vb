@@ -120,6 +120,16 @@ Partial Public Class Frm_billtax
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
                     ResetSqlParams()
+                    ' Writes the counter to itself first so its rows stay locked until commit;
+                    ' another save then waits here and reads the counter only after this one ends.
+                    mSql = "Update Docno Set Billtaxdocrun=Billtaxdocrun"
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mSql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
                     mSql = "Select * From Docno"
                     With myCmd
                         .CommandType = CommandType.Text
