@@ -41,6 +41,11 @@ Partial Public Class Frm_billtax
         mFlag = 0
         mRow = 0
         Do While mySqldr.Read
+            If mFlag >= UBound(mPaytypeA) Then
+                ReDim Preserve mPaytypeA(UBound(mPaytypeA) * 2)
+                ReDim Preserve mItemA(UBound(mPaytypeA))
+                ReDim Preserve mItemendA(UBound(mPaytypeA))
+            End If
             mPaytypeA(mFlag) = mySqldr.Item("Paytype")
             mItemA(mFlag) = mySqldr.Item("Item")
             mItemendA(mFlag) = mySqldr.Item("Itemend")
