@@ -73,6 +73,7 @@ Partial Public Class Frm_billtax
                 If mySqldr.Item("Artype") = "N" Then
                     If MessageBox.Show(mWarningMsg5, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                         mySqldr.Close()
+                        myConn.Close()
                         Exit Sub
                     End If
                 End If
@@ -205,7 +206,9 @@ Partial Public Class Frm_billtax
 
             ' The total is rounded to 2 places before it is spelled out, e.g. 1234.567 becomes
             ' 1234.57. Math.Round uses banker's rounding, so 1234.565 gives 1234.56.
-            Mbahtpay = Math.Round(mMybillData.Tables("View_billtax").Rows(0)("Totalall"), 2)
+            If mMybillData.Tables("View_billtax").Rows.Count > 0 Then
+                Mbahtpay = Math.Round(mMybillData.Tables("View_billtax").Rows(0)("Totalall"), 2)
+            End If
             ReportPath = myReportPath & "\Rep_billtax.mrt"
 
             With MyMRTReport
