@@ -561,6 +561,7 @@ Partial Public Class Frm_billtax
             myConn.Close()
         Finally
             mChkLoop = True
+            myConn.Close()
         End Try
 
 
