@@ -74,6 +74,16 @@ Partial Public Class Frm_billtaxcalc
             ' share this one transaction. A failure on any row rolls back all of them, including
             ' the counter increments.
             myTr = myConn.BeginTransaction(System.Data.IsolationLevel.ReadCommitted)
+            ' Writes the counter to itself so its rows stay locked until commit; another save then
+            ' waits here and reads the counter only after this one ends.
+            SqlAr = "Update Docno Set Billtaxdocrun=Billtaxdocrun"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = SqlAr
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+            End With
             ' The grid's focused row must track i, because the header values below come from
             ' GetFocusedRowCellValue.
             GridView.MoveFirst()
@@ -186,7 +196,7 @@ Partial Public Class Frm_billtaxcalc
                         If Mid(GridViewDetail.GetRowCellValue(d, GridViewDetail.Columns("Paytype")), 1, 2) = "01" Then
                             ' Cardtype "1" stamps Arcarddetail; any other value stamps
                             ' Arcreditdetail.
-                            If GridView.GetRowCellValue(i, GridView.Columns("Cardtype")) = "1" Then
+                            If GridView.GetFocusedRowCellValue("Cardtype") = "1" Then
                                 myCmd.Parameters.Clear()
                                 SqlAr = "Update Arcarddetail Set Refdoctax=" & AddParameter(Convert.ToString(runtext)) & " "
                                 SqlAr = SqlAr & " Where Contractno=" & AddParameter(Convert.ToString(GridView.GetFocusedRowCellValue("Contractno"))) & " And "
