@@ -688,6 +688,7 @@ Partial Public Class Frm_billtaxcalc
             myConn.Close()
         Finally
             mChkLoop = True
+            If myConn.State = ConnectionState.Open Then myConn.Close()
         End Try
 
     End Sub
