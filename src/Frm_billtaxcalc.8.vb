@@ -223,6 +223,9 @@ Partial Public Class Frm_billtaxcalc
             ' Errors are shown with the mErrorMsg prefix and not rethrown.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then
+                mySqldr.Close()
+            End If
             mChkLoop = True
         End Try
     End Sub
