@@ -202,25 +202,42 @@ Partial Public Class Frm_car
                     .Parameters.AddWithValue("@Car_machineno", SeekCode)
                     mySqldr = .ExecuteReader
                 End With
-                ' Read's result is not checked, so a car with no CarOwn row raises an error into
-                ' the Catch.
-                mySqldr.Read()
-                TxtPersonocc.Text = mySqldr.Item("Personocc")
-                TxtPersonoccname.Text = mySqldr.Item("Personoccname")
-                TxtOwntitle.Text = mySqldr.Item("Owntitle")
-                TxtOwnname.Text = mySqldr.Item("Ownname")
-                TxtOwnaddr1.Text = mySqldr.Item("Ownaddr1")
-                TxtOwnaddr2.Text = mySqldr.Item("Ownaddr2")
-                TxtOwntel.Text = mySqldr.Item("Owntel")
-                TxtOwnidcard.Text = mySqldr.Item("Ownidcard")
-                TxtOwnicardexp.Text = mySqldr.Item("Ownicardexp")
-                TxtGivetitle.Text = mySqldr.Item("Givetitle")
-                TxtGivename.Text = mySqldr.Item("Givename")
-                TxtGiveaddr1.Text = mySqldr.Item("Giveaddr1")
-                TxtGiveaddr2.Text = mySqldr.Item("Giveaddr2")
-                TxtGivetel.Text = mySqldr.Item("Givetel")
-                TxtGiveidcard.Text = mySqldr.Item("Giveidcard")
-                TxtGiveidcardexp.Text = mySqldr.Item("Giveidcardexp")
+                ' A car with no CarOwn row gets empty owner fields.
+                If mySqldr.Read() Then
+                    TxtPersonocc.Text = mySqldr.Item("Personocc")
+                    TxtPersonoccname.Text = mySqldr.Item("Personoccname")
+                    TxtOwntitle.Text = mySqldr.Item("Owntitle")
+                    TxtOwnname.Text = mySqldr.Item("Ownname")
+                    TxtOwnaddr1.Text = mySqldr.Item("Ownaddr1")
+                    TxtOwnaddr2.Text = mySqldr.Item("Ownaddr2")
+                    TxtOwntel.Text = mySqldr.Item("Owntel")
+                    TxtOwnidcard.Text = mySqldr.Item("Ownidcard")
+                    TxtOwnicardexp.Text = mySqldr.Item("Ownicardexp")
+                    TxtGivetitle.Text = mySqldr.Item("Givetitle")
+                    TxtGivename.Text = mySqldr.Item("Givename")
+                    TxtGiveaddr1.Text = mySqldr.Item("Giveaddr1")
+                    TxtGiveaddr2.Text = mySqldr.Item("Giveaddr2")
+                    TxtGivetel.Text = mySqldr.Item("Givetel")
+                    TxtGiveidcard.Text = mySqldr.Item("Giveidcard")
+                    TxtGiveidcardexp.Text = mySqldr.Item("Giveidcardexp")
+                Else
+                    TxtPersonocc.Text = ""
+                    TxtPersonoccname.Text = ""
+                    TxtOwntitle.Text = ""
+                    TxtOwnname.Text = ""
+                    TxtOwnaddr1.Text = ""
+                    TxtOwnaddr2.Text = ""
+                    TxtOwntel.Text = ""
+                    TxtOwnidcard.Text = ""
+                    TxtOwnicardexp.Text = ""
+                    TxtGivetitle.Text = ""
+                    TxtGivename.Text = ""
+                    TxtGiveaddr1.Text = ""
+                    TxtGiveaddr2.Text = ""
+                    TxtGivetel.Text = ""
+                    TxtGiveidcard.Text = ""
+                    TxtGiveidcardexp.Text = ""
+                End If
                 mySqldr.Close()
                 'end main
                 '******************************************
