@@ -58,7 +58,7 @@ Partial Public Class Frm_car
         OpenFileDialog.Filter = "Jpg files (*.jpg)|*.jpg|Bitmap files(*.bmp)|*.bmp|Gif files(*.gif)|*.gif|All files (*.*)|*.*"
         ' FilterIndex is 1-based, so JPG files are shown first.
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
+        If OpenFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         ' Nothing is written to the row unless a file name is set.
         If OpenFileDialog.FileName.Length > 0 Then
@@ -73,9 +73,9 @@ Partial Public Class Frm_car
     End Sub
 
     Private Sub BtnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRefresh.Click
-        Dim Optionpathx As String = GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath"))
+        Dim Optionpathx As String = Convert.ToString(GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath")))
         ' An empty path leaves the current image on screen.
-        If Len(Optionpathx) > 0 Then Picture.Image = System.Drawing.Image.FromFile(Optionpathx)
+        If Len(Optionpathx) > 0 Then ShowPicture(Optionpathx)
     End Sub
 
     Private Sub BtnAdditempic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdditempic.Click
@@ -93,8 +93,14 @@ Partial Public Class Frm_car
     End Sub
 
     Private Sub GridView_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridView.Click
-        Dim Optionpathx As String = GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath"))
-        If Len(Optionpathx) > 0 Then Picture.Image = System.Drawing.Image.FromFile(Optionpathx)
+        Dim Optionpathx As String = Convert.ToString(GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath")))
+        If Len(Optionpathx) > 0 Then ShowPicture(Optionpathx)
+    End Sub
+
+    Private Sub ShowPicture(ByVal path As String)
+        Dim oldImage As System.Drawing.Image = Picture.Image
+        Picture.Image = System.Drawing.Image.FromFile(path)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Sub GridView_CustomRowCellEdit(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.CustomRowCellEditEventArgs) Handles GridView.CustomRowCellEdit
@@ -102,7 +108,7 @@ Partial Public Class Frm_car
         ' The cell may hold DBNull, which is checked before the value is turned into a string; an
         ' empty path loads nothing.
         If Not IsDBNull(GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath"))) Then path = GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath"))
-        If path <> "" Then Picture.Image = System.Drawing.Image.FromFile(path)
+        If path <> "" Then ShowPicture(path)
     End Sub
 
     Private Sub BtnCopyOwn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCopyOwn.Click
