@@ -25,6 +25,15 @@ Partial Public Class Frm_car
     End Function
 
     ''' <summary>
+    ''' Gives the unquoted SQL form of a numeric cell value. Nothing, DBNull and blank text become 0,
+    ''' the columns' default. A point is the decimal separator whatever the culture.
+    ''' </summary>
+    Private Function SqlNumber(ByVal value As Object) As String
+        If value Is Nothing OrElse IsDBNull(value) OrElse Trim(CStr(value)).Length = 0 Then Return "0"
+        Return Convert.ToString(value, Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    ''' <summary>
     ''' Saves the form's car record and replaces its picture, accessory and owner rows in one
     ''' transaction, so a failure leaves none of them changed.
     ''' </summary>
@@ -126,13 +135,13 @@ Partial Public Class Frm_car
             mySql = mySql & "Comments='" & SqlText(TxtComments.Text) & "',"
             mySql = mySql & "Refproduct='" & SqlText(TxtRefproduct.Text) & "',"
             mySql = mySql & " Arcardtype='" & SqlText(Mid(ComboArcardtype.Text, 1, 1)) & "',"
-            mySql = mySql & "Car_cost=" & TxtCar_cost.Value & ","
-            mySql = mySql & "Other_cost=" & TxtOther_cost.Value & ","
-            mySql = mySql & "Free_cost=" & TxtFree_cost.Value & ","
-            mySql = mySql & "Broker=" & TxtBroker.Value & ","
-            mySql = mySql & "Totalcost=" & TxtTotalcost.Value & ","
-            mySql = mySql & "Totalprice=" & TxtTotalprice.Value & ","
-            mySql = mySql & "Profit=" & TxtProfit.Value & ","
+            mySql = mySql & "Car_cost=" & SqlNumber(TxtCar_cost.Value) & ","
+            mySql = mySql & "Other_cost=" & SqlNumber(TxtOther_cost.Value) & ","
+            mySql = mySql & "Free_cost=" & SqlNumber(TxtFree_cost.Value) & ","
+            mySql = mySql & "Broker=" & SqlNumber(TxtBroker.Value) & ","
+            mySql = mySql & "Totalcost=" & SqlNumber(TxtTotalcost.Value) & ","
+            mySql = mySql & "Totalprice=" & SqlNumber(TxtTotalprice.Value) & ","
+            mySql = mySql & "Profit=" & SqlNumber(TxtProfit.Value) & ","
             mySql = mySql & "Car_stock='" & SqlText(Mid(ComboCar_stock.Text, 1, 1)) & "',"
             mySql = mySql & "Car_locationcode='" & SqlText(TxtCar_locationcode.Text) & "',"
             mySql = mySql & "Car_locationdes='" & SqlText(TxtCar_locationdes.Text) & "' "
@@ -166,7 +175,7 @@ Partial Public Class Frm_car
             For i = 0 To GridView.RowCount - 1
                 ' Rows with no description are skipped, but Item still comes from the row index.
                 ' If rows 0 and 2 are filled, they get items 1 and 3.
-                If GridView.GetFocusedRowCellValue("Picturedes") <> "" Then
+                If Convert.ToString(GridView.GetFocusedRowCellValue("Picturedes")) <> "" Then
                     mySql = "Insert Into Carpicture(Car_machineno,Item,Picturedes,Picturepath)"
                     mySql = mySql & " Values ('" & SqlText(TxtCar_machineno.Text) & "',"
                     mySql = mySql & "" & i + 1 & ","
@@ -217,9 +226,9 @@ Partial Public Class Frm_car
                     mySql = mySql & "'" & SqlText(GridViewCaraccs.GetFocusedRowCellValue("Accsdes")) & "',"
                     mySql = mySql & "'" & SqlText(GridViewCaraccs.GetFocusedRowCellValue("AccsSN")) & "',"
                     mySql = mySql & "'" & SqlText(GridViewCaraccs.GetFocusedRowCellValue("Accscount")) & "',"
-                    mySql = mySql & "" & GridViewCaraccs.GetFocusedRowCellValue("Accsquan") & ","
-                    mySql = mySql & "" & GridViewCaraccs.GetFocusedRowCellValue("Accsprice") & ","
-                    mySql = mySql & "" & GridViewCaraccs.GetFocusedRowCellValue("Accsamount") & ")"
+                    mySql = mySql & "" & SqlNumber(GridViewCaraccs.GetFocusedRowCellValue("Accsquan")) & ","
+                    mySql = mySql & "" & SqlNumber(GridViewCaraccs.GetFocusedRowCellValue("Accsprice")) & ","
+                    mySql = mySql & "" & SqlNumber(GridViewCaraccs.GetFocusedRowCellValue("Accsamount")) & ")"
 
                     With myCmd
                         .CommandType = CommandType.Text
