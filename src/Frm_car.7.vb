@@ -289,9 +289,10 @@ Partial Public Class Frm_car
                     GridViewCaraccs.SetFocusedRowCellValue(GridViewCaraccs.Columns("Accscode"), mySqldr.Item("Accscode"))
                     GridViewCaraccs.SetFocusedRowCellValue(GridViewCaraccs.Columns("Accsdes"), mySqldr.Item("Accsdes"))
                     GridViewCaraccs.SetFocusedRowCellValue(GridViewCaraccs.Columns("Accscount"), mySqldr.Item("Accscount"))
-                    ' A found code sets quantity to 1 while the guard is off, so the amount is not
-                    ' recalculated here.
+                    ' A found code sets quantity to 1 while the guard is off, so the amount is
+                    ' recalculated here directly.
                     GridViewCaraccs.SetFocusedRowCellValue(GridViewCaraccs.Columns("Accsquan"), 1.0)
+                    Calcmoney("Q", 1D)
                 Else
                     ' Code, description and count are cleared for an unknown code. Quantity, price
                     ' and amount keep their current values.
@@ -306,6 +307,7 @@ Partial Public Class Frm_car
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
+            mChkLoop = True
             Exit Sub
         End Try
     End Sub
