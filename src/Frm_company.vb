@@ -188,9 +188,9 @@ Public Class Frm_company
         SaveData()
     End Sub
     Private Sub SaveData()
-        ' SaveData checks only mCanadd. A user with Canadd "N" cannot save through F2 or the
-        ' button even when Canedit is "Y".
-        If mCanadd = "N" Then Exit Sub
+        ' SaveData exits only when both Canadd and Canedit are "N", the same rule that
+        ' disables the save button.
+        If mCanadd = "N" And mCanedit = "N" Then Exit Sub
         If MessageBox.Show(mAddMsg, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
         Select Case myDatabasetype
             Case 0 'ms access
