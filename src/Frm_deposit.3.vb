@@ -99,6 +99,7 @@ Partial Public Class Frm_deposit
 
             If mMonthpayment >= 1 Then
                 If MessageBox.Show(mWarningMsg1, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                    myConn.Close()
                     Exit Sub
                 End If
                 Dim mBill As New Frm_bill
