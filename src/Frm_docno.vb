@@ -158,7 +158,7 @@ Public Class Frm_docno
         Call SaveData()
     End Sub
     Private Sub SaveData()
-        If mCanadd = "N" Then Exit Sub
+        If mCanadd = "N" And mCanedit = "N" Then Exit Sub
         If MessageBox.Show(mAddMsg, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
 
         Select Case myDatabasetype
