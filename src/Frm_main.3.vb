@@ -335,14 +335,14 @@ Partial Public Class Frm_main
                         ToolsBtnVehiclereg.Text = D
                     End If
                 End If
-                ' Here B(1) is compared without Trim, so a space around NDB or ERR means no match.
+                ' Here B(1) is trimmed before it is compared, as for the other kinds.
                 ' The whole field array is passed to ShowLangMSG.
                 If C = "MSG" Then
-                    If B(1) = "NDB" Then
-                        mConnectMsg = myModule.ShowLangMSG(B(1), B)
+                    If Trim(B(1)) = "NDB" Then
+                        mConnectMsg = myModule.ShowLangMSG(Trim(B(1)), B)
                     End If
-                    If B(1) = "ERR" Then
-                        mErrorMsg = myModule.ShowLangMSG(B(1), B)
+                    If Trim(B(1)) = "ERR" Then
+                        mErrorMsg = myModule.ShowLangMSG(Trim(B(1)), B)
                     End If
                 End If
 
