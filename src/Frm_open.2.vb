@@ -447,6 +447,7 @@ Partial Public Class Frm_open
         ' myFormParameterStrA.
         myForm.LbChkFrom.Text = Me.Name
         myForm.ShowDialog(Me)
+        myForm.Dispose()
 
         ' A blank result means nothing was picked, and the grid is left unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then
