@@ -110,6 +110,8 @@ Partial Public Class Frm_open
                         GridView.SetFocusedRowCellValue(GridView.Columns("Closeacc"), "N")
                         GridView.SetFocusedRowCellValue(GridView.Columns("Amount"), 0.0)
                         ' Leaving here still runs Finally, so mChkLoop is set back to True.
+                        mySqldr.Close()
+                        myConn.Close()
                         Exit Sub
                     End If
                 End If
@@ -166,6 +168,7 @@ Partial Public Class Frm_open
         Dim mySeek As New Frm_seeklocationcode
         mySeek.Location = New Point(129, 101)
         mySeek.ShowDialog(Me)
+        mySeek.Dispose()
         ' An empty or whitespace result, or Nothing (which Trim turns into ""), is treated as no
         ' choice, and the row is left unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then
