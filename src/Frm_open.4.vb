@@ -65,6 +65,7 @@ Partial Public Class Frm_open
         Dim FilterSeek As New Frm_seekopen
         FilterSeek.Location = New Point(129, 101)
         FilterSeek.ShowDialog(Me)
+        FilterSeek.Dispose()
         ' A blank result from the search dialog leaves the form as it was.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowOpen(myFormParameterStrA)
@@ -202,7 +203,10 @@ Partial Public Class Frm_open
                 .Open()
             End With
             ' With numbering switched off, the document number box keeps whatever the user typed.
-            If myRunDoc = "N" Then Exit Sub
+            If myRunDoc = "N" Then
+                myConn.Close()
+                Exit Sub
+            End If
 
             Str = "Select * From Docno"
             With myCmd
@@ -238,6 +242,7 @@ Partial Public Class Frm_open
         Dim FilterSeek As New Frm_seekreason
         FilterSeek.Location = New Point(129, 101)
         FilterSeek.ShowDialog(Me)
+        FilterSeek.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowReason(myFormParameterStrA)
         End If
