@@ -75,6 +75,7 @@ Partial Public Class Frm_open
                 Dim mPerson As New Frm_seekpersoncode
                 mPerson.Location = New Point(129, 101)
                 mPerson.ShowDialog(Me)
+                mPerson.Dispose()
                 ' The lookup dialog leaves its pick in myFormParameterStrA. A blank or all-space
                 ' value means there is nothing to load.
                 If Trim(myFormParameterStrA).Length > 0 Then ShowOpencode(myFormParameterStrA, "P")
@@ -83,6 +84,7 @@ Partial Public Class Frm_open
                 Dim mSeek As New Frm_seekarhistory
                 mSeek.Location = New Point(129, 101)
                 mSeek.ShowDialog(Me)
+                mSeek.Dispose()
                 If Trim(myFormParameterStrA).Length > 0 Then ShowOpencode(myFormParameterStrA, "C")
             ' With no selection (index -1) or any other index, no lookup opens.
             Case Else
