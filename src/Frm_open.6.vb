@@ -120,15 +120,32 @@ Partial Public Class Frm_open
                         mRunDocDig = mRunDocDig + 1
                         mySqldr.Close()
                         myCmd.Parameters.Clear()
-                        ' The counter update is part of the same transaction, so a rollback also
-                        ' undoes the used number.
-                        mSql = "Update Docno Set Opendocrun=" & AddParam(mRunDocDig)
+                        mSql = "Select * From  Openhead Where Docno=" & AddParam(TxtDocno.Text)
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = mSql
                             .Connection = myConn
                             .Transaction = myTr
-                            .ExecuteNonQuery()
+                            mySqldr = .ExecuteReader
+                        End With
+                        mySqldr.Read()
+                        If mySqldr.HasRows = True Then
+                            MessageBox.Show(mDupMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            mySqldr.Close()
+                            myConn.Close()
+                            Exit Sub
+                        End If
+                        mySqldr.Close()
+                        myCmd.Parameters.Clear()
+                        ' The counter update is part of the same transaction, so a rollback also
+                        ' undoes the used number.
+                        mSql = "Update Docno Set Opendocrun=" & AddParam(mRunDocDig) & " Where Opendocrun=" & AddParam(mRunDocDig - 1)
+                        With myCmd
+                            .CommandType = CommandType.Text
+                            .CommandText = mSql
+                            .Connection = myConn
+                            .Transaction = myTr
+                            If .ExecuteNonQuery() = 0 Then Throw New Exception(mDupMsg)
                         End With
 
                     End If
