@@ -201,7 +201,7 @@ Partial Public Class Frm_open
                     lastDoc = odpData.Rows(0)("Docno")
                     lastLocationCode = odpData.Rows(0)("Locationcode")
                     lastLocationDes = odpData.Rows(0)("Locationdes")
-                    If odpData.Rows(0)("Closeacc") = "Frm_recv" Then openType = "I"
+                    If odpData.Rows(0)("Closeacc") <> "Frm_recv" Then openType = "O"
                 End If
 
                 ' Only vehicles whose Refoutdoc still points to this deleted document are reset.
