@@ -1,6 +1,7 @@
 Imports MySql.Data.MySqlClient
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
+Imports System.Globalization
 Partial Public Class Frm_other
     Inherits System.Windows.Forms.Form
 
@@ -85,9 +86,9 @@ Partial Public Class Frm_other
             mSql = mSql & "Refproduct='" & SqlText(TxtRefproduct.Text) & "',"
             mSql = mSql & "Arcardtype='" & SqlText(Mid(ComboArcardtype.Text, 1, 1)) & "',"
             ' Numbers are written unquoted, straight from the editor values.
-            mSql = mSql & "Other_cost=" & TxtOther_cost.Value & ","
-            mSql = mSql & "Other_price=" & TxtOther_price.Value & ","
-            mSql = mSql & "Profit=" & TxtProfit.Value & ","
+            mSql = mSql & "Other_cost=" & Convert.ToString(TxtOther_cost.Value, CultureInfo.InvariantCulture) & ","
+            mSql = mSql & "Other_price=" & Convert.ToString(TxtOther_price.Value, CultureInfo.InvariantCulture) & ","
+            mSql = mSql & "Profit=" & Convert.ToString(TxtProfit.Value, CultureInfo.InvariantCulture) & ","
             mSql = mSql & "Other_count='" & SqlText(TxtOther_count.Text) & "',"
             mSql = mSql & "Other_stock='" & SqlText(Mid(ComboOther_stock.Text, 1, 1)) & "',"
             mSql = mSql & "Other_locationcode='" & SqlText(TxtOther_locationcode.Text) & "',"
@@ -114,7 +115,7 @@ Partial Public Class Frm_other
             GridView.MoveFirst()
             For i = 0 To GridView.RowCount - 1 Step 1
                 ' Rows with an empty description are not saved.
-                If GridView.GetFocusedRowCellValue("Picturedes") <> "" Then
+                If Convert.ToString(GridView.GetFocusedRowCellValue("Picturedes")) <> "" Then
                     mSql = "Insert Into Otherpicture(OtherID,Item,Picturedes,Picturepath)"
                     mSql = mSql & " Values ('" & SqlText(TxtOtherID.Text) & "',"
                     ' Item is the 1-based grid position. A third row gets 3 even when an earlier
@@ -275,6 +276,7 @@ Partial Public Class Frm_other
         Dim frm As New Frm_seekother
         frm.Location = New Point(129, 101)
         frm.ShowDialog(Me)
+        frm.Dispose()
         ' A non-empty parameter after the seek dialog closes loads that item.
         If myFormParameterStrA.Length > 0 Then
             ShowOther(myFormParameterStrA)
