@@ -114,6 +114,13 @@ Partial Public Class Frm_printcontract
                         TxtAraddr2.Text = ""
                     End If
                     mySqldr.Close()
+                Else
+                    TxtAraddr1_raw.Text = ""
+                    TxtAraddr2_raw.Text = ""
+                    TxtArage.Value = 0
+                    TxtCarddes.Text = ""
+                    TxtAraddr1.Text = ""
+                    TxtAraddr2.Text = ""
                 End If
 
                 ' When the ID card is empty, the Arcardhead reader is still open at this point, so
@@ -139,6 +146,7 @@ Partial Public Class Frm_printcontract
                         ' are separated by three spaces.
                         Txtdes1.Text = mySqldr.Item("Electronic_part") & "   " & LbBrand.Text & ":  " & mySqldr.Item("Electronic_brand") & "   " & LbClass.Text & ":  " & mySqldr.Item("Electronic_model") & "   " & LbColor.Text & ":  " & mySqldr.Item("Electronic_color") & "   " & Lbmachineno.Text & ":  " & mySqldr.Item("Electronic_SN")
                         Txtdes2.Text = mySqldr.Item("Electronic_other")
+                        Txtdes3.Text = ""
                     Else
                         Txtdes1.Text = ""
                         Txtdes2.Text = ""
@@ -291,6 +299,8 @@ Partial Public Class Frm_printcontract
                     Loop
                     mySqldr.Close()
                     If ComboSecuID.Items.Count > 0 Then
+                        ' ChangeSecure puts a connection of its own in myConn.
+                        myConn.Close()
                         ' Shows the first listed ID. An empty list leaves the combo with no
                         ' selection.
                         ComboSecuID.SelectedIndex = 0
