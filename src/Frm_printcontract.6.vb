@@ -125,6 +125,13 @@ Partial Public Class Frm_printcontract
                         TxtAraddr2.Text = ""
                     End If
                     mySqldr.Close()
+                Else
+                    TxtAraddr1_raw.Text = ""
+                    TxtAraddr2_raw.Text = ""
+                    TxtArage.Value = 0
+                    TxtCarddes.Text = ""
+                    TxtAraddr1.Text = ""
+                    TxtAraddr2.Text = ""
                 End If
                 ' This second Close is for the path where the ID card is blank and the contract
                 ' reader was never closed. Closing a reader that is already closed does nothing.
@@ -153,10 +160,11 @@ Partial Public Class Frm_printcontract
 
 
                         ' The caption labels on the form are put into the text, so the printed
-                        ' line follows their wording. On a match this branch sets only the first
-                        ' two lines and leaves Txtdes3 unchanged.
+                        ' line follows their wording. On a match this branch sets the first two
+                        ' lines and clears Txtdes3.
                         Txtdes1.Text = mySqldr.Item("Electronic_part") & "   " & LbBrand.Text & ":  " & mySqldr.Item("Electronic_brand") & "   " & LbClass.Text & ":  " & mySqldr.Item("Electronic_model") & "   " & LbColor.Text & ":  " & mySqldr.Item("Electronic_color") & "   " & Lbmachineno.Text & ":  " & mySqldr.Item("Electronic_SN")
                         Txtdes2.Text = mySqldr.Item("Electronic_other")
+                        Txtdes3.Text = ""
                     Else
 
                         Txtdes1.Text = ""
@@ -353,6 +361,8 @@ Partial Public Class Frm_printcontract
                     End While
                     mySqldr.Close()
                     If ComboSecuID.Items.Count > 0 Then
+                        ' ChangeSecure puts a connection of its own in myConn.
+                        myConn.Close()
                         ' Setting the index to the first guarantor raises the combo's selection
                         ' change event when the index changes.
                         ComboSecuID.SelectedIndex = 0
