@@ -96,11 +96,15 @@ Partial Public Class Frm_printcontract
                     End If
                     mySqldr.Close()
                 Else
-                    ' No guarantor clears only ID, title and name. Address, age and card fields
-                    ' keep the values from the previous lookup.
+                    ' No guarantor clears ID, title and name together with the address, age and
+                    ' card fields.
                     TxtIDCard2.Text = ""
                     TxtArtitle2.Text = ""
                     TxtArname2.Text = ""
+                    TxtAraddr1_raw2.Text = ""
+                    TxtAraddr2_raw2.Text = ""
+                    TxtArage2.Value = 0
+                    TxtCarddes2.Text = ""
                 End If
                 mySqldr.Close()
 
@@ -144,14 +148,19 @@ Partial Public Class Frm_printcontract
                     TxtIDCard2.Text = ""
                     TxtArtitle2.Text = ""
                     TxtArname2.Text = ""
+                    TxtAraddr1_raw2.Text = ""
+                    TxtAraddr2_raw2.Text = ""
+                    TxtArage2.Value = 0
+                    TxtCarddes2.Text = ""
 
                 End If
                 mySqldr.Close()
 
             End If
+            myConn.Close()
 
         Catch ex As Exception
-            ' Errors are shown, not rethrown. The connection is closed here only on failure.
+            ' Errors are shown, not rethrown. On failure the connection is closed here.
             MessageBox.Show(mErrorMsg & ex.Message.ToString, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
         Finally
