@@ -75,6 +75,8 @@ Partial Public Class Frm_recv
                 TxtRefdoc.Text = ""
                 Dim msg As String = " " & SeekDoc & " " & mWarningMsg4 & " "
                 MessageBox.Show(msg & mySqldr.item("Docno") & " ", "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                mySqldr.Close()
+                myConn.Close()
                 Exit Sub
             End If
 
