@@ -14,8 +14,8 @@ Partial Public Class Frm_recv
     Private Sub ShowVehicle(ByVal SeekCode As String)
         Dim mStr As String = ""
         ' mChkLoop stays False while this method writes grid cells, so CellValueChanged ignores
-        ' those writes and does not start another lookup. It is set back to True only at the end
-        ' of the normal path.
+        ' those writes and does not start another lookup. It is set back to True on every path
+        ' out of this method.
         mChkLoop = False
         Select Case myDatabasetype
             Case 0
@@ -104,8 +104,11 @@ Partial Public Class Frm_recv
                         GridView.SetFocusedRowCellValue(GridView.Columns("Locationcode"), "")
                         GridView.SetFocusedRowCellValue(GridView.Columns("Locationdes"), "")
                         GridView.SetFocusedRowCellValue(GridView.Columns("Amount"), 0.0)
+                        CalcAmount()
 
                         GridView.Focus()
+                        myConn.Close()
+                        mChkLoop = True
                         Exit Sub
                     End If
                 End If
@@ -138,6 +141,7 @@ Partial Public Class Frm_recv
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
+            mChkLoop = True
         End Try
     End Sub
     Function ConV2Unit(ByVal mNumbercon As Decimal)
