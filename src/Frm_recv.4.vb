@@ -59,19 +59,19 @@ Partial Public Class Frm_recv
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
+                TxtDocno.Text = mySqldr.Item("Docno").ToString()
+                TxtDays.DateTime = mySqldr.Item("Days")
+                TxtTimes.Text = mySqldr.Item("Times").ToString()
+                TxtReasoncode.Text = mySqldr.Item("Reasoncode").ToString()
+                TxtReasondes.Text = mySqldr.Item("Reasondes").ToString()
+                TxtRefdoc.Text = mySqldr.Item("Refdoc").ToString()
+                TxtRecvcode.Text = mySqldr.Item("Recvcode").ToString()
+                TxtRecvname.Text = mySqldr.Item("Recvname").ToString()
+                TxtComments.Text = mySqldr.Item("Comments").ToString()
+                TxtTotalall.Value = mySqldr.Item("Totalall")
                 ' Switching the caption to Edit is what makes a later save update this receipt
                 ' rather than add it.
                 Me.Text = myModule.SetMode(mFormtext, "Edit")
-                TxtDocno.Text = mySqldr.Item("Docno")
-                TxtDays.DateTime = mySqldr.Item("Days")
-                TxtTimes.Text = mySqldr.Item("Times")
-                TxtReasoncode.Text = mySqldr.Item("Reasoncode")
-                TxtReasondes.Text = mySqldr.Item("Reasondes")
-                TxtRefdoc.Text = mySqldr.Item("Refdoc")
-                TxtRecvcode.Text = mySqldr.Item("Recvcode")
-                TxtRecvname.Text = mySqldr.Item("Recvname")
-                TxtComments.Text = mySqldr.Item("Comments")
-                TxtTotalall.Value = mySqldr.Item("Totalall")
                 ' The detail query reuses myConn, so the header reader must be closed before the
                 ' adapter runs.
                 mySqldr.Close()
