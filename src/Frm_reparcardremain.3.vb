@@ -164,7 +164,7 @@ Partial Public Class Frm_reparcardremain
                 If mySqldr.HasRows = True Then
                     TxtCode1.Text = mySqldr.Item("Personcode")
                     ' An empty name keeps mDes as the empty string.
-                    If mySqldr.Item("Personname") <> "" Then
+                    If Not IsDBNull(mySqldr.Item("Personname")) AndAlso mySqldr.Item("Personname") <> "" Then
                         mDes = mySqldr.Item("Personname")
                     Else
                         mDes = ""
@@ -186,7 +186,7 @@ Partial Public Class Frm_reparcardremain
                 mySqldr.Read()
                 If mySqldr.HasRows = True Then
                     TxtCode1.Text = mySqldr.Item("Zonecode")
-                    If mySqldr.Item("Zonedes") <> "" Then
+                    If Not IsDBNull(mySqldr.Item("Zonedes")) AndAlso mySqldr.Item("Zonedes") <> "" Then
                         mDes = mySqldr.Item("Zonedes")
                     Else
                         mDes = ""
@@ -195,6 +195,7 @@ Partial Public Class Frm_reparcardremain
                 mySqldr.Close()
                 myCmd.Parameters.Clear()
             End If
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
