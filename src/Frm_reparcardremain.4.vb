@@ -1818,7 +1818,7 @@ Partial Public Class Frm_reparcardremain
                 MyReport("Companytax") = myCompanyTax                                             'ส่ง Report Variable ไปที่รายงาน
                 MyReport("Companybranchcode") = myCompanyBranchcode                               'ส่ง Report Variable ไปที่รายงาน
                 MyReport("Printname") = myUserName
-                MyReport("ShowCondition") = LbDays.Text & ": " & Txtdaybegin.Text & "  " & LbStatus.Text & " :  " & ComboCardstatus.Text & "  " & LbTrans.Text & ": " & ComboArtype.Text
+                MyReport("ShowCondition") = LbDays.Text & ": " & TxtDays.Text & "  " & LbStatus.Text & " :  " & ComboCardstatus.Text & "  " & LbTrans.Text & ": " & ComboArtype.Text
                 MyReport.RegData(Mydataset)                                                'โหลตารางข้อมูลเข้าไปยังรายงาน
 
                 If mChkprintdata = "P" Then
