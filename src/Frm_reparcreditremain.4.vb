@@ -111,6 +111,9 @@ Partial Public Class Frm_reparcreditremain
         Finally
             ' The wait cursor is restored even when a query or conversion throws.
             System.Windows.Forms.Cursor.Current = Cursors.Default
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then
+                mySqldr.Close()
+            End If
         End Try
     End Sub
 
