@@ -1124,7 +1124,7 @@ Partial Public Class Frm_reparhistory
                         .Item("Companyname") = myCompanyName
                         .Item("Companytel") = myCompanyTel
                         .Item("Printname") = myUserName
-                        .Item("Showtitle") = RadioButton16.Text
+                        .Item("Showtitle") = RadioButton17.Text
                         .RegData(mDs)
                         If mChkprintdata = "P" Then
                             .Show()
@@ -1400,7 +1400,7 @@ Partial Public Class Frm_reparhistory
                         .ScriptLanguage = StiReportLanguageType.VB
                         .Load(mReportPath)
                         .Compile()
-                        .Item("Showcondition") = LbMonth2.Text & ": " & ComboMonth2.Text
+                        .Item("Showcondition") = ""
                         .Item("Companyname") = myCompanyName
                         .Item("Companytel") = myCompanyTel
                         .Item("Printname") = myUserName
