@@ -246,7 +246,7 @@ Partial Public Class Frm_reparhistory
         LbNamebegin2.Visible = True : LbNameend2.Visible = False : TxtNamebegin2.Visible = True : TxtNameend2.Visible = False
         LbMonth2.Visible = False : ComboMonth2.Visible = False
 
-        TxtCodebegin2.Focus()
+        TxtNamebegin2.Focus()
 
         LbBeginday.Visible = False : TxtBeginday.Visible = False
         LbStatuscard.Visible = False : ComboCardstatus.Visible = False
