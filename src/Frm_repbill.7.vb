@@ -192,7 +192,7 @@ Partial Public Class Frm_repbill
         LbContract2.Visible = False
         LbPerson2.Visible = False
         ' With no extra filter in this option, the card type row moves up to 83.
-        ComboCardtype3.Visible = True
+        ComboCardtype2.Visible = True
         LbCardtype2.Location = New System.Drawing.Point(559, 86)
         ComboCardtype2.Location = New System.Drawing.Point(663, 83)
     End Sub
