@@ -298,9 +298,8 @@ Partial Public Class Frm_repbilltax
             ' no description from an earlier lookup.
             mDes = ""
             If RadioButton3.Checked = True Or RadioButton11.Checked = True Then
-                ' A card type of 1 on either tab wins over a credit type of 2 on the other,
-                ' because the card branch is tested first.
-                If ComboCardtype.SelectedIndex = 1 Or ComboCardtype2.SelectedIndex = 1 Then
+                ' The card type is taken from the combo on the tab that is currently open.
+                If (Me.TabControl.SelectedTab Is Me.TabPage1 And ComboCardtype.SelectedIndex = 1) Or (Me.TabControl.SelectedTab IsNot Me.TabPage1 And ComboCardtype2.SelectedIndex = 1) Then
                     myStrSql = "Select * From Arcardhead Where Contractno=" & SqlParamMark("Contractno") & " "
                     With myCmd
                         .CommandType = CommandType.Text
@@ -362,6 +361,7 @@ Partial Public Class Frm_repbilltax
                 End If
             End If
 
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
