@@ -825,14 +825,15 @@ Partial Public Class Frm_repbilltax
 
             End If
 
-            ' This runs whatever tab is selected, so TxtYear must hold a number, or CInt throws
-            ' into the Catch. On tabs 0 and 1 that happens after their report has already been
-            ' shown. Years above 2500 are treated as Buddhist Era and shifted by 543, so 2567
-            ' becomes 2024. Years of 2500 and below are used as typed.
-            If CInt(TxtYear.Text) > 2500 Then
-                Myear = CInt(TxtYear.Text) - 543
-            Else
-                Myear = CInt(TxtYear.Text)
+            ' This runs only when tab 2 is selected, and there TxtYear must hold a number, or
+            ' CInt throws into the Catch. Years above 2500 are treated as Buddhist Era and
+            ' shifted by 543, so 2567 becomes 2024. Years of 2500 and below are used as typed.
+            If TabControl.SelectedIndex = 2 Then
+                If CInt(TxtYear.Text) > 2500 Then
+                    Myear = CInt(TxtYear.Text) - 543
+                Else
+                    Myear = CInt(TxtYear.Text)
+                End If
             End If
 
             ' Tab 2 builds its monthly rows in code instead of taking them straight from one
