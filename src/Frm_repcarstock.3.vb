@@ -60,7 +60,7 @@ Partial Public Class Frm_repcarstock
                     If mySqldr.HasRows = True Then
                         TxtCodebegin.Text = mySqldr.Item("Car_code")
                         TxtCodebegin2.Text = mySqldr.Item("Car_code")
-                        If mySqldr.Item("Car_part") <> "" Then
+                        If Not IsDBNull(mySqldr.Item("Car_part")) AndAlso mySqldr.Item("Car_part") <> "" Then
                             LabelDes.Text = mySqldr.Item("Car_part")
                         Else : LabelDes.Text = ""
                         End If
@@ -85,7 +85,7 @@ Partial Public Class Frm_repcarstock
                     If mySqldr.HasRows = True Then
                         TxtCodebegin.Text = mySqldr.Item("Car_brandcode")
                         TxtCodebegin2.Text = mySqldr.Item("Car_brandcode")
-                        If mySqldr.Item("Car_brand") <> "" Then
+                        If Not IsDBNull(mySqldr.Item("Car_brand")) AndAlso mySqldr.Item("Car_brand") <> "" Then
                             LabelDes.Text = mySqldr.Item("Car_brand")
                         Else
                             LabelDes.Text = ""
@@ -110,7 +110,7 @@ Partial Public Class Frm_repcarstock
                     If mySqldr.HasRows = True Then
                         TxtCodebegin.Text = mySqldr.Item("Locationcode")
                         TxtCodebegin2.Text = mySqldr.Item("Locationcode")
-                        If mySqldr.Item("Locationdes") <> "" Then
+                        If Not IsDBNull(mySqldr.Item("Locationdes")) AndAlso mySqldr.Item("Locationdes") <> "" Then
                             LabelDes.Text = mySqldr.Item("Locationdes")
                         Else
                             LabelDes.Text = ""
@@ -135,7 +135,7 @@ Partial Public Class Frm_repcarstock
                     If mySqldr.HasRows = True Then
                         TxtCodebegin.Text = mySqldr.Item("IDCard")
                         TxtCodebegin2.Text = mySqldr.Item("IDCard")
-                        If mySqldr.Item("Arname") <> "" Then
+                        If Not IsDBNull(mySqldr.Item("Arname")) AndAlso mySqldr.Item("Arname") <> "" Then
                             LabelDes.Text = mySqldr.Item("Arname")
                         Else
                             LabelDes.Text = ""
@@ -162,7 +162,7 @@ Partial Public Class Frm_repcarstock
                     If mySqldr.HasRows = True Then
                         TxtCodebegin.Text = mySqldr.Item("Car_code")
                         TxtCodebegin2.Text = mySqldr.Item("Car_code")
-                        If mySqldr.Item("Car_part") <> "" Then
+                        If Not IsDBNull(mySqldr.Item("Car_part")) AndAlso mySqldr.Item("Car_part") <> "" Then
                             LabelDes.Text = mySqldr.Item("Car_part")
                         Else
                             LabelDes.Text = ""
@@ -185,7 +185,7 @@ Partial Public Class Frm_repcarstock
                     If mySqldr.HasRows = True Then
                         TxtCodebegin.Text = mySqldr.Item("Car_brandcode")
                         TxtCodebegin2.Text = mySqldr.Item("Car_brandcode")
-                        If mySqldr.Item("Car_brand") <> "" Then
+                        If Not IsDBNull(mySqldr.Item("Car_brand")) AndAlso mySqldr.Item("Car_brand") <> "" Then
                             LabelDes.Text = mySqldr.Item("Car_brand")
                         Else
                             LabelDes.Text = ""
@@ -208,7 +208,7 @@ Partial Public Class Frm_repcarstock
                     If mySqldr.HasRows = True Then
                         TxtCodebegin.Text = mySqldr.Item("Locationcode")
                         TxtCodebegin2.Text = mySqldr.Item("Locationcode")
-                        If mySqldr.Item("Locationdes") <> "" Then
+                        If Not IsDBNull(mySqldr.Item("Locationdes")) AndAlso mySqldr.Item("Locationdes") <> "" Then
                             LabelDes.Text = mySqldr.Item("Locationdes")
                         Else
                             LabelDes.Text = ""
@@ -231,7 +231,7 @@ Partial Public Class Frm_repcarstock
                     If mySqldr.HasRows = True Then
                         TxtCodebegin.Text = mySqldr.Item("IDCard")
                         TxtCodebegin2.Text = mySqldr.Item("IDCard")
-                        If mySqldr.Item("Arname") <> "" Then
+                        If Not IsDBNull(mySqldr.Item("Arname")) AndAlso mySqldr.Item("Arname") <> "" Then
                             LabelDes.Text = mySqldr.Item("Arname")
                         Else
                             LabelDes.Text = ""
