@@ -235,6 +235,7 @@ Partial Public Class Frm_repcarstock
         Dim oFrm As New Frm_language
         oFrm.Location = New Point(129, 101)
         oFrm.ShowDialog()
+        oFrm.Dispose()
 
       End If
 
