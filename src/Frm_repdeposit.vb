@@ -16,7 +16,7 @@ Public Class Frm_repdeposit
     Dim mChkLoop As Boolean = False
     ''' <summary>
     ''' Holder name from the last contract lookup. It is printed in the contract report's condition
-    ''' line and is set only by ShowData.
+    ''' line, is set by ShowData and is cleared when the contract code changes.
     ''' </summary>
     Dim mDes As String = ""
     '----------------------------
@@ -342,6 +342,7 @@ Public Class Frm_repdeposit
                 End If
 
             End If
+            myConn.Close()
 
 
         Catch ex As Exception
@@ -658,7 +659,7 @@ Public Class Frm_repdeposit
         Me.LbContract.Visible = True
         Me.LbDatebegin.Visible = True
         Me.LbDateend.Visible = True
-        Me.LbStatus.Visible = True
+        Me.LbStatus.Visible = False
         Me.TxtCode.Text = ""
         Me.TxtCode.Visible = True
         Me.BtnSeek.Visible = True
@@ -719,6 +720,9 @@ Public Class Frm_repdeposit
         Me.ComboCardtype.SelectedIndex = 0
         Me.LbCardtype.Visible = False
 
+    End Sub
+    Private Sub TxtCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtCode.TextChanged
+        Me.mDes = ""
     End Sub
     Private Sub ToolStripExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripExit.Click
         Me.Close()
