@@ -58,7 +58,7 @@ Partial Public Class Frm_repelectronicstock
                         mySqldr.Read()
                         If mySqldr.HasRows = True Then
                             Me.TxtCodeend1.Text = mySqldr.Item("Electronic_code")
-                            If mySqldr.Item("Electronic_part") <> "" Then
+                            If Not IsDBNull(mySqldr.Item("Electronic_part")) AndAlso mySqldr.Item("Electronic_part") <> "" Then
                                 Me.LbDes1.Text = mySqldr.Item("Electronic_part")
                             Else
                                 Me.LbDes1.Text = ""
@@ -82,7 +82,7 @@ Partial Public Class Frm_repelectronicstock
                         mySqldr.Read()
                         If mySqldr.HasRows = True Then
                             Me.TxtCodeend2.Text = mySqldr.Item("Electronic_code")
-                            If mySqldr.Item("Electronic_part") <> "" Then
+                            If Not IsDBNull(mySqldr.Item("Electronic_part")) AndAlso mySqldr.Item("Electronic_part") <> "" Then
                                 Me.LbDes3.Text = mySqldr.Item("Electronic_part")
                             Else
                                 Me.LbDes3.Text = ""
@@ -95,7 +95,7 @@ Partial Public Class Frm_repelectronicstock
                     End If
                 End If
 
-                mySqldr.Close()
+                If mySqldr IsNot Nothing Then mySqldr.Close()
             End With
             myConn.Close()
         Catch ex As Exception
