@@ -289,9 +289,8 @@ Partial Public Class Frm_reploancard
                         mySqldr = .ExecuteReader()
                     End With
 
-                    ' ReDim(2000) gives indices 0 to 2000, so 2001 contracts fit. One more makes
-                    ' the assignment below throw IndexOutOfRangeException, which the Catch reports
-                    ' as an error.
+                    ' ReDim(2000) gives indices 0 to 2000, and the loop below enlarges the arrays
+                    ' when more contracts are returned.
                     ReDim mContractNo(2000)
                     ReDim mMaxItem(2000)
                     ReDim mInterest(2000)
@@ -301,6 +300,14 @@ Partial Public Class Frm_reploancard
                     i = 0
 
                     While mySqldr.Read()
+                        If i > UBound(mContractNo) Then
+                            ReDim Preserve mContractNo(2 * i)
+                            ReDim Preserve mMaxItem(2 * i)
+                            ReDim Preserve mInterest(2 * i)
+                            ReDim Preserve mLoan_Pay(2 * i)
+                            ReDim Preserve mInterest_Pay(2 * i)
+                            ReDim Preserve mInterest_Remain(2 * i)
+                        End If
                         mContractNo(i) = mySqldr.Item("Contractno")
                         mMaxItem(i) = mySqldr.Item("Maxitem")
                         mInterest(i) = mySqldr.Item("Interests")
@@ -315,7 +322,7 @@ Partial Public Class Frm_reploancard
                     ' connection. SqlClient without MARS and MySQL Connector/NET allow one open
                     ' reader per connection.
                     mySqldr.Close()
-                    For iLast = 0 To i
+                    For iLast = 0 To i - 1
 
                         ' Each contract is fetched at its highest Item only. With a status chosen,
                         ' a contract whose view row has another Cardstatus adds no row.
@@ -453,6 +460,10 @@ Partial Public Class Frm_reploancard
                     i = 0
 
                     While mySqldr.Read()
+                        If i > UBound(mContractNo) Then
+                            ReDim Preserve mContractNo(2 * i)
+                            ReDim Preserve mMaxItem(2 * i)
+                        End If
                         mContractNo(i) = mySqldr.Item("Contractno")
                         mMaxItem(i) = mySqldr.Item("Maxitem")
 
@@ -827,6 +838,14 @@ Partial Public Class Frm_reploancard
                         i = 0
 
                         While mySqldr.Read()
+                            If i > UBound(mContractNo) Then
+                                ReDim Preserve mContractNo(2 * i)
+                                ReDim Preserve mMaxItem(2 * i)
+                                ReDim Preserve mInterest(2 * i)
+                                ReDim Preserve mLoan_Pay(2 * i)
+                                ReDim Preserve mInterest_Pay(2 * i)
+                                ReDim Preserve mInterest_Remain(2 * i)
+                            End If
                             mContractNo(i) = mySqldr.Item("Contractno")
                             mMaxItem(i) = mySqldr.Item("Maxitem")
                             mInterest(i) = mySqldr.Item("Interests")
@@ -838,7 +857,7 @@ Partial Public Class Frm_reploancard
 
                         End While
                         mySqldr.Close()
-                        For iLast = 0 To i
+                        For iLast = 0 To i - 1
 
                             ' The per-contract query returns the row at the highest Item, grouped
                             ' on every column so identical rows collapse. With a status chosen,
@@ -891,7 +910,7 @@ Partial Public Class Frm_reploancard
                                 dr("Price") = mySqldr.Item("Price")
                                 dr("Down") = mySqldr.Item("Down")
 
-                                dr("Refproduct") = mySqldr.Item("Interestrate")
+                                dr("Refproduct") = mySqldr.Item("Refproduct")
                                 dr("Loan") = mySqldr.Item("Loan")
                                 dr("Interestrate") = mySqldr.Item("Interestrate")
                                 dr("Interesttype") = mySqldr.Item("Interesttype")
