@@ -332,6 +332,7 @@ Partial Public Class Frm_reploancard
         Dim myForm As New Frm_seekloancard
         myForm.Location = New System.Drawing.Point(129, 101)
         myForm.ShowDialog(Me)
+        myForm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtCodebegin1.Text = myFormParameterStrA
         End If
@@ -343,6 +344,7 @@ Partial Public Class Frm_reploancard
         Dim myForm As New Frm_seekloancard
         myForm.Location = New System.Drawing.Point(129, 101)
         myForm.ShowDialog(Me)
+        myForm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtCodeend1.Text = myFormParameterStrA
         End If
@@ -355,6 +357,7 @@ Partial Public Class Frm_reploancard
         Dim myForm As New Frm_seekloancard
         myForm.Location = New System.Drawing.Point(129, 101)
         myForm.ShowDialog(Me)
+        myForm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtCodebegin2.Text = myFormParameterStrA
         End If
@@ -367,6 +370,7 @@ Partial Public Class Frm_reploancard
         Dim myForm As New Frm_seekloancard
         myForm.Location = New System.Drawing.Point(129, 101)
         myForm.ShowDialog(Me)
+        myForm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtCodeend2.Text = myFormParameterStrA
         End If
