@@ -78,7 +78,7 @@ Partial Public Class Frm_repotherstock
                     ' and the fields come from the first row.
                     If mySqldr.HasRows = True Then
                         TxtCodebegin1.Text = mySqldr.Item("Other_code")
-                        If mySqldr.Item("Other_part") <> "" Then
+                        If mySqldr.Item("Other_part") IsNot DBNull.Value AndAlso mySqldr.Item("Other_part") <> "" Then
                             LbDes.Text = mySqldr.Item("Other_part")
                         Else
                             LbDes.Text = ""
@@ -113,7 +113,7 @@ Partial Public Class Frm_repotherstock
 
                     If mySqldr.HasRows = True Then
                         TxtCodebegin1.Text = mySqldr.Item("Locationcode")
-                        If mySqldr.Item("Locationdes") <> "" Then
+                        If mySqldr.Item("Locationdes") IsNot DBNull.Value AndAlso mySqldr.Item("Locationdes") <> "" Then
                             LbDes.Text = mySqldr.Item("Locationdes")
                         Else
                             LbDes.Text = ""
@@ -144,7 +144,7 @@ Partial Public Class Frm_repotherstock
                         ' The end-of-range result also writes to LbDes, the same label the
                         ' start-of-range lookups use. The label shows whichever lookup ran last.
                         TxtCodeend1.Text = mySqldr.Item("Other_code")
-                        If mySqldr.Item("Other_part") <> "" Then
+                        If mySqldr.Item("Other_part") IsNot DBNull.Value AndAlso mySqldr.Item("Other_part") <> "" Then
                             LbDes.Text = mySqldr.Item("Other_part")
                         Else
                             LbDes.Text = ""
@@ -180,7 +180,7 @@ Partial Public Class Frm_repotherstock
 
                         If mySqldr.HasRows = True Then
                             TxtCodebegin2.Text = mySqldr.Item("Other_code")
-                            If mySqldr.Item("Other_part") <> "" Then
+                            If mySqldr.Item("Other_part") IsNot DBNull.Value AndAlso mySqldr.Item("Other_part") <> "" Then
                                 LbDes2.Text = mySqldr.Item("Other_part")
                             Else
                                 LbDes2.Text = ""
@@ -209,7 +209,7 @@ Partial Public Class Frm_repotherstock
 
                         If mySqldr.HasRows = True Then
                             TxtCodebegin2.Text = mySqldr.Item("Locationcode")
-                            If mySqldr.Item("Locationdes") <> "" Then
+                            If mySqldr.Item("Locationdes") IsNot DBNull.Value AndAlso mySqldr.Item("Locationdes") <> "" Then
                                 LbDes2.Text = mySqldr.Item("Locationdes")
                             Else
                                 LbDes2.Text = ""
@@ -238,7 +238,7 @@ Partial Public Class Frm_repotherstock
 
                         If mySqldr.HasRows = True Then
                             TxtCodeend2.Text = mySqldr.Item("Other_code")
-                            If mySqldr.Item("Other_part") <> "" Then
+                            If mySqldr.Item("Other_part") IsNot DBNull.Value AndAlso mySqldr.Item("Other_part") <> "" Then
                                 LbDes2.Text = mySqldr.Item("Other_part")
                             Else
                                 LbDes2.Text = ""
