@@ -396,6 +396,7 @@ Public Class Frm_repservice
 
                 mySqldr.Close()
             End If
+            myConn.Close()
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
