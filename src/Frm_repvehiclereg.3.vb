@@ -397,6 +397,7 @@ Partial Public Class Frm_repvehiclereg
                 ComboLocation.Items.Add(mySqldr.Item("Locationcode") & " = " & mySqldr.Item("Locationdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
 
             If ComboLocation.Items.Count > 0 Then ComboLocation.SelectedIndex = 0
 
