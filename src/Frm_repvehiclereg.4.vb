@@ -63,6 +63,7 @@ Partial Public Class Frm_repvehiclereg
 
             Loop
             mySqldr.Close()
+            myConn.Close()
 
             If ComboVehicle_part.Items.Count > 0 Then ComboVehicle_part.SelectedIndex = 0
 
@@ -161,6 +162,7 @@ Partial Public Class Frm_repvehiclereg
                 ComboVehicle_brand.Items.Add(mySqldr("Car_brandcode") & " = " & mySqldr("Car_brand"))
             Loop
             mySqldr.Close()
+            myConn.Close()
 
             If ComboVehicle_brand.Items.Count > 0 Then ComboVehicle_brand.SelectedIndex = 0
 
@@ -257,6 +259,7 @@ Partial Public Class Frm_repvehiclereg
                 ComboVehicle_province.Items.Add(mySqldr("Vehicle_province"))
             Loop
             mySqldr.Close()
+            myConn.Close()
 
             If ComboVehicle_province.Items.Count > 0 Then ComboVehicle_province.SelectedIndex = 0
 
