@@ -34,6 +34,7 @@ Partial Public Class Frm_vehiclereg
                     FLang.Location = New Point(129, 101)
                     ' The dialog is modal, so this form waits until it closes.
                     FLang.ShowDialog()
+                    FLang.Dispose()
                 End If
             End If
         End If
