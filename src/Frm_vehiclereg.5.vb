@@ -83,8 +83,8 @@ Partial Public Class Frm_vehiclereg
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
 
             myCmd.Parameters.Clear()
-            ' Placeholder order follows the SET list, and the Where value comes last. The date,
-            ' user and numeric values are written straight into the text. They take no
+            ' Placeholder order follows the SET list, and the Where value comes last. The date
+            ' and numeric values are written straight into the text. They take no
             ' placeholder, so they do not shift the positional "?" order used by Access.
             vsql = "Update Vehiclereg Set "
             vsql = vsql & "Vehicle_code=" & SqlParam(TxtVehicle_code.Text) & ","
@@ -146,8 +146,8 @@ Partial Public Class Frm_vehiclereg
             vsql = vsql & "Refindoc=" & SqlParam(TxtRefindoc.Text) & ","
             vsql = vsql & "Refoutdoc=" & SqlParam(TxtRefoutdoc.Text) & ","
             vsql = vsql & "Comments=" & SqlParam(TxtComments.Text) & ","
-            vsql = vsql & "UserCode='" & myUserCode & "',"
-            vsql = vsql & "UserName='" & myUserName & "' "
+            vsql = vsql & "UserCode=" & SqlParam(myUserCode) & ","
+            vsql = vsql & "UserName=" & SqlParam(myUserName) & " "
             ' This has to stay the last SqlParam call, so its "?" lines up with the final
             ' parameter under OleDb.
             vsql = vsql & " Where Vehicle_machineno=" & SqlParam(TxtVehicle_machineno.Text) & " "
