@@ -81,6 +81,7 @@ Partial Public Class Frm_vehiclereg
         FrmSeekcarbrand = New Frm_seekcarbrand
         FrmSeekcarbrand.Location = New Point(129, 101)
         FrmSeekcarbrand.ShowDialog(Me)
+        FrmSeekcarbrand.Dispose()
         ' The search dialog hands its choice back through the shared myFormParameterStrA. Blank or
         ' whitespace-only values skip the lookup.
         If Trim(myFormParameterStrA).Length > 0 Then
@@ -170,6 +171,7 @@ Partial Public Class Frm_vehiclereg
             FrmSeekarcard = New Frm_seekarcard
             FrmSeekarcard.Location = New Point(129, 101)
             FrmSeekarcard.ShowDialog(Me)
+            FrmSeekarcard.Dispose()
             ' All three dialogs return a contract number, and ShowArcard picks the table again
             ' from the combo.
             If Trim(myFormParameterStrA).Length > 0 Then
@@ -179,6 +181,7 @@ Partial Public Class Frm_vehiclereg
             FrmSeekarcredit = New Frm_seekarcredit
             FrmSeekarcredit.Location = New Point(129, 101)
             FrmSeekarcredit.ShowDialog(Me)
+            FrmSeekarcredit.Dispose()
             If Trim(myFormParameterStrA).Length > 0 Then
                 Call ShowArcard(myFormParameterStrA)
             End If
@@ -187,6 +190,7 @@ Partial Public Class Frm_vehiclereg
             FrmSeekloancard = New Frm_seekloancard
             FrmSeekloancard.Location = New Point(129, 101)
             FrmSeekloancard.ShowDialog(Me)
+            FrmSeekloancard.Dispose()
             If Trim(myFormParameterStrA).Length > 0 Then
                 Call ShowArcard(myFormParameterStrA)
             End If
@@ -266,6 +270,7 @@ Partial Public Class Frm_vehiclereg
         FrmSeeklocationcode = New Frm_seeklocationcode
         FrmSeeklocationcode.Location = New Point(129, 101)
         FrmSeeklocationcode.ShowDialog(Me)
+        FrmSeeklocationcode.Dispose()
         ' Same rule as the brand search: the lookup runs only for a non-blank selection.
         If Trim(myFormParameterStrA).Length > 0 Then
             Call ShowLocationcode(myFormParameterStrA)
@@ -327,6 +332,7 @@ Partial Public Class Frm_vehiclereg
                 TxtLocationcode.Text = mySqldr.Item("Locationcode")
                 TxtLocationdes.Text = mySqldr.Item("Locationdes")
             End If
+            mySqldr.Close()
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -342,6 +348,7 @@ Partial Public Class Frm_vehiclereg
         FrmSeekvehiclereg = New Frm_seekvehiclereg
         FrmSeekvehiclereg.Location = New Point(129, 101)
         FrmSeekvehiclereg.ShowDialog(Me)
+        FrmSeekvehiclereg.Dispose()
         ' The value returned by the vehicle search is passed to ShowVehicle as the key.
         If Trim(myFormParameterStrA).Length > 0 Then
             Call ShowVehicle(myFormParameterStrA)
