@@ -23,6 +23,7 @@ Partial Public Class Frm_vehiclereg
         Dim mfrm As New Frm_seekarhistory
         mfrm.Location = New System.Drawing.Point(129, 101)
         mfrm.ShowDialog(Me)
+        mfrm.Dispose()
         ' A blank or whitespace-only result from the dialog skips the lookup.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowArhistory(myFormParameterStrA, "OW")
@@ -122,6 +123,7 @@ Partial Public Class Frm_vehiclereg
         Dim mfrm As New Frm_seekarhistory
         mfrm.Location = New System.Drawing.Point(129, 101)
         mfrm.ShowDialog(Me)
+        mfrm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowArhistory(myFormParameterStrA, "OC")
         End If
