@@ -72,6 +72,7 @@ Partial Public Class Frm_arcredit
         Dim myFrm As New Frm_seekarhistory
         myFrm.Location = New Point(129, 101)
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ' The dialog's choice is read from myFormParameterStrA. A blank value skips the lookup and
         ' leaves the row unchanged.
         If Trim(myFormParameterStrA).Length > 0 Then Call ShowArhistory(myFormParameterStrA)
@@ -148,6 +149,7 @@ Partial Public Class Frm_arcredit
                 mChkLoop = True
             End If
             '----------------------------------------
+            mySqldr.Close()
             myConn.Close()
 
         Catch ex
@@ -161,6 +163,7 @@ Partial Public Class Frm_arcredit
         Dim myFrm As New Frm_seekpersoncode
         myFrm.Location = New Point(129, 101)
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then Call ShowPersoncode(myFormParameterStrA)
         ' Focus returns to the code box, so leaving it later runs ShowPersoncode again on the same
         ' code.
@@ -239,6 +242,7 @@ Partial Public Class Frm_arcredit
         Dim myFrm As New Frm_seekpersoncode
         myFrm.Location = New Point(129, 101)
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ' Focus goes back to TxtSalecode, so leaving it repeats the lookup.
         If Trim(myFormParameterStrA).Length > 0 Then Call ShowSale(myFormParameterStrA)
         TxtSalecode.Focus()
@@ -310,6 +314,7 @@ Partial Public Class Frm_arcredit
         Dim myFrm As New Frm_seekzonecode
         myFrm.Location = New Point(129, 101)
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         If Trim(myFormParameterStrA).Length > 0 Then Call ShowZonecode(myFormParameterStrA)
     End Sub
 
@@ -380,6 +385,7 @@ Partial Public Class Frm_arcredit
         Dim myFrm As New Frm_seekarhistory
         myFrm.Location = New Point(129, 101)
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ' ID cards are chosen from the same history dialog that the guarantor grid uses.
         If Trim(myFormParameterStrA).Length > 0 Then Call ShowIDCard(myFormParameterStrA)
         TxtIDCard.Focus()
