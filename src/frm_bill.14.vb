@@ -173,11 +173,11 @@ Partial Public Class Frm_bill
 
                 TxtTaxcalc.Value = 0
                 If mTaxcalctype = "1" Then
-                    TxtTaxcalc.Value = mInterrespay
+                    TxtTaxcalc.Value = mInterrespay * mItemquan
                 ElseIf mTaxcalctype = "2" Then
-                    TxtTaxcalc.Value = mLoanpay
+                    TxtTaxcalc.Value = mLoanpay * mItemquan
                 ElseIf mTaxcalctype = "3" Then
-                    TxtTaxcalc.Value = mLoanpay + mInterrespay
+                    TxtTaxcalc.Value = (mLoanpay + mInterrespay) * mItemquan
                 End If
 
                 TxtLoanpay.Value = mLoanpay * mItemquan
@@ -485,6 +485,7 @@ Partial Public Class Frm_bill
             myConn.Close()
         Finally
             mChkLoop = True
+            myConn.Close()
         End Try
     End Sub
 
