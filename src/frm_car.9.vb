@@ -48,6 +48,7 @@ Partial Public Class Frm_car
         f.Location = New Point(129, 101)
 
         f.ShowDialog(Me)
+        f.Dispose()
         ' A blank or whitespace-only value means no vehicle is loaded.
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowCar(myFormParameterStrA)
