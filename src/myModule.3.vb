@@ -220,20 +220,21 @@ Partial Module myModule
     End Sub
     Public Function Timenow() As String
         Dim xh, xm, xs As String
-        If Now.Hour < 10 Then
-            xh = "0" & CType(Now.Hour, String)
+        Dim xNow As Date = Now
+        If xNow.Hour < 10 Then
+            xh = "0" & CType(xNow.Hour, String)
         Else
-            xh = CType(Now.Hour, String)
+            xh = CType(xNow.Hour, String)
         End If
-        If Now.Minute < 10 Then
-            xm = "0" & CType(Now.Minute, String)
+        If xNow.Minute < 10 Then
+            xm = "0" & CType(xNow.Minute, String)
         Else
-            xm = CType(Now.Minute, String)
+            xm = CType(xNow.Minute, String)
         End If
-        If Now.Second < 10 Then
-            xs = "0" & CType(Now.Second, String)
+        If xNow.Second < 10 Then
+            xs = "0" & CType(xNow.Second, String)
         Else
-            xs = CType(Now.Second, String)
+            xs = CType(xNow.Second, String)
         End If
         Return xh & ":" & xm & ":" & xs
     End Function
@@ -288,8 +289,9 @@ Partial Module myModule
             End With : mySqldr.Read()
             If mySqldr.HasRows = True Then
                 xOpenform = mySqldr.Item("Canopen").ToString.ToUpper
-                myConn.Close()
             End If
+            mySqldr.Close()
+            myConn.Close()
         Catch Ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & Ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
