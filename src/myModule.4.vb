@@ -198,13 +198,16 @@ Partial Module myModule
                 mySqldr = .ExecuteReader
             End With
             ' Only the first Fineformula row is read. With no rows, every rate stays 0.
-            mySqldr.Read()
-            If mySqldr.HasRows = True Then
-                ChkFine1 = CDec(mySqldr.Item("Finetype1"))
-                ChkFine2 = CDec(mySqldr.Item("Finetype2"))
-                ChkFine3 = CDec(mySqldr.Item("Finetype3"))
-            End If
-            mySqldr.Close()
+            Try
+                mySqldr.Read()
+                If mySqldr.HasRows = True Then
+                    ChkFine1 = CDec(mySqldr.Item("Finetype1"))
+                    ChkFine2 = CDec(mySqldr.Item("Finetype2"))
+                    ChkFine3 = CDec(mySqldr.Item("Finetype3"))
+                End If
+            Finally
+                mySqldr.Close()
+            End Try
 
             Dim myParam As String = "@ContractNo"
             ' OleDb binds parameters by position with "?". The name given to AddWithValue is then
@@ -325,13 +328,16 @@ Partial Module myModule
                 .Connection = myConnChk
                 mySqldr = .ExecuteReader()
             End With
-            mySqldr.Read()
-            If mySqldr.HasRows = True Then
-                ChkFine1 = CDec(mySqldr.Item("Finetype1"))
-                ChkFine2 = CDec(mySqldr.Item("Finetype2"))
-                ChkFine3 = CDec(mySqldr.Item("Finetype3"))
-            End If
-            mySqldr.Close()
+            Try
+                mySqldr.Read()
+                If mySqldr.HasRows = True Then
+                    ChkFine1 = CDec(mySqldr.Item("Finetype1"))
+                    ChkFine2 = CDec(mySqldr.Item("Finetype2"))
+                    ChkFine3 = CDec(mySqldr.Item("Finetype3"))
+                End If
+            Finally
+                mySqldr.Close()
+            End Try
             ' Only "N" limits the rows to unpaid ones; any other status includes paid rows in the
             ' range.
             If Chkstatus = "N" Then
