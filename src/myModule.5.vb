@@ -219,6 +219,7 @@ Partial Module myModule
             Return InterrateReduce + VatReduce
 
         Catch ex As Exception
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & (ex.Message), "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return 0
         End Try
