@@ -66,14 +66,17 @@ Partial Module myModule
             End With
 
             With mySqldr
-                ' Only the first Fineformula row is used; with no rows all three rates stay zero.
-                .Read()
-                If .HasRows = True Then
-                    myfinetype1 = .Item("Finetype1")
-                    myfinetype2 = .Item("Finetype2")
-                    myfinetype3 = .Item("Finetype3")
-                End If
-                .Close()
+                Try
+                    ' Only the first Fineformula row is used; with no rows all three rates stay zero.
+                    .Read()
+                    If .HasRows = True Then
+                        myfinetype1 = .Item("Finetype1")
+                        myfinetype2 = .Item("Finetype2")
+                        myfinetype3 = .Item("Finetype3")
+                    End If
+                Finally
+                    .Close()
+                End Try
             End With
 
             If myDatabasetype = 0 Then
@@ -225,13 +228,16 @@ Partial Module myModule
             End With
 
             With mySqldr
-                .Read()
-                If .HasRows = True Then
-                    myfinetype1 = .Item("Finetype1")
-                    myfinetype2 = .Item("Finetype2")
-                    myfinetype3 = .Item("Finetype3")
-                End If
-                .Close()
+                Try
+                    .Read()
+                    If .HasRows = True Then
+                        myfinetype1 = .Item("Finetype1")
+                        myfinetype2 = .Item("Finetype2")
+                        myfinetype3 = .Item("Finetype3")
+                    End If
+                Finally
+                    .Close()
+                End Try
             End With
 
             If myDatabasetype = 0 Then
