@@ -82,15 +82,17 @@ Partial Module myModule
 
             ' Only the first Fineformula row is read. If the table is empty, all three rates stay
             ' 0.
-            mySqldr.Read()
+            Try
+                mySqldr.Read()
 
-            If (mySqldr.HasRows = True) Then
-                Finetype1 = mySqldr.Item("Finetype1")
-                Finetype2 = mySqldr.Item("Finetype2")
-                Finetype3 = mySqldr.Item("Finetype3")
-            End If
-
-            mySqldr.Close()
+                If (mySqldr.HasRows = True) Then
+                    Finetype1 = mySqldr.Item("Finetype1")
+                    Finetype2 = mySqldr.Item("Finetype2")
+                    Finetype3 = mySqldr.Item("Finetype3")
+                End If
+            Finally
+                mySqldr.Close()
+            End Try
 
             '==================================================================
             Dim myParam As String = "@ContractNo"
@@ -402,6 +404,7 @@ Partial Module myModule
             CalcReduceclose = mySum
 
         Catch ex As Exception
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             CalcReduceclose = 0
         End Try
