@@ -380,4 +380,46 @@ Public Class BillingTests
     End Sub
 #End Region
 
+    ' Clearing a line's pay type leaves its text as it was.
+    <Fact>
+    Public Sub BillPaytypeCleared()
+        Contract("B82A")
+        Using f As Frm_bill = NewBill("B82A")
+            f.GridViewDetail.MoveFirst()
+            f.GridViewDetail.SetFocusedRowCellValue(f.GridViewDetail.Columns("Paytype"), DBNull.Value)
+            Assert.Equal(DBNull.Value, f.GridViewDetail.GetRowCellValue(0, "Paytype"))
+            Assert.NotEqual("", CStr(f.GridViewDetail.GetRowCellValue(0, "Part")))
+        End Using
+    End Sub
+
+    ' A deposit below one instalment still bills the first overdue instalment.
+    <Fact>
+    Public Sub BillFromDepositBelowOneInstalment()
+        Contract("B82B")
+        Sql("INSERT INTO Deposithead (Contractno, Cardtype) VALUES ('B82B', '1')")
+        Sql("INSERT INTO Depositdetail (Contractno, Item, Deposit, Depositremain) VALUES ('B82B', 1, 500, 500)")
+        Using f As New Frm_bill
+            f.Show()
+            myFormParameterStrD = "D"
+            f.ShowCard("B82B", "")
+            Assert.Equal(1, CInt(f.GridViewDetail.GetRowCellValue(0, "Itemend")))
+            Assert.Equal(1D, CDec(f.GridViewDetail.GetRowCellValue(0, "Itemquan")))
+            Assert.Equal(1070D, CDec(f.GridViewDetail.GetRowCellValue(0, "Paymoney")))
+            Assert.Equal(500D, f.TxtDepositmoney.Value)
+        End Using
+    End Sub
+
+    ' The report designer opens for a bill not saved yet.
+    <Fact>
+    Public Sub BillDesignBeforeSave()
+        StiReport.LastReport = Nothing
+        Using f As New Frm_bill
+            f.Show()
+            f.TxtRefNo.Text = "B82C-R"
+            Run(f, "ToolStripDesign_Click")
+        End Using
+        Assert.Empty(Msgs)
+        Assert.EndsWith("Rep_bill.mrt", StiReport.LastReport.ReportFile)
+    End Sub
+
 End Class
