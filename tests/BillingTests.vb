@@ -360,6 +360,32 @@ Public Class BillingTests
     End Sub
 #End Region
 
+    ' An invoice of more than a hundred lines is cancelled whole.
+    <Fact>
+    Public Sub BilltaxCancelsInvoiceOfManyLines()
+        SaveBilltax("B8Y")
+        For i As Integer = 1 To 100
+            Sql("INSERT INTO Billtaxdetail (Docno, Paytype, Part, Paymoney) VALUES ('B8Y-T', '12', 'Other', 10)")
+        Next
+        Using f As Frm_billtax = OpenBilltax("B8Y")
+            Run(f, "ToolStripDel_Click")
+        End Using
+        Assert.Equal("2", Sql("SELECT Billstatus FROM Billtaxhead WHERE Docno='B8Y-T'"))
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM Arcarddetail WHERE Contractno='B8Y' AND Refdoctax='B8Y-T'")))
+    End Sub
+
+    ' Design opens the layout on a form that shows no invoice.
+    <Fact>
+    Public Sub BilltaxDesignWithoutInvoice()
+        StiReport.LastReport = Nothing
+        Using f As New Frm_billtax
+            f.Show()
+            Run(f, "ToolStripDesign_Click")
+        End Using
+        Assert.Empty(Msgs)
+        Assert.EndsWith("Rep_billtax.mrt", StiReport.LastReport.ReportFile)
+    End Sub
+
 #Region "Frm_deposit"
     ' F4 while an amount is still being typed into a deposit line clears the form.
     <Fact>
