@@ -107,7 +107,7 @@ Partial Public Class Frm_car
                     End With
                     GridView.MoveFirst()
                     For i As Integer = 0 To GridView.RowCount - 1
-                        If GridView.GetFocusedRowCellValue("Picturedes") <> "" Then
+                        If Convert.ToString(GridView.GetFocusedRowCellValue("Picturedes")) <> "" Then
                             myStrSql = "Insert Into Carpicture(Car_machineno,Item,Picturedes,Picturepath)"
                             myStrSql = myStrSql & " Values ('" & TxtCar_machineno.Text & "',"
                             myStrSql = myStrSql & "" & i + 1 & ","
@@ -141,9 +141,9 @@ Partial Public Class Frm_car
                             myStrSql = myStrSql & "" & "'" & GridViewCaraccs.GetFocusedRowCellValue("Accsdes") & "',"
                             myStrSql = myStrSql & "" & "'" & GridViewCaraccs.GetFocusedRowCellValue("AccsSN") & "',"
                             myStrSql = myStrSql & "" & "'" & GridViewCaraccs.GetFocusedRowCellValue("Accscount") & "',"
-                            myStrSql = myStrSql & "" & GridViewCaraccs.GetFocusedRowCellValue("Accsquan") & ","
-                            myStrSql = myStrSql & "" & GridViewCaraccs.GetFocusedRowCellValue("Accsprice") & ","
-                            myStrSql = myStrSql & "" & GridViewCaraccs.GetFocusedRowCellValue("Accsamount") & ")"
+                            myStrSql = myStrSql & "" & SqlNumber(GridViewCaraccs.GetFocusedRowCellValue("Accsquan")) & ","
+                            myStrSql = myStrSql & "" & SqlNumber(GridViewCaraccs.GetFocusedRowCellValue("Accsprice")) & ","
+                            myStrSql = myStrSql & "" & SqlNumber(GridViewCaraccs.GetFocusedRowCellValue("Accsamount")) & ")"
 
                             With myCmd
                                 .CommandType = CommandType.Text
