@@ -148,7 +148,7 @@ Partial Public Class Frm_other
             GridView.MoveFirst()
             For i = 0 To Me.GridView.RowCount - 1
                 ' Rows with an empty description are skipped.
-                If GridView.GetFocusedRowCellValue("Picturedes") <> "" Then
+                If Convert.ToString(GridView.GetFocusedRowCellValue("Picturedes")) <> "" Then
                     sql = "Insert Into Otherpicture(OtherID,Item,Picturedes,Picturepath)"
                     sql = sql & " Values (" & ParamName("OtherID") & ","
                     sql = sql & ParamName("Item") & ","
