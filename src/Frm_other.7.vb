@@ -340,11 +340,11 @@ Partial Public Class Frm_other
 
     Private Sub BtnRef_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRef.Click
         Dim mpicturepath As String = ""
-        mpicturepath = Trim(GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath")))
+        mpicturepath = Trim(Convert.ToString(GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath"))))
         If mpicturepath.Length > 0 Then
             ' Image.FromFile keeps the file locked while the image is in use, and a path that no
             ' longer exists throws here.
-            Pictures.Image = System.Drawing.Image.FromFile(mpicturepath)
+            ShowPicture(mpicturepath)
         End If
 
     End Sub
@@ -352,7 +352,7 @@ Partial Public Class Frm_other
     Private Sub RpPictureadd_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpPictureadd.ButtonClick
         OpenFileDialog.Filter = "Jpg files (*.jpg)|*.jpg|Bitmap files(*.bmp)|*.bmp|Gif files(*.gif)|*.gif|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
-        OpenFileDialog.ShowDialog()
+        If OpenFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         ' An empty FileName means no file was chosen.
         If OpenFileDialog.FileName.Length > 0 Then
@@ -368,11 +368,17 @@ Partial Public Class Frm_other
 
     Private Sub GridView_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridView.Click
         Dim mpicturepath As String
-        mpicturepath = GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath"))
+        mpicturepath = Convert.ToString(GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath")))
         If Len(mpicturepath) > 0 Then
-            Pictures.Image = System.Drawing.Image.FromFile(mpicturepath)
+            ShowPicture(mpicturepath)
         End If
 
+    End Sub
+
+    Private Sub ShowPicture(ByVal path As String)
+        Dim oldImage As System.Drawing.Image = Pictures.Image
+        Pictures.Image = System.Drawing.Image.FromFile(path)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     ''' <summary>
@@ -387,7 +393,7 @@ Partial Public Class Frm_other
         End If
 
         If Not (mpicturepath = "") Then
-            Pictures.Image = System.Drawing.Image.FromFile(mpicturepath)
+            ShowPicture(mpicturepath)
         End If
     End Sub
 
