@@ -176,6 +176,49 @@ Public Class StockTests
             Assert.Equal("E", ChkMode(f.Text))
         End Using
     End Sub
+    ' Picking an accessory code again on a row of 2 x 150 makes it 1 x 150.
+    <Fact>
+    Public Sub CarAccessoryCodePickedAgainRecalculatesAmount()
+        Using f As Frm_car = NewCar("S1-C8")
+            LookUp(f, "RepositoryItemAccscode_ButtonClick", "S1-A")
+            Assert.Equal(1D, CDec(f.GridViewCaraccs.GetRowCellValue(0, "Accsquan")))
+            Assert.Equal(150D, CDec(f.GridViewCaraccs.GetRowCellValue(0, "Accsamount")))
+        End Using
+    End Sub
+
+    ' An accessory whose amount cell is left empty does not stop the edit; the amount is stored as 0.
+    <Fact>
+    Public Sub CarEditWithAnEmptyAccessoryAmount()
+        SaveCar("S1-C9")
+        Using f As New Frm_car
+            f.Show()
+            f.TxtCar_machineno.Text = "S1-C9"
+            Run(f, "TxtCar_machineno_Leave")
+            f.GridViewCaraccs.SetRowCellValue(0, f.GridViewCaraccs.Columns("Accsamount"), DBNull.Value)
+            f.TxtCar_model.Text = "Jazz"
+            f.ToolStripSave.PerformClick()
+        End Using
+        Assert.Equal("Jazz", Sql("SELECT Car_model FROM Car WHERE Car_machineno='S1-C9'"))
+        Assert.Equal(0D, CDec(Sql("SELECT Accsamount FROM Caraccs WHERE Car_machineno='S1-C9'")))
+    End Sub
+
+    ' A car without an owner row shows empty owner fields, not the car shown before.
+    <Fact>
+    Public Sub CarWithoutOwnerRowShowsNoOwner()
+        SaveCar("S1-C10")
+        SaveCar("S1-C11")
+        Sql("DELETE FROM CarOwn WHERE Car_machineno='S1-C11'")
+        Msgs.Clear()
+        Using f As New Frm_car
+            f.Show()
+            f.TxtCar_machineno.Text = "S1-C10"
+            Run(f, "TxtCar_machineno_Leave")
+            f.TxtCar_machineno.Text = "S1-C11"
+            Run(f, "TxtCar_machineno_Leave")
+            Assert.Equal("", f.TxtOwnname.Text)
+            Assert.Empty(Msgs)
+        End Using
+    End Sub
 #End Region
 
 #Region "Frm_other"
@@ -235,6 +278,31 @@ Public Class StockTests
             Assert.Equal("โกดัง", f.TxtOther_locationdes.Text)
         End Using
         Assert.Equal(1L, Logged("Frm_other", "S1-O2", "P"))
+    End Sub
+    ' In a culture with a decimal comma an edit keeps a fractional cost, and a picture row whose
+    ' description was cleared is left out instead of failing the edit.
+    <Fact>
+    Public Sub OtherEditInACommaCulture()
+        SaveOther("S1-O3")
+        Dim mCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Using f As New Frm_other
+                f.Show()
+                f.TxtOtherID.Text = "S1-O3"
+                Run(f, "TxtOtherID_Leave")
+                f.TxtOther_cost.Value = 1200.5D : Run(f, "TxtOther_price_Leave")
+                Run(f, "BtnAdd_Click")
+                f.GridView.SetRowCellValue(1, f.GridView.Columns("Picturepath"), Pic)
+                f.GridView.SetRowCellValue(1, f.GridView.Columns("Picturedes"), DBNull.Value)
+                f.ToolStripSave.PerformClick()
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = mCulture
+        End Try
+        Assert.Equal(1200.5D, CDec(Sql("SELECT Other_cost FROM Other WHERE OtherID='S1-O3'")))
+        Assert.Equal(299.5D, CDec(Sql("SELECT Profit FROM Other WHERE OtherID='S1-O3'")))
+        Assert.Equal(1L, Count("Otherpicture", "OtherID", "S1-O3"))
     End Sub
 #End Region
 
