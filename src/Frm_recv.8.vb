@@ -206,8 +206,8 @@ Partial Public Class Frm_recv
                     mycheckedmisdocno2 = mydatatable2.Rows(0).Item("Docno")
                     mycheckedmisloccode = mydatatable2.Rows(0).Item("Locationcode")
                     mycheckedmisoldloccode = mydatatable2.Rows(0).Item("Locationdes")
-                    If mydatatable2.Rows(0).Item("Opentype") <> "Frm_recv" Then
-                        mystatus = "O"
+                    If mydatatable2.Rows(0).Item("Opentype") = "Frm_recv" Then
+                        mystatus = "I"
                     End If
                 End If
                 ' Only a vehicle whose Refindoc still points at this document is reset. A vehicle
