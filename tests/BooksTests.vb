@@ -200,6 +200,29 @@ Public Class BooksTests
         Assert.Equal(1L, Logged("Frm_open", "B9-OD2", "D"))
     End Sub
 
+    ' A book that is out moved on by a second withdrawal (its engine number typed in the grid): deleting
+    ' that withdrawal leaves the book out under the first one.
+    <Fact>
+    Public Sub OpenDeleteOfLaterWithdrawalKeepsBookOut()
+        SaveBook("B9-O3")
+        SaveOpen("B9-OD3", "B9-O3")
+        Using f As New Frm_open
+            f.Show()
+            f.TxtDocno.Text = "B9-OD4"
+            LookUp(f, "BtnSeekReasoncode_Click", "B9-R")
+            LookUp(f, "BtnSeekOpencode_Click", "B9-P")
+            f.GridView.FocusedRowHandle = 0
+            f.GridView.SetRowCellValue(0, f.GridView.Columns("Vehicle_machineno"), "B9-O3")
+            LookUp(f, "RpLocationcode_ButtonClick", "B9-L1")
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("B9-OD4", Book("B9-O3", "Refoutdoc"))
+            f.TxtDocno.Text = "B9-OD4" : Run(f, "TxtDocno_Leave")
+            f.ToolStripDel.PerformClick()
+        End Using
+        Assert.Equal("O", Book("B9-O3", "Status"))
+        Assert.Equal("B9-OD3", Book("B9-O3", "Refoutdoc"))
+    End Sub
+
     <Fact>
     Public Sub RecvSave()
         SaveBook("B9-R1")
@@ -241,6 +264,31 @@ Public Class BooksTests
         Assert.Equal("B9-L2", Book("B9-R2", "Locationcode"))
         Assert.Equal(1L, Logged("Frm_recv", "B9-RD2", "E"))
         Assert.Equal(1L, Logged("Frm_recv", "B9-RD2", "D"))
+    End Sub
+
+    ' A book already back in stock typed into a later receipt: deleting that receipt leaves the book in
+    ' under its own receipt.
+    <Fact>
+    Public Sub RecvDeleteOfLaterReceiptKeepsBookIn()
+        SaveBook("B9-R5") : SaveBook("B9-R6")
+        SaveOpen("B9-RO5", "B9-R5")
+        SaveRecv("B9-RR5", "B9-RO5")
+        SaveOpen("B9-RO6", "B9-R6")
+        Using f As New Frm_recv
+            f.Show()
+            f.TxtDocno.Text = "B9-RR6"
+            LookUp(f, "BtnSeekReasoncode_Click", "B9-R")
+            LookUp(f, "BtnSeekRecv_Click", "B9-P")
+            LookUp(f, "BtnSeekRefdoc_Click", "B9-RO6", "RadioButton2")
+            Run(f, "BtnAddItem_Click")
+            f.GridView.SetRowCellValue(1, f.GridView.Columns("Vehicle_machineno"), "B9-R5")
+            f.ToolStripSave.PerformClick()
+            Assert.Equal("B9-RR6", Book("B9-R5", "Refindoc"))
+            f.TxtDocno.Text = "B9-RR6" : Run(f, "TxtDocno_Leave")
+            f.ToolStripDel.PerformClick()
+        End Using
+        Assert.Equal("I", Book("B9-R5", "Status"))
+        Assert.Equal("B9-RR5", Book("B9-R5", "Refindoc"))
     End Sub
 
     ' Leaving the withdrawal number of a receipt that is open for change keeps it: the receipt that
