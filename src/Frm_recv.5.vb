@@ -136,17 +136,34 @@ Partial Public Class Frm_recv
                         myRecvdocrun = mySqldr.Item("Recvdocrun")
                         myRecvdocrun = myRecvdocrun + 1
                         mySqldr.Close()
+                        myCmd.Parameters.Clear()
+                        mySQL = "Select * From  Recvhead Where Docno=" & SqlParam(TxtDocno.Text) & ""
+                        With myCmd
+                            .CommandType = CommandType.Text
+                            .CommandText = mySQL
+                            .Connection = myConn
+                            .Transaction = myTr
+                            mySqldr = .ExecuteReader
+                        End With
+                        mySqldr.Read()
+                        If mySqldr.HasRows = True Then
+                            MessageBox.Show(mDupMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            mySqldr.Close()
+                            myConn.Close()
+                            Exit Sub
+                        End If
+                        mySqldr.Close()
+                        myCmd.Parameters.Clear()
 
-                        ' With no Where clause this sets Recvdocrun on every row of Docno.
                         mySQL = "Update Docno " & _
-                               "Set Recvdocrun=" & myRecvdocrun & ""
+                               "Set Recvdocrun=" & myRecvdocrun & " Where Recvdocrun=" & myRecvdocrun - 1
 
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = mySQL
                             .Connection = myConn
                             .Transaction = myTr
-                            .ExecuteNonQuery()
+                            If .ExecuteNonQuery() = 0 Then Throw New Exception(mDupMsg)
                         End With
 
 
