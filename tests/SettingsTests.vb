@@ -143,6 +143,46 @@ Public Class SettingsTests
         End Using
     End Sub
 
+    ' A phone contract without an ID card, loaded after a customer's car contract, keeps neither
+    ' that customer's address nor the car's third description line.
+    <Fact>
+    Public Sub PrintContractClearsWhatTheNextContractLacks()
+        Sql("INSERT IGNORE INTO Electronic (Electronic_SN, Electronic_part) VALUES ('S2-E', 'มือถือ')")
+        Using f As New Frm_printcontract
+            f.Show()
+            For Each t In {"Arcardhead", "Arcredithead"}
+                Sql("INSERT IGNORE INTO " & t & " (Contractno, Days, Firstpayday, Stgroup, Refproduct, Cardstatus) VALUES (@p0, '2024-01-05', '2024-02-05', '1', 'S2-E', '1')", "S2-N" & t.Substring(0, 4))
+                f.ComboCardtype.SelectedIndex = If(t = "Arcardhead", 0, 1)
+                For Each no In {"S2-", "S2-N"}
+                    f.TxtContractno.Text = no & t.Substring(0, 4)
+                    Run(f, "TxtContractno_Leave")
+                Next
+                Assert.Equal("", f.TxtAraddr1_raw.Text)
+                Assert.Equal(0D, f.TxtArage.Value)
+                Assert.Equal("", f.Txtdes3.Text)
+            Next
+        End Using
+    End Sub
+
+    ' Instalment 2 is paid between the unpaid overdue 1 and 3: the letter asks for 2 x 1,000.
+    <Fact>
+    Public Sub WarningLetterLeavesOutAPaidInstalmentBetweenOverdueOnes()
+        Sql("INSERT IGNORE INTO Arcardhead (Contractno, Days, IDCard, Arname, Stgroup, Refproduct, Cardstatus, Payround) VALUES ('S2-W', '2024-01-05', 'S2-ID', 'ผู้เช่าซื้อ', '2', 'S2-M', '1', 1000)")
+        If CLng(Sql("SELECT COUNT(*) FROM Arcarddetail WHERE Contractno='S2-W'")) = 0 Then
+            For Each i In {1, 2, 3}
+                Sql("INSERT INTO Arcarddetail (Contractno, Item, Dateline, Status) VALUES ('S2-W', @p0, @p1, @p2)", i, New Date(2024, i + 1, 5), If(i = 2, "Y", "N"))
+            Next
+        End If
+        Using f As New Frm_printwaring
+            f.Show()
+            f.TxtToday.DateTime = New Date(2024, 4, 10)
+            f.TxtDessort.Text = "S2-W"
+            Run(f, "BtnSearch_Click")
+            Assert.Equal(2D, CDec(f.GridView.GetRowCellValue(0, "Quan")))
+            Assert.Equal(2000D, CDec(f.GridView.GetRowCellValue(0, "Totalremain")))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub PrintDesignContractOpensTheChosenTemplateOnTheContracts()
         Using d As New Frm_printdesigncontract
