@@ -71,7 +71,7 @@ Partial Public Class Frm_repcarstock
                 If mySqldr.HasRows = True Then
                     TxtCodeend.Text = mySqldr.Item("Car_code")
                     TxtCodeend2.Text = mySqldr.Item("Car_code")
-                    If mySqldr.Item("Car_part") <> "" Then
+                    If Not IsDBNull(mySqldr.Item("Car_part")) AndAlso mySqldr.Item("Car_part") <> "" Then
                         LabelDes1.Text = mySqldr.Item("Car_part")
                     Else
                         LabelDes1.Text = ""
@@ -100,7 +100,7 @@ Partial Public Class Frm_repcarstock
                 If mySqldr.HasRows = True Then
                     Txtcode3.Text = mySqldr.Item("Car_code")
                     Txtcode32.Text = mySqldr.Item("Car_code")
-                    If mySqldr.Item("Car_part") <> "" Then
+                    If Not IsDBNull(mySqldr.Item("Car_part")) AndAlso mySqldr.Item("Car_part") <> "" Then
                         LabelDes1.Text = mySqldr.Item("Car_part")
                     Else
                         LabelDes1.Text = ""
