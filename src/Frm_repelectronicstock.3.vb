@@ -69,7 +69,7 @@ Partial Public Class Frm_repelectronicstock
                         ' The text box is overwritten with the code as stored in the table,
                         ' replacing what was typed.
                         TxtCodebegin1.Text = mySqldr!Electronic_code
-                        If mySqldr!Electronic_part <> "" Then
+                        If Not IsDBNull(mySqldr!Electronic_part) AndAlso mySqldr!Electronic_part <> "" Then
                             LbDes.Text = mySqldr!Electronic_part
                         Else
                             LbDes.Text = ""
@@ -93,7 +93,7 @@ Partial Public Class Frm_repelectronicstock
                     mySqldr.Read()
                     If mySqldr.HasRows = True Then
                         TxtCodebegin1.Text = mySqldr!Electronic_brandcode
-                        If mySqldr!Electronic_brand <> "" Then
+                        If Not IsDBNull(mySqldr!Electronic_brand) AndAlso mySqldr!Electronic_brand <> "" Then
                             LbDes.Text = mySqldr!Electronic_brand
                         Else
                             LbDes.Text = ""
@@ -118,7 +118,7 @@ Partial Public Class Frm_repelectronicstock
                     mySqldr.Read()
                     If mySqldr.HasRows = True Then
                         TxtCodebegin1.Text = mySqldr!Locationcode
-                        If mySqldr!Locationdes <> "" Then
+                        If Not IsDBNull(mySqldr!Locationdes) AndAlso mySqldr!Locationdes <> "" Then
                             LbDes.Text = mySqldr!Locationdes
                         Else
                             LbDes.Text = ""
@@ -143,7 +143,7 @@ Partial Public Class Frm_repelectronicstock
                     mySqldr.Read()
                     If mySqldr.HasRows = True Then
                         TxtCodebegin2.Text = mySqldr!Electronic_code
-                        If mySqldr!Electronic_part <> "" Then
+                        If Not IsDBNull(mySqldr!Electronic_part) AndAlso mySqldr!Electronic_part <> "" Then
                             LbDes2.Text = mySqldr!Electronic_part
                         Else
                             LbDes2.Text = ""
@@ -167,7 +167,7 @@ Partial Public Class Frm_repelectronicstock
                     mySqldr.Read()
                     If mySqldr.HasRows = True Then
                         TxtCodebegin2.Text = mySqldr!Electronic_brandcode
-                        If mySqldr!Electronic_brand <> "" Then
+                        If Not IsDBNull(mySqldr!Electronic_brand) AndAlso mySqldr!Electronic_brand <> "" Then
                             LbDes2.Text = mySqldr!Electronic_brand
                         Else
                             LbDes2.Text = ""
@@ -192,7 +192,7 @@ Partial Public Class Frm_repelectronicstock
                     mySqldr.Read()
                     If mySqldr.HasRows = True Then
                         TxtCodebegin2.Text = mySqldr!Locationcode
-                        If mySqldr!Locationdes <> "" Then
+                        If Not IsDBNull(mySqldr!Locationdes) AndAlso mySqldr!Locationdes <> "" Then
                             LbDes2.Text = mySqldr!Locationdes
                         Else
                             LbDes2.Text = ""
