@@ -337,4 +337,53 @@ Public Class ReportsTests
     End Sub
 #End Region
 
+#Region "loan card, tax invoice and deposit reports"
+    ' The detail payment report shows the contract's product, not its interest rate.
+    <Fact>
+    Public Sub LoancardDetailPaymentShowsTheProductOfTheContract()
+        Sql("INSERT INTO Loancardhead (Contractno, Days, Cardstatus, Refproduct, Interestrate, Loan) VALUES ('R4-L3', '2031-01-01', '1', 'R4-PRD', 1.5, 5000)")
+        Sql("INSERT INTO Loancarddetail (Contractno, Item, Interest, Loan_pay, Interest_pay, Loan_remain, Interest_remain, Totalremain) VALUES ('R4-L3', 1, 50, 1000, 50, 4000, 0, 4000)")
+        Using f As New Frm_reploancard
+            f.Show()
+            f.TabControl.SelectedIndex = 1
+            f.RadioButton9.Checked = True
+            f.ToolStripPrint.PerformClick()
+            Assert.Equal("R4-PRD", StiReport.LastReport.DataSources.Tables("View_loancard").Select("Contractno='R4-L3'").Single()("Refproduct"))
+        End Using
+    End Sub
+
+    ' The second tab's contract look-up follows the second tab's card type, whatever the first tab's.
+    <Fact>
+    Public Sub BilltaxSecondTabContractLooksUpTheCardTypeOfItsTab()
+        Contract("Arcredit", "R4-C4", #5/1/2031#)
+        Using f As New Frm_repbilltax
+            f.Show()
+            f.ComboCardtype.SelectedIndex = 1
+            f.TabControl.SelectedIndex = 1
+            f.RadioButton11.PerformClick()
+            f.ComboCardtype2.SelectedIndex = 2
+            LookUp(f, "BtnSeek12_Click", "R4-C4")
+            Assert.Equal("R4-C4", f.TxtCode12.Text)
+        End Using
+    End Sub
+
+    ' A contract typed after a look-up prints without the name of the contract looked up.
+    <Fact>
+    Public Sub DepositConditionNamesNoHolderOfAnotherContract()
+        Contract("Arcard", "R4-A5", #5/1/2031#)
+        Sql("INSERT INTO Deposithead (Contractno, Cardtype) VALUES ('R4-D3', '1')")
+        Sql("INSERT INTO Depositdetail (Contractno, Item, Days, Deposit, Depositremain) VALUES ('R4-D3', 1, '2031-05-07', 500, 500)")
+        Using f As New Frm_repdeposit
+            f.Show()
+            f.RadioButton2.PerformClick()
+            f.ComboCardtype.SelectedIndex = 1
+            LookUp(f, "BtnSeek_Click", "R4-A5")
+            f.TxtCode.Text = "R4-D3"
+            f.Txtdaybegin.DateTime = #5/7/2031# : f.Txtdayend.DateTime = #5/7/2031#
+            f.ToolStripPrint.PerformClick()
+            Assert.DoesNotContain("ผู้เช่า", Variable("Showcondition"))
+        End Using
+    End Sub
+#End Region
+
 End Class
