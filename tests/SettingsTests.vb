@@ -73,6 +73,32 @@ Public Class SettingsTests
             End Sub)
     End Sub
 
+    ' Both saves only update, so a user who may edit but not add saves them.
+    <Fact>
+    Public Sub CompanyAndDocnoSaveForAUserWhoMayEditButNotAdd()
+        KeepingSettings("Company", Sub() KeepingSettings("Docno",
+            Sub()
+                myUserCode = "S2-U"
+                Sql("INSERT INTO Permission (Usercode, Formname, Canopen, Canadd, Canedit) VALUES ('S2-U', 'Frm_company', 'Y', 'N', 'Y'), ('S2-U', 'Frm_docno', 'Y', 'N', 'Y')")
+                Try
+                    Using f As New Frm_company
+                        f.Show()
+                        f.TxtCompanyaddr1.Text = "S2 ที่อยู่"
+                        f.ToolStripSave.PerformClick()
+                    End Using
+                    Using f As New Frm_docno
+                        f.Show()
+                        f.TxtRecvdocref.Text = "S2E"
+                        f.ToolStripSave.PerformClick()
+                    End Using
+                Finally
+                    Sql("DELETE FROM Permission WHERE Usercode='S2-U'")
+                End Try
+                Assert.Equal("S2 ที่อยู่", Sql("SELECT Companyaddr1 FROM Company"))
+                Assert.Equal("S2E", Sql("SELECT Recvdocref FROM Docno"))
+            End Sub))
+    End Sub
+
     <Fact>
     Public Sub ReasoncodeSaveOpenChangeDeletePrint()
         Using f As New Frm_reasoncode
