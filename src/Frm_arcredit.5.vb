@@ -127,8 +127,8 @@ Partial Public Class Frm_arcredit
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                vArtaxid = mySqldr.Item("Artaxid")
-                vArbranchcode = mySqldr.Item("Arbranchcode")
+                vArtaxid = mySqldr.Item("Artaxid").ToString()
+                vArbranchcode = mySqldr.Item("Arbranchcode").ToString()
             End If
             mySqldr.Close()
             ''head
@@ -293,7 +293,7 @@ Partial Public Class Frm_arcredit
             'secure
             GridViewSecure.MoveFirst()
             For i As Integer = 0 To GridViewSecure.RowCount - 1
-                If GridViewSecure.GetFocusedRowCellValue("SecuID") <> "" Then
+                If SqlText(GridViewSecure.GetFocusedRowCellValue("SecuID")) <> "" Then
                     vSql = "INSERT INTO Arcreditsecure ( Contractno, SecuID,Secutitle, Secuname, Relations)"
                     vSql &= " Values ('" & SqlText(TxtContractno.Text) & "',"
                     vSql &= "'" & SqlText(GridViewSecure.GetFocusedRowCellValue("SecuID")) & "',"
