@@ -13,6 +13,7 @@ Partial Public Class Frm_arcard
             Dim FormInstance As New Frm_seekelectronic
             FormInstance.Location = New Point(129, 101)
             FormInstance.ShowDialog(Me)
+            FormInstance.Dispose()
 
             ' The lookup form hands back the chosen code in myFormParameterStrA. A blank value
             ' means nothing was picked, and the form fields stay as they were.
@@ -24,6 +25,7 @@ Partial Public Class Frm_arcard
             Dim FormInstance As New Frm_seekcar
             FormInstance.Location = New Point(129, 101)
             FormInstance.ShowDialog(Me)
+            FormInstance.Dispose()
 
             If Trim(myModule.myFormParameterStrA).Length > 0 Then
                 ShowRefproduct(myModule.myFormParameterStrA)
@@ -33,6 +35,7 @@ Partial Public Class Frm_arcard
             Dim FormInstance As New Frm_seekproperty
             FormInstance.Location = New Point(129, 101)
             FormInstance.ShowDialog(Me)
+            FormInstance.Dispose()
 
             If Trim(myModule.myFormParameterStrA).Length > 0 Then
                 ShowRefproduct(myModule.myFormParameterStrA)
@@ -42,6 +45,7 @@ Partial Public Class Frm_arcard
             Dim FormInstance As New Frm_seekother
             FormInstance.Location = New Point(129, 101)
             FormInstance.ShowDialog(Me)
+            FormInstance.Dispose()
 
             If Trim(myModule.myFormParameterStrA).Length > 0 Then
                 ShowRefproduct(myModule.myFormParameterStrA)
