@@ -184,6 +184,7 @@ Partial Public Class Frm_arcard
         myFrm = New Frm_seekarcard
         myFrm.Location = New Point(129, 101)
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ' The search dialog returns its pick in myFormParameterStrA. A blank value means nothing
         ' was chosen.
         If Trim(myFormParameterStrA).Length > 0 Then
