@@ -8,6 +8,7 @@ Partial Public Class Frm_arcredit
             Dim FormS = New Frm_seekelectronic
             FormS.Location = New System.Drawing.Point(129, 101)
             FormS.ShowDialog(Me)
+            FormS.Dispose()
             ' myFormParameterStrA is read after the search dialog closes. A blank value leaves the
             ' product fields as they are.
             If Trim(myFormParameterStrA).Length > 0 Then
@@ -18,6 +19,7 @@ Partial Public Class Frm_arcredit
             Dim FormS = New Frm_seekcar
             FormS.Location = New System.Drawing.Point(129, 101)
             FormS.ShowDialog(Me)
+            FormS.Dispose()
             If Trim(myFormParameterStrA).Length > 0 Then
                 ShowRefproduct(myFormParameterStrA)
             End If
@@ -26,6 +28,7 @@ Partial Public Class Frm_arcredit
             Dim FormS = New Frm_seekproperty
             FormS.Location = New System.Drawing.Point(129, 101)
             FormS.ShowDialog(Me)
+            FormS.Dispose()
             If Trim(myFormParameterStrA).Length > 0 Then
                 ShowRefproduct(myFormParameterStrA)
             End If
@@ -34,6 +37,7 @@ Partial Public Class Frm_arcredit
             Dim FormS = New Frm_seekother
             FormS.Location = New System.Drawing.Point(129, 101)
             FormS.ShowDialog(Me)
+            FormS.Dispose()
             If Trim(myFormParameterStrA).Length > 0 Then
                 ShowRefproduct(myFormParameterStrA)
             End If
