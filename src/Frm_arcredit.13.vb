@@ -96,6 +96,7 @@ Partial Public Class Frm_arcredit
         Dim myFrm As New Frm_seekassetcode
         myFrm.Location = New System.Drawing.Point(129, 101)
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
 
         ' The seek dialog hands back the chosen code in myFormParameterStrA; a blank value leaves
         ' the asset fields as they were.
