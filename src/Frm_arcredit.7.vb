@@ -199,6 +199,7 @@ Partial Public Class Frm_arcredit
         Dim FrmSeekdata As New Frm_seekarcredit
         FrmSeekdata.Location = New Point(129, 101)
         FrmSeekdata.ShowDialog(Me)
+        FrmSeekdata.Dispose()
         ' A blank result from the lookup dialog leaves the form unchanged. Focus returns to the
         ' contract box either way, so leaving it later loads that contract again.
         If Trim(myFormParameterStrA).Length > 0 Then
