@@ -225,6 +225,16 @@ Public Class ContractsTests
             Assert.Equal("Passport", f.TxtCarddes.Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub CustomerAgeCountsOnlyBirthdaysPassed()
+        Using f As New Frm_arhistory
+            f.Show()
+            f.TxtArbirthday.DateTime = Now.Date.AddDays(1).AddYears(-30)
+            Run(f, "TxtArbirthday_Leave")
+            Assert.Equal(29D, f.TxtArage.Value)
+        End Using
+    End Sub
 #End Region
 
 #Region "Frm_arcard"
@@ -263,6 +273,20 @@ Public Class ContractsTests
         Assert.Equal("Name K7-C1-ID", Sql("SELECT Secuname FROM Arcardsecure WHERE Contractno='K7-C1'"))
         Assert.Equal("Y", Sql("SELECT Electronic_stock FROM Electronic WHERE Electronic_SN='K7-C1-SN'"))
         Assert.Equal("K7-C1", Sql("SELECT Refproduct FROM Electronic WHERE Electronic_SN='K7-C1-SN'"))
+    End Sub
+
+    <Fact>
+    Public Sub CardOfACustomerWithoutTaxIdSavesAndEdits()
+        Sql("INSERT INTO Arhistory (IDCard, Arname, Artaxid, Arbranchcode) VALUES ('K7-N-ID', 'No Tax', NULL, NULL)")
+        Gadget("K7-N-SN")
+        Using f As Frm_arcard = NewCard("K7-N")
+            f.ToolStripSave.PerformClick()
+        End Using
+        Using f As Frm_arcard = OpenCard("K7-N")
+            f.TxtComments.Text = "edited"
+            f.ToolStripSave.PerformClick()
+        End Using
+        Assert.Equal("edited", Sql("SELECT Comments FROM Arcardhead WHERE Contractno='K7-N'"))
     End Sub
 
     <Fact>
@@ -423,6 +447,17 @@ Public Class ContractsTests
     End Sub
 
     <Fact>
+    Public Sub CreditLastInstalmentKeepsThePayDayAndTaxesItsPrincipal()
+        Using f As Frm_arcredit = NewCredit("K7-R7")
+            f.ComboTaxtype.SelectedIndex = 0 : f.ComboTaxcalctype.SelectedIndex = 1 : f.TxtTaxrate.Value = 7
+            Run(f, "BtnAddCalitem_Click")
+            Dim g = f.GridViewCard
+            Assert.Equal(New Date(2024, 12, 31), CDate(g.GetRowCellValue(11, "Dateline")))
+            Assert.Equal(Math.Round(CDec(g.GetRowCellValue(11, "Loanpay")) * 7D / 100D, 2, MidpointRounding.AwayFromZero), CDec(g.GetRowCellValue(11, "Taxpay")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CreditSaveWritesContractScheduleTiersGuarantorAndStock()
         SaveCredit("K7-R1")
         Assert.Equal("K7-R1-ID", Sql("SELECT Artaxid FROM Arcredithead WHERE Contractno='K7-R1'"))
@@ -430,6 +465,16 @@ Public Class ContractsTests
         Assert.Equal(7L, CLng(Sql("SELECT Itemstart FROM Arcreditinterest WHERE Contractno='K7-R1' AND Items=2")))
         Assert.Equal("Name K7-R1-ID", Sql("SELECT Secuname FROM Arcreditsecure WHERE Contractno='K7-R1'"))
         Assert.Equal("2", Sql("SELECT Arcardtype FROM Electronic WHERE Electronic_SN='K7-R1-SN'"))
+    End Sub
+
+    <Fact>
+    Public Sub CreditSavesAnApostropheNameAndAnItemOutsideTheStockGroups()
+        Using f As Frm_arcredit = NewCredit("K7-R8")
+            f.TxtArname.Text = "O'Neil"
+            f.ComboStgroup.SelectedIndex = 4
+            f.ToolStripSave.PerformClick()
+        End Using
+        Assert.Equal("O'Neil", Sql("SELECT Arname FROM Arcredithead WHERE Contractno='K7-R8'"))
     End Sub
 
     <Fact>
