@@ -42,19 +42,19 @@ Partial Public Class Frm_arcard
             mySqldr.read()
             If mySqldr.HasRows = True Then
                 Me.Text = SetMode(mFormtext, "Edit")
-                ' A DBNull in any column throws on assignment, jumps to the Catch, and leaves the
-                ' form partly filled.
+                ' Text columns read a null as an empty string. A DBNull in any other column throws
+                ' on assignment, jumps to the Catch, and leaves the form partly filled.
                 TxtContractno.Text = mySqldr("Contractno") 'เลขที่สัญญา
                 TxtDays.DateTime = mySqldr("Days") 'วันที่สัญญา
-                TxtIDCard.Text = mySqldr("IDCard") ' เลขบัตร
-                TxtArtitle.Text = mySqldr("Artitle") ' คำนำหน้า
-                TxtArname.Text = mySqldr("Arname") ' ชื่อ-นามสกุล
-                ComboArtype.Text = mySqldr("Artype") ' ประเภทผู้ร่วม
+                TxtIDCard.Text = mySqldr("IDCard") & "" ' เลขบัตร
+                TxtArtitle.Text = mySqldr("Artitle") & "" ' คำนำหน้า
+                TxtArname.Text = mySqldr("Arname") & "" ' ชื่อ-นามสกุล
+                ComboArtype.Text = mySqldr("Artype") & "" ' ประเภทผู้ร่วม
                 ' Stored codes start at 1 and combo indexes start at 0, so Cardstatus 2 selects
                 ' index 1.
                 ComboCardstatus.SelectedIndex = mySqldr("Cardstatus") - 1 ' สถานะบัตร
                 ComboStgroup.SelectedIndex = mySqldr("Stgroup") - 1 'กลุ่มลูกค้า
-                TxtRefproduct.Text = mySqldr("Refproduct")
+                TxtRefproduct.Text = mySqldr("Refproduct") & ""
                 TxtQuan.Value = mySqldr("Quan") 'จำนวน
                 TxtAmount.Value = mySqldr("Amount") 'ยอดขาย
                 TxtPrice.Value = mySqldr("Price") 'ราคาสินค้า
@@ -96,14 +96,14 @@ Partial Public Class Frm_arcard
                 TxtPayround.Value = mySqldr("Payround") 'ค่างวดปัดเศษ
                 TxtPayday.Value = mySqldr("Payday") 'วันที่ชำระในแต่ละงวด
                 ComboPaytype.SelectedIndex = mySqldr("Paytype") - 1 ' ประเภทวันชำระ
-                TxtPaytypedes.Text = mySqldr("Paytypedes") 'ไม่นำมาทำระบบ
-                TxtPersoncode.Text = mySqldr("Personcode") 'พนักงาน
-                TxtPersonname.Text = mySqldr("Personname") 'พนักงาน
-                TxtZonecode.Text = mySqldr("Zonecode") 'โซน
-                TxtZonedes.Text = mySqldr("Zonedes") 'โซน
-                TxtSalecode.Text = mySqldr("Salecode") ' พนักงานขายมาทำระบบ
-                TxtSaledes.Text = mySqldr("Saledes") 'พนักงานขายมาทำระบบ
-                TxtComments.Text = mySqldr("Comments") 'หมายเหตุ
+                TxtPaytypedes.Text = mySqldr("Paytypedes") & "" 'ไม่นำมาทำระบบ
+                TxtPersoncode.Text = mySqldr("Personcode") & "" 'พนักงาน
+                TxtPersonname.Text = mySqldr("Personname") & "" 'พนักงาน
+                TxtZonecode.Text = mySqldr("Zonecode") & "" 'โซน
+                TxtZonedes.Text = mySqldr("Zonedes") & "" 'โซน
+                TxtSalecode.Text = mySqldr("Salecode") & "" ' พนักงานขายมาทำระบบ
+                TxtSaledes.Text = mySqldr("Saledes") & "" 'พนักงานขายมาทำระบบ
+                TxtComments.Text = mySqldr("Comments") & "" 'หมายเหตุ
                 ' Unlike the other combos, Finetype is used as stored, with no offset.
                 ComboFinetype.SelectedIndex = mySqldr("Finetype") 'ประเภทเบี้ยปรับ
                 TxtFirstpayday.DateTime = mySqldr("Firstpayday") 'วันที่ชำระครั้งถัดไป
