@@ -232,6 +232,7 @@ Partial Public Class Frm_open
                 Dim f As New Frm_language
                 f.Location = New Point(129, 101)
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub
@@ -268,6 +269,7 @@ Partial Public Class Frm_open
                 Dim f As New Frm_language
                 f.Location = New Point(129, 101)
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
     End Sub
