@@ -249,6 +249,7 @@ Partial Public Class Frm_vehiclereg
         Dim myFrm As New Frm_seekcarpart
         myFrm.Location = New Point(129, 101)
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
 
         ' The seek form passes its choice back through the shared myFormParameterStrA. Blank or
         ' whitespace means nothing was chosen.
