@@ -202,6 +202,7 @@ Partial Public Class Frm_reploancard
                 Dim mFormlanguage As New Frm_language
                 mFormlanguage.Location = New System.Drawing.Point(129, 101)
                 mFormlanguage.ShowDialog()
+                mFormlanguage.Dispose()
             End If
         End If
     End Sub
