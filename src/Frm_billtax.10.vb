@@ -7,7 +7,7 @@ Partial Public Class Frm_billtax
         Dim IntPos As Integer
         Dim Tpos As String
 
-        If e.Column.Name = "Paytype" Then
+        If e.Column.Name = "Paytype" AndAlso GridViewDetail.GetFocusedRowCellValue("Paytype") IsNot Nothing AndAlso Not IsDBNull(GridViewDetail.GetFocusedRowCellValue("Paytype")) Then
             ' Tpos stays empty when the text has no "=", so a matching code then writes an empty
             ' Part.
             IntPos = 0 : Tpos = ""
