@@ -10,8 +10,8 @@ Public Class BooksTests
         TestDb.Use()
         myUserCode = "" : mySeekauto = "Y" : myClearText = "Y" : myLanguage = "TH" : myFormParameterStrA = ""
         myRunDoc = "Y" : myCompanyBranchcode = ""
-        ' Frm_deposit writes its language file at its first load; one left by a build before the
-        ' mend of its load would list the wrong grid.
+        ' Frm_deposit writes its language file at its first load; one left by an older build of the
+        ' form would list the wrong grid.
         IO.File.Delete(Application.StartupPath & "\Language\Frm_deposit.ns")
         Sql("INSERT IGNORE INTO Car_part (Car_code, Car_part) VALUES ('B9-CP', 'รถกระบะ')")
         Sql("INSERT IGNORE INTO Car_brand (Car_brandcode, Car_brand) VALUES ('B9-CB', 'อีซูซุ')")

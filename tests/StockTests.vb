@@ -413,7 +413,7 @@ Public Class StockTests
     End Sub
 #End Region
 
-    ' Each new look-up of this issue lists its table, searches by code or by description and hands
+    ' Each of these look-ups lists its table, searches by code or by description and hands
     ' back the code of the double-clicked row; closing without a pick hands back "".
     <Fact>
     Public Sub NewLookUpsListSearchAndPick()
