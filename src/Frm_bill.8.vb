@@ -17,14 +17,14 @@ Partial Public Class Frm_bill
         Select Case myDatabasetype
 
             Case 0
-                myConn = CType(New OleDbConnection, OleDbConnection)
-                myCmd = CType(New OleDbCommand, OleDbCommand)
+                myConn = New OleDbConnection
+                myCmd = New OleDbCommand
             Case 1
-                myConn = CType(New SqlConnection, SqlConnection)
-                myCmd = CType(New SqlCommand, SqlCommand)
+                myConn = New SqlConnection
+                myCmd = New SqlCommand
             Case 2
-                myConn = CType(New MySqlConnection, MySqlConnection)
-                myCmd = CType(New MySqlCommand, MySqlCommand)
+                myConn = New MySqlConnection
+                myCmd = New MySqlCommand
 
         End Select
 
