@@ -91,16 +91,16 @@ Partial Public Class Frm_arcredit
 
 
     Private Sub SetLanguage()
-        Dim mExtractFileName As String
+        Dim mFilename As String
         Dim MyFile As System.IO.StreamReader
         Dim MyString As String
         Dim mString() As String
         Dim mTrimMyString As String
 
-        mExtractFileName = Application.StartupPath & "\Language\" & Me.Name & ".ns"
+        mFilename = Application.StartupPath & "\Language\" & Me.Name & ".ns"
         ' Without a language file, the combos keep their design-time items and the messages stay
         ' unset.
-        If Not (System.IO.File.Exists(mExtractFileName)) Then Exit Sub
+        If Not (System.IO.File.Exists(mFilename)) Then Exit Sub
 
         ' The combos are emptied only when a file exists, so CMB lines refill them instead of
         ' adding duplicates.
@@ -112,7 +112,7 @@ Partial Public Class Frm_arcredit
         ComboTaxtype.Items.Clear()
         ComboTaxcalctype.Items.Clear()
 
-        MyFile = File.OpenText(mExtractFileName)
+        MyFile = File.OpenText(mFilename)
         Try
             MyString = MyFile.ReadLine()
             ' An empty file returns Nothing on the first read and skips the loop.

@@ -29,7 +29,7 @@ Partial Public Class Frm_arcredit
                 myConn = New MySqlConnection
         End Select
 
-        Dim sdt As DataSet
+        Dim myDs As DataSet
         Dim mySQL As String
         Dim report As New Stimulsoft.Report.StiReport
         Dim mReportFilein As String
@@ -66,10 +66,10 @@ Partial Public Class Frm_arcredit
                     myAdapter = New MySqlDataAdapter
                     myAdapter.SelectCommand = AddContractnoParameter(New MySqlCommand(mySQL, myConn))
             End Select
-            sdt = New DataSet
+            myDs = New DataSet
             ' The table names given to Fill are the names the report sees after RegData, so they
             ' must match the report's data sources.
-            myAdapter.Fill(sdt, "Arcredithead")
+            myAdapter.Fill(myDs, "Arcredithead")
 
             mySQL = "Select * From Arcreditdetail Where Contractno=@Contractno "
             Select Case myDatabasetype
@@ -83,7 +83,7 @@ Partial Public Class Frm_arcredit
                     myAdapter = New MySqlDataAdapter
                     myAdapter.SelectCommand = AddContractnoParameter(New MySqlCommand(mySQL, myConn))
             End Select
-            myAdapter.Fill(sdt, "Arcreditdetail")
+            myAdapter.Fill(myDs, "Arcreditdetail")
 
             mySQL = "Select * From Arcreditsecure Where Contractno=@Contractno "
             Select Case myDatabasetype
@@ -97,7 +97,7 @@ Partial Public Class Frm_arcredit
                     myAdapter = New MySqlDataAdapter
                     myAdapter.SelectCommand = AddContractnoParameter(New MySqlCommand(mySQL, myConn))
             End Select
-            myAdapter.Fill(sdt, "Arcreditsecure")
+            myAdapter.Fill(myDs, "Arcreditsecure")
 
             mySQL = "Select * From Arcreditinterest Where Contractno=@Contractno "
             Select Case myDatabasetype
@@ -111,12 +111,12 @@ Partial Public Class Frm_arcredit
                     myAdapter = New MySqlDataAdapter
                     myAdapter.SelectCommand = AddContractnoParameter(New MySqlCommand(mySQL, myConn))
             End Select
-            myAdapter.Fill(sdt, "Arcreditinterest")
+            myAdapter.Fill(myDs, "Arcreditinterest")
 
             ' Only printing stops on a missing header. The designer still opens with no rows so
             ' the layout can be edited without data.
             If mChkprintdata = "P" Then
-                If sdt.Tables("Arcredithead").Rows.Count = 0 Then
+                If myDs.Tables("Arcredithead").Rows.Count = 0 Then
                     Cursor.Current = Cursors.Default
                     MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     myConn.Close()
@@ -134,7 +134,7 @@ Partial Public Class Frm_arcredit
             report.Item("Companyaddr") = myCompanyAddr1 & " " & myCompanyAddr2
             report.Item("Companytel") = myCompanyTel
             report.Item("Printname") = myUserName
-            report.RegData(sdt)
+            report.RegData(myDs)
 
             If mChkprintdata = "P" Then
                 report.Show()

@@ -100,7 +100,7 @@ Partial Public Class Frm_arhistory
                 myCmd = New MySqlCommand
         End Select
         Dim strCmd As String = ""
-        Dim ff As String = Me.Name
+        Dim mFormname As String = Me.Name
         Try
             With myConn
                 If .State = ConnectionState.Open Then .Close()
@@ -122,7 +122,7 @@ Partial Public Class Frm_arhistory
                 .Connection = myConn
                 ' If() turns a Nothing value into "" before it is sent as a parameter value.
                 .Parameters.AddWithValue("@Usercode", If(myUserCode, ""))
-                .Parameters.AddWithValue("@Formname", If(ff, ""))
+                .Parameters.AddWithValue("@Formname", If(mFormname, ""))
                 mySqldr = .ExecuteReader
             End With
             mySqldr.Read()

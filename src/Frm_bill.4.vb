@@ -56,7 +56,7 @@ Partial Public Class Frm_bill
             Dim dblStarItemcut As Decimal
             Dim dblEndItemcut As Decimal
             Dim dblLoanitemcut As Decimal
-            Dim xmArpartycode As String
+            Dim artaxid As String
 
             Dim dt As DateTime
             Dim days As Integer
@@ -100,7 +100,7 @@ Partial Public Class Frm_bill
             Dim arstatus As String
             Dim arbranchcode As String
 
-            xmArpartycode = "" : arbranchcode = ""
+            artaxid = "" : arbranchcode = ""
             ' Index 0 works on the card tables (Arcardhead, Arcarddetail, View_arcard). Any other
             ' index uses the credit tables.
             If ComboCardtype.SelectedIndex = 0 Then
@@ -114,13 +114,13 @@ Partial Public Class Frm_bill
                     mySqldr = .ExecuteReader
                 End With
                 mySqldr.Read()
-                ' If the contract head is not found, the party code and branch stay empty and the
+                ' If the contract head is not found, the tax id and branch stay empty and the
                 ' status check is skipped.
                 If mySqldr.HasRows = True Then
                     ' These fields are assigned to strings, so a NULL in any of them raises a cast
                     ' error and the save is rolled back.
                     arstatus = mySqldr.Item("Cardstatus")
-                    xmArpartycode = mySqldr.Item("Artaxid")
+                    artaxid = mySqldr.Item("Artaxid")
                     arbranchcode = mySqldr.Item("Arbranchcode")
                     ' This method sets status 2 once no instalment is left unpaid, so a closed
                     ' contract cannot be billed again.
@@ -197,7 +197,7 @@ Partial Public Class Frm_bill
                 mySqldr.Read()
                 If mySqldr.HasRows = True Then
                     arstatus = mySqldr.Item("Cardstatus")
-                    xmArpartycode = mySqldr.Item("Artaxid")
+                    artaxid = mySqldr.Item("Artaxid")
                     arbranchcode = mySqldr.Item("Arbranchcode")
                     If arstatus = "2" Or arstatus = "3" Or arstatus = "5" Or arstatus = "7" Then
                         MessageBox.Show(mWarningMsg4, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -371,7 +371,7 @@ Partial Public Class Frm_bill
             xtemp = xtemp & SqlValue(TxtAraddr1.Text) & ","
             xtemp = xtemp & SqlValue(TxtAraddr2.Text) & ","
             xtemp = xtemp & SqlValue(TxtArtel.Text) & ","
-            xtemp = xtemp & SqlValue(xmArpartycode) & ","
+            xtemp = xtemp & SqlValue(artaxid) & ","
             xtemp = xtemp & SqlValue(arbranchcode) & ","
             xtemp = xtemp & SqlValue(Mid(ComboTaxtype.Text, 1, 1)) & ","
             xtemp = xtemp & "" & TxtTaxrate.Value & ","

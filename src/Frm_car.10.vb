@@ -160,10 +160,10 @@ Partial Public Class Frm_car
                 myAdapter.SelectCommand.Parameters.AddWithValue("@Car_machineno", SeekCode)
                 myDs = New DataSet
                 myAdapter.Fill(myDs, "Carpicture")
-                Dim em As DataTable
-                em = myDs.Tables("Carpicture")
+                Dim carpicture As DataTable
+                carpicture = myDs.Tables("Carpicture")
                 ' A car with no pictures binds an empty table, so the grid shows no rows.
-                GridControl.DataSource = em
+                GridControl.DataSource = carpicture
                 '******************************************'07-05-2009
 
 

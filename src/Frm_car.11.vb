@@ -73,9 +73,9 @@ Partial Public Class Frm_car
     End Sub
 
     Private Sub BtnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRefresh.Click
-        Dim Optionpathx As String = Convert.ToString(GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath")))
+        Dim mPicturepath As String = Convert.ToString(GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath")))
         ' An empty path leaves the current image on screen.
-        If Len(Optionpathx) > 0 Then ShowPicture(Optionpathx)
+        If Len(mPicturepath) > 0 Then ShowPicture(mPicturepath)
     End Sub
 
     Private Sub BtnAdditempic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdditempic.Click
@@ -93,8 +93,8 @@ Partial Public Class Frm_car
     End Sub
 
     Private Sub GridView_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridView.Click
-        Dim Optionpathx As String = Convert.ToString(GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath")))
-        If Len(Optionpathx) > 0 Then ShowPicture(Optionpathx)
+        Dim mPicturepath As String = Convert.ToString(GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath")))
+        If Len(mPicturepath) > 0 Then ShowPicture(mPicturepath)
     End Sub
 
     Private Sub ShowPicture(ByVal path As String)
