@@ -110,45 +110,45 @@ Partial Module myModule
     ''' array throws, and the error is shown in the message box below.
     ''' </summary>
     Public Sub ShowLangText(ByVal mCurrentForm As Form, ByVal mTabControl As TabControl, ByVal mCurrentToolTip As ToolTip, ByVal ShowValue As String())
-        Dim mCase, mControl, mName, mText As String, mOSText, mOSValue As String
-        Dim mChildCacls, mSubCacl As Object, mSubName As String
+        Dim mCase, mControl, mName, mOtherText As String, mThaiText, mEngText As String
+        Dim mChildControl, mSubControl As Object, mCaption As String
 
         Try
             mCase = Trim(ShowValue(0))
             mControl = Trim(ShowValue(1))
             mName = Trim(ShowValue(2))
-            mOSText = Trim(ShowValue(3))
-            mOSValue = Trim(ShowValue(4))
-            mText = Trim(ShowValue(5))
-            mSubName = ""
+            mThaiText = Trim(ShowValue(3))
+            mEngText = Trim(ShowValue(4))
+            mOtherText = Trim(ShowValue(5))
+            mCaption = ""
             If mControl.Length = 0 Then Exit Sub
-            If myLanguage = "TH" Then mSubName = mOSText
-            If myLanguage = "EN" Then mSubName = mOSValue
-            If myLanguage = "OT" Then mSubName = mText
+            If myLanguage = "TH" Then mCaption = mThaiText
+            If myLanguage = "EN" Then mCaption = mEngText
+            If myLanguage = "OT" Then mCaption = mOtherText
             ' An empty translation or any other myLanguage value leaves the control's current text
             ' unchanged.
-            If Trim(mSubName).Length = 0 Then Exit Sub
+            If Trim(mCaption).Length = 0 Then Exit Sub
             ' Only TabPages placed directly on mTabControl are searched, along with their direct
             ' children. Controls nested deeper, for example inside a GroupBox, are not found.
             For cnt = 0 To mTabControl.Controls.Count - 1
-                mChildCacls = mTabControl.Controls.Item(cnt)
-                If TypeOf mChildCacls Is TabPage Then
+                mChildControl = mTabControl.Controls.Item(cnt)
+                If TypeOf mChildControl Is TabPage Then
                     ' With "TAB", a page whose name does not match still has its children searched
                     ' like any other row.
                     If mCase = "TAB" Then
                         If mTabControl.Controls.Item(cnt).Name = mControl Then
-                            mTabControl.Controls.Item(cnt).Text = mSubName : Exit Sub
+                            mTabControl.Controls.Item(cnt).Text = mCaption : Exit Sub
                         End If
                     End If
-                    For i = 0 To mChildCacls.Controls.Count - 1
-                        mSubCacl = mChildCacls.Controls(i)
-                        If mSubCacl.Name = mControl Then
+                    For i = 0 To mChildControl.Controls.Count - 1
+                        mSubControl = mChildControl.Controls(i)
+                        If mSubControl.Name = mControl Then
                             ' "TOT" sets the tooltip. Every other case sets Text. Only the first
                             ' control with a matching name is changed.
                             If mCase = "TOT" Then
-                                mCurrentToolTip.SetToolTip(mSubCacl, mSubName) : Exit Sub
+                                mCurrentToolTip.SetToolTip(mSubControl, mCaption) : Exit Sub
                             Else
-                                mSubCacl.Text = mSubName : Exit Sub
+                                mSubControl.Text = mCaption : Exit Sub
                             End If
                         End If
                     Next
@@ -164,48 +164,48 @@ Partial Module myModule
     ''' In this layout, index 2 names a GroupBox, TH reads 3, EN reads 4 and OT reads 5.
     ''' </summary>
     Public Sub ShowLangRadio(ByVal mCurrentForm As Form, ByVal mTabControl As TabControl, ByVal ShowValue As String())
-        Dim mCase, mControl, mGrouped, mName, mText As String, mOSText, mOSValue As String
-        Dim mChildCacls, mSubCacl As Object
+        Dim mCase, mControl, mGrouped, mEngText, mCaption As String, mThaiText, mOtherText As String
+        Dim mChildControl, mSubControl As Object
 
         Try
             mCase = Trim(ShowValue(0))
             mControl = Trim(ShowValue(1))
             mGrouped = Trim(ShowValue(2))
-            mOSText = Trim(ShowValue(3))
-            mName = Trim(ShowValue(4))
-            mOSValue = Trim(ShowValue(5))
-            mText = ""
+            mThaiText = Trim(ShowValue(3))
+            mEngText = Trim(ShowValue(4))
+            mOtherText = Trim(ShowValue(5))
+            mCaption = ""
             If mControl.Length = 0 Then Exit Sub
-            If myLanguage = "TH" Then mText = mOSText
-            If myLanguage = "EN" Then mText = mName
-            If myLanguage = "OT" Then mText = mOSValue
-            If Trim(mText).Length = 0 Then Exit Sub
+            If myLanguage = "TH" Then mCaption = mThaiText
+            If myLanguage = "EN" Then mCaption = mEngText
+            If myLanguage = "OT" Then mCaption = mOtherText
+            If Trim(mCaption).Length = 0 Then Exit Sub
             ' With no group name, every matching control on every page is updated, because there
             ' is no early exit.
             If mGrouped.Length = 0 Then
                 For cnt = 0 To mTabControl.Controls.Count - 1
-                    mChildCacls = mTabControl.Controls.Item(cnt)
-                    If TypeOf mChildCacls Is TabPage Then
-                        For i = (0) To (mChildCacls.Controls.Count - 1)
-                            mSubCacl = mChildCacls.Controls(i)
-                            If mSubCacl.Name = mControl Then
-                                mSubCacl.Text = mText
+                    mChildControl = mTabControl.Controls.Item(cnt)
+                    If TypeOf mChildControl Is TabPage Then
+                        For i = (0) To (mChildControl.Controls.Count - 1)
+                            mSubControl = mChildControl.Controls(i)
+                            If mSubControl.Name = mControl Then
+                                mSubControl.Text = mCaption
                             End If
                         Next
                     End If
                 Next
             Else
                 For cnt = 0 To mTabControl.Controls.Count - 1
-                    mChildCacls = mTabControl.Controls.Item(cnt)
-                    If TypeOf mChildCacls Is TabPage Then
-                        For i = (0) To (mChildCacls.Controls.Count - 1)
-                            mSubCacl = mChildCacls.Controls(i)
+                    mChildControl = mTabControl.Controls.Item(cnt)
+                    If TypeOf mChildControl Is TabPage Then
+                        For i = (0) To (mChildControl.Controls.Count - 1)
+                            mSubControl = mChildControl.Controls(i)
                             ' Only GroupBoxes placed directly on a tab page are searched.
-                            If TypeOf mSubCacl Is GroupBox Then
-                                If mSubCacl.Name = mGrouped Then
-                                    For r = (0) To (mSubCacl.Controls.Count - 1)
-                                        If mSubCacl.Controls(r).Name = mControl Then
-                                            mSubCacl.Controls(r).Text = mText
+                            If TypeOf mSubControl Is GroupBox Then
+                                If mSubControl.Name = mGrouped Then
+                                    For r = (0) To (mSubControl.Controls.Count - 1)
+                                        If mSubControl.Controls(r).Name = mControl Then
+                                            mSubControl.Controls(r).Text = mCaption
                                         End If
                                     Next
                                     ' The search ends at the first GroupBox with this name, even
@@ -222,32 +222,32 @@ Partial Module myModule
         End Try
     End Sub
     Public Sub ShowLangCombo(ByVal mCurrentForm As Form, ByVal mTabControl As TabControl, ByVal ShowValue As String())
-        Dim mCase, mControl, mName, mText As String, mOSText, mOSValue As String
-        Dim mChildCacls, mSubCacl As Object, mSubName As String
+        Dim mCase, mControl, mName, mOtherText As String, mThaiText, mEngText As String
+        Dim mChildControl, mSubControl As Object, mCaption As String
 
         Try
             mCase = Trim(ShowValue(0))
             mControl = Trim(ShowValue(1))
             mName = Trim(ShowValue(2))
-            mOSText = Trim(ShowValue(3))
-            mOSValue = Trim(ShowValue(4))
-            mText = Trim(ShowValue(5))
-            mSubName = ""
+            mThaiText = Trim(ShowValue(3))
+            mEngText = Trim(ShowValue(4))
+            mOtherText = Trim(ShowValue(5))
+            mCaption = ""
             If mControl.Length = 0 Then Exit Sub
-            If myLanguage = "TH" Then mSubName = mOSText
-            If myLanguage = "EN" Then mSubName = mOSValue
-            If myLanguage = "OT" Then mSubName = mText
-            If Trim(mSubName).Length = 0 Then Exit Sub
+            If myLanguage = "TH" Then mCaption = mThaiText
+            If myLanguage = "EN" Then mCaption = mEngText
+            If myLanguage = "OT" Then mCaption = mOtherText
+            If Trim(mCaption).Length = 0 Then Exit Sub
             For cnt = 0 To mTabControl.Controls.Count - 1
-                mChildCacls = mTabControl.Controls.Item(cnt)
-                If TypeOf mChildCacls Is TabPage Then
-                    For i = 0 To mChildCacls.Controls.Count - 1
-                        mSubCacl = mChildCacls.Controls(i)
-                        If TypeOf mSubCacl Is ComboBox Then
-                            If mSubCacl.Name = mControl Then
+                mChildControl = mTabControl.Controls.Item(cnt)
+                If TypeOf mChildControl Is TabPage Then
+                    For i = 0 To mChildControl.Controls.Count - 1
+                        mSubControl = mChildControl.Controls(i)
+                        If TypeOf mSubControl Is ComboBox Then
+                            If mSubControl.Name = mControl Then
                                 ' This appends an item and never clears the existing ones, so the
                                 ' item order follows the order of the calls.
-                                mSubCacl.Items.Add(mSubName) : Exit Sub
+                                mSubControl.Items.Add(mCaption) : Exit Sub
                             End If
                         End If
                     Next
@@ -258,37 +258,37 @@ Partial Module myModule
         End Try
     End Sub
     Public Sub ShowLangToolStrip(ByVal mCurrentForm As Form, ByVal ShowValue As String())
-        Dim mCase, mControl, mName, mSubName, mText As String, mOSText, mOSValue As String
-        Dim mChildCacls As Object, mToolStrip As ToolStrip, mSubToolBut As Object, mToolBut As ToolStripButton
+        Dim mCase, mControl, mName, mCaption, mOtherText As String, mThaiText, mEngText As String
+        Dim mChildControl As Object, mToolStrip As ToolStrip, mSubToolBut As Object, mToolBut As ToolStripButton
 
         Try
             mCase = Trim(ShowValue(0))
             mControl = Trim(ShowValue(1))
             mName = Trim(ShowValue(2))
-            mOSText = Trim(ShowValue(3))
-            mOSValue = Trim(ShowValue(4))
-            mText = Trim(ShowValue(5))
-            mSubName = ""
+            mThaiText = Trim(ShowValue(3))
+            mEngText = Trim(ShowValue(4))
+            mOtherText = Trim(ShowValue(5))
+            mCaption = ""
             If mControl.Length = 0 Then Exit Sub
-            If myLanguage = "TH" Then mSubName = mOSText
-            If myLanguage = "EN" Then mSubName = mOSValue
-            If myLanguage = "OT" Then mSubName = mText
-            If Trim(mSubName).Length = 0 Then Exit Sub
+            If myLanguage = "TH" Then mCaption = mThaiText
+            If myLanguage = "EN" Then mCaption = mEngText
+            If myLanguage = "OT" Then mCaption = mOtherText
+            If Trim(mCaption).Length = 0 Then Exit Sub
             ' Only ToolStrips placed directly on the form are searched, and only their
             ' ToolStripButton items. Every matching button is updated.
             For cnt = 0 To mCurrentForm.Controls.Count - 1
-                mChildCacls = mCurrentForm.Controls.Item(cnt)
-                If TypeOf mChildCacls Is ToolStrip Then
-                    mToolStrip = mChildCacls
+                mChildControl = mCurrentForm.Controls.Item(cnt)
+                If TypeOf mChildControl Is ToolStrip Then
+                    mToolStrip = mChildControl
                     For Each mSubToolBut In mToolStrip.Items
                         If TypeOf mSubToolBut Is ToolStripButton Then
                             mToolBut = mSubToolBut
                             If mToolBut.Name = mControl Then
                                 ' "TST" sets the button's Text. Any other case sets its tooltip.
                                 If mCase = "TST" Then
-                                    mToolBut.Text = mSubName
+                                    mToolBut.Text = mCaption
                                 Else
-                                    mToolBut.ToolTipText = mSubName
+                                    mToolBut.ToolTipText = mCaption
                                 End If
                             End If
                         End If
@@ -303,23 +303,23 @@ Partial Module myModule
     ''' Here index 1 must be non-empty, TH reads 3, EN reads 4 and OT reads 5.
     ''' </summary>
     Public Sub ShowLangForm(ByVal mCurrentForm As Form, ByVal ShowValue As String())
-        Dim mCase, mControl, mName, mText As String, mOSText, mOSValue As String
-        Dim mSubName As String
+        Dim mCase, mControl, mName, mEngText As String, mOSText, mThaiText As String
+        Dim mOtherText As String
 
         Try
             mControl = Trim(ShowValue(0))
             mName = Trim(ShowValue(1))
             mOSText = Trim(ShowValue(2))
-            mOSValue = Trim(ShowValue(3))
-            mText = Trim(ShowValue(4))
-            mSubName = Trim(ShowValue(5))
+            mThaiText = Trim(ShowValue(3))
+            mEngText = Trim(ShowValue(4))
+            mOtherText = Trim(ShowValue(5))
             mCase = ""
             If mName.Length = 0 Then Exit Sub
             ' There is no empty-text check in this method, so an empty translation becomes the
             ' title. Any other language leaves the title unchanged.
-            If myLanguage = "TH" Then mCurrentForm.Text = mOSValue
-            If myLanguage = "EN" Then mCurrentForm.Text = mText
-            If myLanguage = "OT" Then mCurrentForm.Text = mSubName
+            If myLanguage = "TH" Then mCurrentForm.Text = mThaiText
+            If myLanguage = "EN" Then mCurrentForm.Text = mEngText
+            If myLanguage = "OT" Then mCurrentForm.Text = mOtherText
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show("Error ! " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
@@ -329,23 +329,23 @@ Partial Module myModule
     ''' returns "". TH reads 3, EN reads 4 and OT reads 5.
     ''' </summary>
     Public Function ShowLangMSG(ByVal mMSGType As String, ByVal ShowValue As String()) As String
-        Dim Text, mOSText, mOSValue, mName, mType, mText, mOtherText, mSubName As String
+        Dim Text, mOSText, mThaiText, mName, mType, mEngText, mOtherText, mCaption As String
         Try
             Text = ""
             mType = Trim(ShowValue(0))
             mName = Trim(ShowValue(1))
             mOSText = Trim(ShowValue(2))
-            mOSValue = Trim(ShowValue(3))
-            mText = Trim(ShowValue(4))
+            mThaiText = Trim(ShowValue(3))
+            mEngText = Trim(ShowValue(4))
             mOtherText = Trim(ShowValue(5))
-            mSubName = ""
+            mCaption = ""
             If mName.Length = 0 Then Text = ""
-            If myLanguage = "TH" Then mSubName = mOSValue
-            If myLanguage = "EN" Then mSubName = mText
-            If myLanguage = "OT" Then mSubName = mOtherText
-            If Trim(mSubName).Length = 0 Then Text = ""
+            If myLanguage = "TH" Then mCaption = mThaiText
+            If myLanguage = "EN" Then mCaption = mEngText
+            If myLanguage = "OT" Then mCaption = mOtherText
+            If Trim(mCaption).Length = 0 Then Text = ""
             ' mName is trimmed but mMSGType is not, so a padded message key never matches.
-            If mMSGType = mName Then Text = mSubName
+            If mMSGType = mName Then Text = mCaption
             ShowLangMSG = Text
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show("Error ! " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -357,25 +357,25 @@ Partial Module myModule
     ''' Index 2 is matched against column field names, not column names.
     ''' </summary>
     Public Sub ShowLangGrid(ByVal mCurrentForm As Form, ByVal mGridView As GridView, ByVal ShowValue As String())
-        Dim mCase, mControl, mName, mText As String, mOSText, mOSValue As String
-        Dim mSubName As String
+        Dim mCase, mControl, mName, mOtherText As String, mThaiText, mEngText As String
+        Dim mCaption As String
 
         Try
             mCase = Trim(ShowValue(0))
             mControl = Trim(ShowValue(1))
             mName = Trim(ShowValue(2))
-            mOSText = Trim(ShowValue(3))
-            mOSValue = Trim(ShowValue(4))
-            mText = Trim(ShowValue(5))
-            mSubName = ""
+            mThaiText = Trim(ShowValue(3))
+            mEngText = Trim(ShowValue(4))
+            mOtherText = Trim(ShowValue(5))
+            mCaption = ""
             If mControl.Length = 0 Then Exit Sub
-            If myLanguage = "TH" Then mSubName = mOSText
-            If myLanguage = "EN" Then mSubName = mOSValue
-            If myLanguage = "OT" Then mSubName = mText
-            If Trim(mSubName).Length = 0 Then Exit Sub
+            If myLanguage = "TH" Then mCaption = mThaiText
+            If myLanguage = "EN" Then mCaption = mEngText
+            If myLanguage = "OT" Then mCaption = mOtherText
+            If Trim(mCaption).Length = 0 Then Exit Sub
             ' If no column has this field name, the lookup yields Nothing, and the resulting error
             ' is reported by the message box below.
-            mGridView.Columns.ColumnByFieldName(mName).Caption = mSubName
+            mGridView.Columns.ColumnByFieldName(mName).Caption = mCaption
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show("Error ! " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
