@@ -46,311 +46,311 @@ Partial Public Class Frm_main
     ''' so every control keeps the caption it already had and mConnectMsg and mErrorMsg are not set.
     ''' </summary>
     Private Sub ReadLanguageFile()
-        Dim X = Application.StartupPath & "\Language\" & Me.Name & ".ns"
-        If Not System.IO.File.Exists(X) Then
+        Dim myfile = Application.StartupPath & "\Language\" & Me.Name & ".ns"
+        If Not System.IO.File.Exists(myfile) Then
             Exit Sub
         End If
-        Dim sr As StreamReader = File.OpenText(X)
-        Dim s As String
-        Dim B() As String
-        Dim C As String
-        Dim D As String
+        Dim sr As StreamReader = File.OpenText(myfile)
+        Dim sLine As String
+        Dim myArr() As String
+        Dim mStr As String
+        Dim mCaption As String
         Try
-            s = (sr.ReadLine)
-            Do While Not (s Is Nothing)
+            sLine = (sr.ReadLine)
+            Do While Not (sLine Is Nothing)
                 ' Each line is split on every comma. Field 0 is the kind (MNU, BTN, RTI, TBN or
                 ' MSG), field 1 is the control or message name, and fields 3, 4 and 5 hold the TH,
                 ' EN and OT captions. Field 2 is not read here. A caption that contains a comma
                 ' shifts the later fields.
-                B = Split(s, ",")
-                C = Trim(B(0))
-                ' If myLanguage is not TH, EN or OT, D stays empty and every listed control gets a
+                myArr = Split(sLine, ",")
+                mStr = Trim(myArr(0))
+                ' If myLanguage is not TH, EN or OT, mCaption stays empty and every listed control gets a
                 ' blank caption.
-                D = ""
+                mCaption = ""
                 ' The line must have enough fields for the current language. TH needs 4 and OT
-                ' needs 6, otherwise indexing B throws and the whole load stops. For "MNU, mnuCar,
-                ' x, A, B, C" with OT, D is "C".
+                ' needs 6, otherwise indexing myArr throws and the whole load stops. For "MNU, mnuCar,
+                ' x, A, B, C" with OT, mCaption is "C".
                 If myLanguage = "TH" Then
-                    D = Trim(B(3))
+                    mCaption = Trim(myArr(3))
                 End If
                 If myLanguage = "EN" Then
-                    D = Trim(B(4))
+                    mCaption = Trim(myArr(4))
                 End If
                 If myLanguage = "OT" Then
-                    D = Trim(B(5))
+                    mCaption = Trim(myArr(5))
                 End If
 
                 ' The names are compared for exact equality, so "mnuCar" does not match
                 ' "mnuCarpart". The checks are separate Ifs, so when a name appears on several
                 ' lines the last line wins.
-                If C = "MNU" Then
-                    If Trim(B(1)) = "mnuCardtype" Then
-                        mnuCardtype.Text = D
+                If mStr = "MNU" Then
+                    If Trim(myArr(1)) = "mnuCardtype" Then
+                        mnuCardtype.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuZonecode" Then
-                        mnuZonecode.Text = D
+                    If Trim(myArr(1)) = "mnuZonecode" Then
+                        mnuZonecode.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuLocationcode" Then
-                        mnuLocationcode.Text = D
+                    If Trim(myArr(1)) = "mnuLocationcode" Then
+                        mnuLocationcode.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuServicecode" Then
-                        mnuServicecode.Text = D
+                    If Trim(myArr(1)) = "mnuServicecode" Then
+                        mnuServicecode.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuAppointcode" Then
-                        mnuAppointcode.Text = D
+                    If Trim(myArr(1)) = "mnuAppointcode" Then
+                        mnuAppointcode.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuPromotioncode" Then
-                        mnuPromotioncode.Text = D
+                    If Trim(myArr(1)) = "mnuPromotioncode" Then
+                        mnuPromotioncode.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuCarpart" Then
-                        mnuCarpart.Text = D
+                    If Trim(myArr(1)) = "mnuCarpart" Then
+                        mnuCarpart.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuCarbrand" Then
-                        mnuCarbrand.Text = D
+                    If Trim(myArr(1)) = "mnuCarbrand" Then
+                        mnuCarbrand.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuAccessorycode" Then
-                        mnuAccessorycode.Text = D
+                    If Trim(myArr(1)) = "mnuAccessorycode" Then
+                        mnuAccessorycode.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuCar" Then
-                        mnuCar.Text = D
+                    If Trim(myArr(1)) = "mnuCar" Then
+                        mnuCar.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuElectronicpart" Then
-                        mnuElectronicpart.Text = D
+                    If Trim(myArr(1)) = "mnuElectronicpart" Then
+                        mnuElectronicpart.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuElectronicbrand" Then
-                        mnuElectronicbrand.Text = D
+                    If Trim(myArr(1)) = "mnuElectronicbrand" Then
+                        mnuElectronicbrand.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuElectronic" Then
-                        mnuElectronic.Text = D
+                    If Trim(myArr(1)) = "mnuElectronic" Then
+                        mnuElectronic.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuPropertypart" Then
-                        mnuPropertypart.Text = D
+                    If Trim(myArr(1)) = "mnuPropertypart" Then
+                        mnuPropertypart.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuLandzone" Then
-                        mnuLandzone.Text = D
+                    If Trim(myArr(1)) = "mnuLandzone" Then
+                        mnuLandzone.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuProperty" Then
-                        mnuProperty.Text = D
+                    If Trim(myArr(1)) = "mnuProperty" Then
+                        mnuProperty.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuOtherpart" Then
-                        mnuOtherpart.Text = D
+                    If Trim(myArr(1)) = "mnuOtherpart" Then
+                        mnuOtherpart.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuOtherbrand" Then
-                        mnuOtherbrand.Text = D
+                    If Trim(myArr(1)) = "mnuOtherbrand" Then
+                        mnuOtherbrand.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuOther" Then
-                        mnuOther.Text = D
+                    If Trim(myArr(1)) = "mnuOther" Then
+                        mnuOther.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuBilltax" Then
-                        mnuBilltax.Text = D
+                    If Trim(myArr(1)) = "mnuBilltax" Then
+                        mnuBilltax.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuBilltaxcalc" Then
-                        mnuBilltaxcalc.Text = D
+                    If Trim(myArr(1)) = "mnuBilltaxcalc" Then
+                        mnuBilltaxcalc.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuRepCarstock" Then
-                        mnuRepCarstock.Text = D
+                    If Trim(myArr(1)) = "mnuRepCarstock" Then
+                        mnuRepCarstock.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuRepElectronicstock" Then
-                        mnuRepElectronicstock.Text = D
+                    If Trim(myArr(1)) = "mnuRepElectronicstock" Then
+                        mnuRepElectronicstock.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuPropertystock" Then
-                        mnuPropertystock.Text = D
+                    If Trim(myArr(1)) = "mnuPropertystock" Then
+                        mnuPropertystock.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuRepOtherstock" Then
-                        mnuRepOtherstock.Text = D
+                    If Trim(myArr(1)) = "mnuRepOtherstock" Then
+                        mnuRepOtherstock.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuRepArcard" Then
-                        mnuRepArcard.Text = D
+                    If Trim(myArr(1)) = "mnuRepArcard" Then
+                        mnuRepArcard.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuRepArcardremain" Then
-                        mnuRepArcardremain.Text = D
+                    If Trim(myArr(1)) = "mnuRepArcardremain" Then
+                        mnuRepArcardremain.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuRepArcredit" Then
-                        mnuRepArcredit.Text = D
+                    If Trim(myArr(1)) = "mnuRepArcredit" Then
+                        mnuRepArcredit.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuArcreditremain" Then
-                        mnuArcreditremain.Text = D
+                    If Trim(myArr(1)) = "mnuArcreditremain" Then
+                        mnuArcreditremain.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuRepArcardhistory" Then
-                        mnuRepArcardhistory.Text = D
+                    If Trim(myArr(1)) = "mnuRepArcardhistory" Then
+                        mnuRepArcardhistory.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuRepLoanCard" Then
-                        mnuRepLoanCard.Text = D
+                    If Trim(myArr(1)) = "mnuRepLoanCard" Then
+                        mnuRepLoanCard.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuRepBill" Then
-                        mnuRepBill.Text = D
+                    If Trim(myArr(1)) = "mnuRepBill" Then
+                        mnuRepBill.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuRepBilltax" Then
-                        mnuRepBilltax.Text = D
+                    If Trim(myArr(1)) = "mnuRepBilltax" Then
+                        mnuRepBilltax.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuRepDeposit" Then
-                        mnuRepDeposit.Text = D
+                    If Trim(myArr(1)) = "mnuRepDeposit" Then
+                        mnuRepDeposit.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuRepService" Then
-                        mnuRepService.Text = D
+                    If Trim(myArr(1)) = "mnuRepService" Then
+                        mnuRepService.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuRepAppoint" Then
-                        mnuRepAppoint.Text = D
+                    If Trim(myArr(1)) = "mnuRepAppoint" Then
+                        mnuRepAppoint.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuPrintcontract" Then
-                        mnuPrintcontract.Text = D
+                    If Trim(myArr(1)) = "mnuPrintcontract" Then
+                        mnuPrintcontract.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuPrintwaring" Then
-                        mnuPrintwaring.Text = D
+                    If Trim(myArr(1)) = "mnuPrintwaring" Then
+                        mnuPrintwaring.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuDirectmail" Then
-                        mnuDirectmail.Text = D
+                    If Trim(myArr(1)) = "mnuDirectmail" Then
+                        mnuDirectmail.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuVehiclereg" Then
-                        mnuVehiclereg.Text = D
-                    End If
-
-                    If Trim(B(1)) = "mnuOpen" Then
-                        mnuOpen.Text = D
-                    End If
-                    If Trim(B(1)) = "mnuRecv" Then
-                        mnuRecv.Text = D
+                    If Trim(myArr(1)) = "mnuVehiclereg" Then
+                        mnuVehiclereg.Text = mCaption
                     End If
 
-                    If Trim(B(1)) = "mnuRepvehiclereg" Then
-                        mnuRepvehiclereg.Text = D
+                    If Trim(myArr(1)) = "mnuOpen" Then
+                        mnuOpen.Text = mCaption
                     End If
-                    If Trim(B(1)) = "mnuReprecvopen" Then
-                        mnuReprecvopen.Text = D
+                    If Trim(myArr(1)) = "mnuRecv" Then
+                        mnuRecv.Text = mCaption
+                    End If
+
+                    If Trim(myArr(1)) = "mnuRepvehiclereg" Then
+                        mnuRepvehiclereg.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "mnuReprecvopen" Then
+                        mnuReprecvopen.Text = mCaption
                     End If
 
                 End If
 
-                If C = "BTN" Then
-                    If Trim(B(1)) = "BtnQ1" Then
-                        BtnQ1.Text = D
+                If mStr = "BTN" Then
+                    If Trim(myArr(1)) = "BtnQ1" Then
+                        BtnQ1.Text = mCaption
                     End If
-                    If Trim(B(1)) = "BtnQ2" Then
-                        BtnQ2.Text = D
+                    If Trim(myArr(1)) = "BtnQ2" Then
+                        BtnQ2.Text = mCaption
                     End If
-                    If Trim(B(1)) = "BtnQ3" Then
-                        BtnQ3.Text = D
+                    If Trim(myArr(1)) = "BtnQ3" Then
+                        BtnQ3.Text = mCaption
                     End If
-                    If Trim(B(1)) = "BtnQ4" Then
-                        BtnQ4.Text = D
+                    If Trim(myArr(1)) = "BtnQ4" Then
+                        BtnQ4.Text = mCaption
                     End If
-                    If Trim(B(1)) = "BtnQ5" Then
-                        BtnQ5.Text = D
-                    End If
-                End If
-                If C = "RTI" Then
-                    If Trim(B(1)) = "RibbonTabItem1" Then
-                        CType(RibbonTabItem1, ButtonItem).Text = D
-                    End If
-                    If Trim(B(1)) = "RibbonTabItem2" Then
-                        CType(RibbonTabItem2, ButtonItem).Text = D
-                    End If
-                    If Trim(B(1)) = "RibbonTabItem3" Then
-                        CType(RibbonTabItem3, ButtonItem).Text = D
-                    End If
-                    If Trim(B(1)) = "RibbonTabItem4" Then
-                        CType(RibbonTabItem4, ButtonItem).Text = D
-                    End If
-                    If Trim(B(1)) = "RibbonTabItem5" Then
-                        CType(RibbonTabItem5, ButtonItem).Text = D
+                    If Trim(myArr(1)) = "BtnQ5" Then
+                        BtnQ5.Text = mCaption
                     End If
                 End If
-                If C = "TBN" Then
-                    If Trim(B(1)) = "ToolsBtnCodeGen" Then
-                        ToolsBtnCodeGen.Text = D
+                If mStr = "RTI" Then
+                    If Trim(myArr(1)) = "RibbonTabItem1" Then
+                        CType(RibbonTabItem1, ButtonItem).Text = mCaption
                     End If
-                    If Trim(B(1)) = "ToolsBtnPermit" Then
-                        ToolsBtnPermit.Text = D
+                    If Trim(myArr(1)) = "RibbonTabItem2" Then
+                        CType(RibbonTabItem2, ButtonItem).Text = mCaption
                     End If
-                    If Trim(B(1)) = "ToolsBtnCompany" Then
-                        ToolsBtnCompany.Text = D
+                    If Trim(myArr(1)) = "RibbonTabItem3" Then
+                        CType(RibbonTabItem3, ButtonItem).Text = mCaption
                     End If
-                    If Trim(B(1)) = "ToolsBtnDocno" Then
-                        ToolsBtnDocno.Text = D
+                    If Trim(myArr(1)) = "RibbonTabItem4" Then
+                        CType(RibbonTabItem4, ButtonItem).Text = mCaption
                     End If
-                    If Trim(B(1)) = "ToolsBtnCar" Then
-                        ToolsBtnCar.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnElectronic" Then
-                        ToolsBtnElectronic.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnLand" Then
-                        ToolsBtnLand.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnOther" Then
-                        ToolsBtnOther.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnArhistory" Then
-                        ToolsBtnArhistory.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnArcard" Then
-                        ToolsBtnArcard.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnArcredit" Then
-                        ToolsBtnArcredit.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnLoancard" Then
-                        ToolsBtnLoancard.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnAppoint" Then
-                        ToolsBtnAppoint.Text = D
-                    End If
-
-                    If Trim(B(1)) = "ToolsBtnBill" Then
-                        ToolsBtnBill.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnTax" Then
-                        ToolsBtnTax.Text = D
-
-                    End If
-                    If Trim(B(1)) = "ToolsBtnDeposit" Then
-                        ToolsBtnDeposit.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnService" Then
-                        ToolsBtnService.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnReduce" Then
-                        ToolsBtnReduce.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnRepStock" Then
-                        ToolsBtnRepStock.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnRepCard" Then
-                        ToolsBtnRepCard.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnRepBills" Then
-                        ToolsBtnRepBills.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnRepBills" Then
-                        ToolsBtnRepBills.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnRepOther" Then
-                        ToolsBtnRepOther.Text = D
-                    End If
-                    If Trim(B(1)) = "ToolsBtnUsercode" Then
-                        ToolsBtnUsercode.Text = D
-                    End If
-
-                    If Trim(B(1)) = "ToolsBtnVehiclereg" Then
-                        ToolsBtnVehiclereg.Text = D
+                    If Trim(myArr(1)) = "RibbonTabItem5" Then
+                        CType(RibbonTabItem5, ButtonItem).Text = mCaption
                     End If
                 End If
-                ' Here B(1) is trimmed before it is compared, as for the other kinds.
+                If mStr = "TBN" Then
+                    If Trim(myArr(1)) = "ToolsBtnCodeGen" Then
+                        ToolsBtnCodeGen.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnPermit" Then
+                        ToolsBtnPermit.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnCompany" Then
+                        ToolsBtnCompany.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnDocno" Then
+                        ToolsBtnDocno.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnCar" Then
+                        ToolsBtnCar.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnElectronic" Then
+                        ToolsBtnElectronic.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnLand" Then
+                        ToolsBtnLand.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnOther" Then
+                        ToolsBtnOther.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnArhistory" Then
+                        ToolsBtnArhistory.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnArcard" Then
+                        ToolsBtnArcard.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnArcredit" Then
+                        ToolsBtnArcredit.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnLoancard" Then
+                        ToolsBtnLoancard.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnAppoint" Then
+                        ToolsBtnAppoint.Text = mCaption
+                    End If
+
+                    If Trim(myArr(1)) = "ToolsBtnBill" Then
+                        ToolsBtnBill.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnTax" Then
+                        ToolsBtnTax.Text = mCaption
+
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnDeposit" Then
+                        ToolsBtnDeposit.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnService" Then
+                        ToolsBtnService.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnReduce" Then
+                        ToolsBtnReduce.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnRepStock" Then
+                        ToolsBtnRepStock.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnRepCard" Then
+                        ToolsBtnRepCard.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnRepBills" Then
+                        ToolsBtnRepBills.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnRepBills" Then
+                        ToolsBtnRepBills.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnRepOther" Then
+                        ToolsBtnRepOther.Text = mCaption
+                    End If
+                    If Trim(myArr(1)) = "ToolsBtnUsercode" Then
+                        ToolsBtnUsercode.Text = mCaption
+                    End If
+
+                    If Trim(myArr(1)) = "ToolsBtnVehiclereg" Then
+                        ToolsBtnVehiclereg.Text = mCaption
+                    End If
+                End If
+                ' Here myArr(1) is trimmed before it is compared, as for the other kinds.
                 ' The whole field array is passed to ShowLangMSG.
-                If C = "MSG" Then
-                    If Trim(B(1)) = "NDB" Then
-                        mConnectMsg = myModule.ShowLangMSG(Trim(B(1)), B)
+                If mStr = "MSG" Then
+                    If Trim(myArr(1)) = "NDB" Then
+                        mConnectMsg = myModule.ShowLangMSG(Trim(myArr(1)), myArr)
                     End If
-                    If Trim(B(1)) = "ERR" Then
-                        mErrorMsg = myModule.ShowLangMSG(Trim(B(1)), B)
+                    If Trim(myArr(1)) = "ERR" Then
+                        mErrorMsg = myModule.ShowLangMSG(Trim(myArr(1)), myArr)
                     End If
                 End If
 
                 ' Reading stops at the first blank or whitespace-only line, so any lines after a
                 ' blank line are ignored. At end of file ReadLine returns Nothing, and VB Trim
                 ' turns that into an empty string, so the same check also ends the loop.
-                s = (sr.ReadLine)
-                If Trim(s).Length = 0 Then
+                sLine = (sr.ReadLine)
+                If Trim(sLine).Length = 0 Then
                     Exit Do
                 End If
             Loop
