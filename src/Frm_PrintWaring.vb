@@ -26,7 +26,7 @@ Public Class Frm_printwaring
     ''' doubled first, since MySQL reads a backslash inside a literal as an escape.
     ''' </summary>
     Private Function SqlQuote(ByVal mValue As Object) As String
-        Dim mText As String = CStr(mValue & "")
+        Dim mText As String = mValue & ""
         If myDatabasetype = 2 Then mText = Replace(mText, "\", "\\")
         Return Replace(mText, "'", "''")
     End Function

@@ -240,19 +240,19 @@ Partial Public Class Frm_main
                 End If
                 If mStr = "RTI" Then
                     If Trim(myArr(1)) = "RibbonTabItem1" Then
-                        CType(RibbonTabItem1, ButtonItem).Text = mCaption
+                        RibbonTabItem1.Text = mCaption
                     End If
                     If Trim(myArr(1)) = "RibbonTabItem2" Then
-                        CType(RibbonTabItem2, ButtonItem).Text = mCaption
+                        RibbonTabItem2.Text = mCaption
                     End If
                     If Trim(myArr(1)) = "RibbonTabItem3" Then
-                        CType(RibbonTabItem3, ButtonItem).Text = mCaption
+                        RibbonTabItem3.Text = mCaption
                     End If
                     If Trim(myArr(1)) = "RibbonTabItem4" Then
-                        CType(RibbonTabItem4, ButtonItem).Text = mCaption
+                        RibbonTabItem4.Text = mCaption
                     End If
                     If Trim(myArr(1)) = "RibbonTabItem5" Then
-                        CType(RibbonTabItem5, ButtonItem).Text = mCaption
+                        RibbonTabItem5.Text = mCaption
                     End If
                 End If
                 If mStr = "TBN" Then
@@ -360,7 +360,7 @@ Partial Public Class Frm_main
             sr.Close()
         Finally
             If Not (sr Is Nothing) Then
-                CType(sr, IDisposable).Dispose()
+                sr.Dispose()
             End If
         End Try
     End Sub

@@ -73,9 +73,9 @@ Partial Public Class Frm_main
                 ' turns it on.
                 If i = 6 Then
                     If mRead = "0" Then
-                        mCheckConnect = CStr(0)
+                        mCheckConnect = "0"
                     Else
-                        mCheckConnect = CStr(1)
+                        mCheckConnect = "1"
                     End If
                 End If
                 If i = 7 Then
@@ -91,7 +91,7 @@ Partial Public Class Frm_main
         Finally
             ' Close has already run on the normal path. Dispose here also releases the file when
             ' reading fails partway.
-            If Not (sr Is Nothing) Then CType(sr, IDisposable).Dispose()
+            If Not (sr Is Nothing) Then sr.Dispose()
         End Try
 
         ''Check Database

@@ -152,7 +152,7 @@ Partial Public Class Frm_open
 
         Finally
             If objReader IsNot Nothing Then
-                DirectCast(objReader, IDisposable).Dispose()
+                objReader.Dispose()
             End If
         End Try
 
