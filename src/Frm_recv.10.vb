@@ -129,25 +129,25 @@ Partial Public Class Frm_recv
     End Sub
     Private Sub Frm_recv_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Enter and Down move to the next control by sending Tab. Up sends Shift+Tab to move back.
-        If e.KeyCode = 13 Then 'enter
+        If e.KeyCode = Keys.Enter Then 'enter
             SendKeys.SendWait("{Tab}")
-        ElseIf e.KeyCode = 40 Then 'down
+        ElseIf e.KeyCode = Keys.Down Then 'down
             SendKeys.SendWait("{Tab}")
-        ElseIf e.KeyCode = 38 Then 'up
+        ElseIf e.KeyCode = Keys.Up Then 'up
             SendKeys.SendWait("+{Tab}")
-        ElseIf e.KeyCode = 113 Then 'F2 = Save Option
+        ElseIf e.KeyCode = Keys.F2 Then 'F2 = Save Option
             SaveData()
-        ElseIf e.KeyCode = 114 Then 'F3 = Delete Option
+        ElseIf e.KeyCode = Keys.F3 Then 'F3 = Delete Option
             DeleteData()
-        ElseIf e.KeyCode = 115 Then 'F4 = "Clear"
+        ElseIf e.KeyCode = Keys.F4 Then 'F4 = "Clear"
             ClearText()
-        ElseIf e.KeyCode = 116 Then 'F5 = Print
+        ElseIf e.KeyCode = Keys.F5 Then 'F5 = Print
             PrintData("P")
-        ElseIf e.KeyCode = 117 Then 'F6 = Design Print 
+        ElseIf e.KeyCode = Keys.F6 Then 'F6 = Design Print 
             PrintData("D")
-        ElseIf e.KeyCode = 120 Then 'F9 = Exit
+        ElseIf e.KeyCode = Keys.F9 Then 'F9 = Exit
             Me.Close()
-        ElseIf e.KeyCode = 123 Then 'F12 = Switch Mode
+        ElseIf e.KeyCode = Keys.F12 Then 'F12 = Switch Mode
             Me.Text = SwitchMode(Me.Text)
         ElseIf (e.Control And e.KeyCode = Keys.L) Then
             If myVersion <> "SS" Then
