@@ -26,7 +26,7 @@ Partial Public Class Frm_recv
             Exit Sub
         End If
 
-        Dim ichkar As Integer = 0
+        Dim mNotcomplete As Integer = 0
         Dim i As Integer
         GridView.MoveFirst()
 
@@ -35,16 +35,16 @@ Partial Public Class Frm_recv
         ' the RowCount check.
         For i = 0 To GridView.RowCount - 1
             If GridView.GetFocusedRowCellValue("Vehicle_machineno") = "" Then
-                ichkar = ichkar + 1
+                mNotcomplete = mNotcomplete + 1
             Else
-                ichkar = 0
+                mNotcomplete = 0
                 Exit For
             End If
             GridView.MoveNext()
         Next
 
         GridView.MoveFirst()
-        If ichkar > 0 Then
+        If mNotcomplete > 0 Then
             MessageBox.Show(mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If

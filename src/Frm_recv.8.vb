@@ -48,13 +48,13 @@ Partial Public Class Frm_recv
         strSql = ""
         Dim mydatasetdt As DataSet
         Dim mydatasetdtcheck As DataSet
-        Dim mycheckedmisdocno As String
-        Dim mycheckedmisdocno2 As String
-        Dim mycheckedmisloccode As String
-        Dim mycheckedmisoldloccode As String
+        Dim mRefindoc As String
+        Dim m1Docno As String
+        Dim m1Locationcode As String
+        Dim m1Locationdes As String
         Dim myRow As DataRow
-        Dim mystrindoc As String
-        Dim mystrindocoden As String
+        Dim m2Locationcode As String
+        Dim m2Locationdes As String
         Dim mystatus As String
         Dim mydatatable2 As DataTable
 
@@ -193,19 +193,19 @@ Partial Public Class Frm_recv
                 ' ToTable copies the rows in sorted order, so Rows(0) is the newest movement of
                 ' either kind.
                 mydatatable2 = mydatasetdtcheck.Tables("Vehicleregdetail").DefaultView.ToTable("Vehicleregdetail")
-                mycheckedmisdocno = ""
-                mycheckedmisdocno2 = ""
-                mycheckedmisloccode = ""
-                mycheckedmisoldloccode = ""
-                mystrindoc = ""
-                mystrindocoden = ""
+                mRefindoc = ""
+                m1Docno = ""
+                m1Locationcode = ""
+                m1Locationdes = ""
+                m2Locationcode = ""
+                m2Locationdes = ""
                 mystatus = "O"
                 ' If the vehicle has no movements, the location fields stay empty and the update
                 ' writes empty strings.
                 If mydatatable2.Rows.Count > 0 Then
-                    mycheckedmisdocno2 = mydatatable2.Rows(0).Item("Docno")
-                    mycheckedmisloccode = mydatatable2.Rows(0).Item("Locationcode")
-                    mycheckedmisoldloccode = mydatatable2.Rows(0).Item("Locationdes")
+                    m1Docno = mydatatable2.Rows(0).Item("Docno")
+                    m1Locationcode = mydatatable2.Rows(0).Item("Locationcode")
+                    m1Locationdes = mydatatable2.Rows(0).Item("Locationdes")
                     If mydatatable2.Rows(0).Item("Opentype") = "Frm_recv" Then
                         mystatus = "I"
                     End If
@@ -239,25 +239,25 @@ Partial Public Class Frm_recv
                     End With
                     mySqldr.Read()
                     If mySqldr.HasRows = True Then
-                        mycheckedmisdocno = mySqldr.Item("Docno")
-                        mystrindoc = mySqldr.Item("Locationcode")
-                        mystrindocoden = mySqldr.Item("Locationdes")
+                        mRefindoc = mySqldr.Item("Docno")
+                        m2Locationcode = mySqldr.Item("Locationcode")
+                        m2Locationdes = mySqldr.Item("Locationdes")
                     End If
                     mySqldr.Close()
 
                     ' With no remaining receipt for the vehicle, Refindoc is cleared to an empty
                     ' string.
-                    If mycheckedmisdocno <> "" Then
+                    If mRefindoc <> "" Then
                         strSql = "Update Vehiclereg Set "
-                        strSql = strSql & "Refindoc='" & QuoteSql(mycheckedmisdocno) & "',"
+                        strSql = strSql & "Refindoc='" & QuoteSql(mRefindoc) & "',"
                         If mystatus = "O" Then
                             ' The location comes from the newest movement across both open and
                             ' receipt rows, not only from the receipt found above.
-                            strSql = strSql & "Locationcode='" & QuoteSql(mycheckedmisloccode) & "',"
-                            strSql = strSql & "Locationdes='" & QuoteSql(mycheckedmisoldloccode) & "',"
+                            strSql = strSql & "Locationcode='" & QuoteSql(m1Locationcode) & "',"
+                            strSql = strSql & "Locationdes='" & QuoteSql(m1Locationdes) & "',"
                         Else
-                            strSql = strSql & "Locationcode='" & QuoteSql(mystrindoc) & "',"
-                            strSql = strSql & "Locationdes='" & QuoteSql(mystrindocoden) & "',"
+                            strSql = strSql & "Locationcode='" & QuoteSql(m2Locationcode) & "',"
+                            strSql = strSql & "Locationdes='" & QuoteSql(m2Locationdes) & "',"
                         End If
                         strSql = strSql & "Status='" & mystatus & "' "
 
@@ -273,8 +273,8 @@ Partial Public Class Frm_recv
                         strSql = "Update Vehiclereg Set "
                         strSql = strSql & "Refindoc='',"
                         If mystatus = "O" Then
-                            strSql = strSql & "Locationcode='" & QuoteSql(mycheckedmisloccode) & "',"
-                            strSql = strSql & "Locationdes='" & QuoteSql(mycheckedmisoldloccode) & "',"
+                            strSql = strSql & "Locationcode='" & QuoteSql(m1Locationcode) & "',"
+                            strSql = strSql & "Locationdes='" & QuoteSql(m1Locationdes) & "',"
                         End If
                         strSql = strSql & "Status='" & mystatus & "' "
 
