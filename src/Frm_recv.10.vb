@@ -152,9 +152,9 @@ Partial Public Class Frm_recv
         ElseIf (e.Control And e.KeyCode = Keys.L) Then
             If myVersion <> "SS" Then
                 myFormParameterStrA = Me.Name
-                Dim FromA As New Frm_language
-                FromA.Location = New Point(129, 101)
-                FromA.ShowDialog()
+                Dim myfrmlang As New Frm_language
+                myfrmlang.Location = New Point(129, 101)
+                myfrmlang.ShowDialog()
             End If
         End If
     End Sub

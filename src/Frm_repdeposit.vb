@@ -186,9 +186,9 @@ Public Class Frm_repdeposit
             ' myFormParameterStrA. It is not offered when myVersion is "SS".
             If myVersion <> "SS" Then
                 myFormParameterStrA = Me.Name
-                Dim Fr_facelang As New Frm_language
-                Fr_facelang.Location = New Point(129, 101)
-                Fr_facelang.ShowDialog()
+                Dim myfrmlang As New Frm_language
+                myfrmlang.Location = New Point(129, 101)
+                myfrmlang.ShowDialog()
             End If
         End If
     End Sub
@@ -241,8 +241,8 @@ Public Class Frm_repdeposit
         If Me.RadioButton2.Checked = True Then
 
             If Me.ComboCardtype.SelectedIndex = 1 Then
-                Dim mSeekfacesignInfo As New Frm_seekarcard
-                With mSeekfacesignInfo
+                Dim mfrmseek As New Frm_seekarcard
+                With mfrmseek
                     .Location = New Point(129, 101)
                     .ShowDialog(Me)
                     ' The search dialog hands the chosen contract back in myFormParameterStrA. The
@@ -252,8 +252,8 @@ Public Class Frm_repdeposit
 
             Else
                 If Me.ComboCardtype.SelectedIndex = 2 Then
-                    Dim mSeekfacesignInfo As New Frm_seekarcredit
-                    With mSeekfacesignInfo
+                    Dim mfrmseek As New Frm_seekarcredit
+                    With mfrmseek
                         .Location = New Point(129, 101)
                         .ShowDialog(Me)
                         ShowData(myFormParameterStrA, 2)
