@@ -245,7 +245,7 @@ Partial Public Class Frm_repvehiclereg
         ' selection to ALL.
         SetLocationcode()
         SetProvince()
-        SethCar_part()
+        SetCar_part()
     End Sub
 
     Private Sub BtnSeekBegin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekBegin.Click
@@ -425,7 +425,7 @@ Partial Public Class Frm_repvehiclereg
         Return GetLocationcode
     End Function
     Private Sub BtnRefreshvehicle_part_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRefreshvehicle_part.Click
-        SethCar_part()
+        SetCar_part()
     End Sub
 #End Region
 

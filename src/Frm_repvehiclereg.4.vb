@@ -4,7 +4,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Frm_repvehiclereg
     Inherits System.Windows.Forms.Form
 
-    Private Sub SethCar_part()
+    Private Sub SetCar_part()
 
         Dim rsTmp As String = ""
 
