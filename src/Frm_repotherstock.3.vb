@@ -97,9 +97,6 @@ Partial Public Class Frm_repotherstock
 
         Dim mSql As String = ""
         Dim mFormName As String = Name
-        Dim mDelegateOpener As OleDb.OleDbDataReader
-        Dim mDelegateOpenercheck As SqlClient.SqlDataReader
-        Dim mDelegateOpenerMySql As MySql.Data.MySqlClient.MySqlDataReader
         Try
             With myConn
                 If .State = ConnectionState.Open Then
