@@ -132,7 +132,7 @@ Partial Public Class Frm_reparcard
             fileReader.Close()
         Finally
             If (fileReader IsNot Nothing) Then
-                DirectCast(fileReader, IDisposable).Dispose()
+                fileReader.Dispose()
             End If
         End Try
     End Sub

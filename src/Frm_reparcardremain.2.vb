@@ -56,7 +56,7 @@ Partial Public Class Frm_reparcardremain
             mySr.Close()
         Finally
             If Not mySr Is Nothing Then
-                DirectCast(mySr, IDisposable).Dispose()
+                mySr.Dispose()
             End If
         End Try
     End Sub

@@ -70,7 +70,7 @@ Partial Public Class Frm_reparcreditremain
         Finally
             ' This still runs if a line throws part way, and controls already updated keep their
             ' new text.
-            If Not reader Is Nothing Then DirectCast(reader, IDisposable).Dispose()
+            If Not reader Is Nothing Then reader.Dispose()
         End Try
         Return
     End Sub

@@ -83,7 +83,7 @@ Partial Public Class Frm_repbilltax
             ' Finally releases the reader even when a ShowLang call throws, so the file is not
             ' left open.
             If Not UpdFile Is Nothing Then
-                DirectCast(UpdFile, IDisposable).Dispose()
+                UpdFile.Dispose()
             End If
         End Try
     End Sub

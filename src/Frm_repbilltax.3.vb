@@ -138,7 +138,7 @@ Partial Public Class Frm_repbilltax
     Private Sub Frm_repbilltax_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' This swallows the Enter character after KeyDown has already turned it into a Tab, so it
         ' does not also reach the focused control.
-        If e.KeyChar = CType(ChrW(13), Char) Then
+        If e.KeyChar = ChrW(13) Then
             e.Handled = True
         End If
     End Sub

@@ -444,7 +444,7 @@ Public Class Frm_repdeposit
                     .Item("Showtitle") = Me.RadioButton1.Text
 
                     ' The report's data source must use the table name View_deposit.
-                    .RegData(CType(myDs, DataSet))
+                    .RegData(myDs)
                     If mChkprintdata = "P" Then
                         .Show()
                     Else
@@ -496,7 +496,7 @@ Public Class Frm_repdeposit
                     .Item("Companytel") = myCompanyTel
                     .Item("Printname") = myUserName
                     .Item("Showtitle") = Me.RadioButton2.Text
-                    .RegData(CType(myDs, DataSet))
+                    .RegData(myDs)
                     If mChkprintdata = "P" Then
                         .Show()
                     Else
@@ -549,7 +549,7 @@ Public Class Frm_repdeposit
                     .Item("Companytel") = myCompanyTel
                     .Item("Printname") = myUserName
                     .Item("Showtitle") = Me.RadioButton3.Text
-                    .RegData(CType(myDs, DataSet))
+                    .RegData(myDs)
                     If mChkprintdata = "P" Then
                         .Show()
                     Else
@@ -605,7 +605,7 @@ Public Class Frm_repdeposit
                     .Item("Companytel") = myCompanyTel
                     .Item("Printname") = myUserName
                     .Item("Showtitle") = Me.RadioButton4.Text
-                    .RegData(CType(myDs, DataSet))
+                    .RegData(myDs)
                     If mChkprintdata = "P" Then
                         .Show()
                     Else

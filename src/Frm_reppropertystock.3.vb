@@ -69,7 +69,7 @@ Partial Public Class Frm_reppropertystock
             myFile.Close()
         Finally
             ' Disposing in Finally closes the file even when a helper throws partway through.
-            If Not myFile Is Nothing Then DirectCast(myFile, IDisposable).Dispose()
+            If Not myFile Is Nothing Then myFile.Dispose()
         End Try
     End Sub
 

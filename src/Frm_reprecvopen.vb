@@ -100,7 +100,7 @@ Public Class Frm_reprecvopen
                 ' The Finally disposes the reader even when a malformed line throws. The exception
                 ' itself is not caught here and reaches Load.
                 If Not (objReader Is Nothing) Then
-                    DirectCast(objReader, IDisposable).Dispose()
+                    objReader.Dispose()
                 End If
 
             End Try
