@@ -361,7 +361,7 @@ Partial Public Class Frm_property
             For I = 0 To GridView.RowCount - 1
                 ' Only a row with a description is saved; a row with a path but no description is
                 ' dropped.
-                If GridView.GetFocusedRowCellValue("Picturedes") <> "" Then
+                If Convert.ToString(GridView.GetFocusedRowCellValue("Picturedes")) <> "" Then
                     mSql = "Insert Into Propertypicture(PropertyID,Item,Picturedes,Picturepath)"
                     mSql = mSql & " Values (@PropertyID,"
                     ' Item is the slot position, not a running count, so skipped rows leave gaps:
@@ -549,7 +549,7 @@ Partial Public Class Frm_property
 
             GridView.MoveFirst()
             For I = 0 To GridView.RowCount - 1
-                If GridView.GetFocusedRowCellValue("Picturedes") <> "" Then
+                If Convert.ToString(GridView.GetFocusedRowCellValue("Picturedes")) <> "" Then
                     mSql = "Insert Into Propertypicture(PropertyID,Item,Picturedes,Picturepath)"
                     mSql = mSql & " Values (@PropertyID,@Item,@Picturedes,@Picturepath)"
                     With myCmd

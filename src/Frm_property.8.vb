@@ -212,11 +212,11 @@ Partial Public Class Frm_property
     Private Sub BtnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRefresh.Click
         Dim strpic As String
 
-        strpic = GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath"))
+        strpic = Convert.ToString(GridView.GetFocusedRowCellValue(GridView.Columns("Picturepath")))
 
         If Len(strpic) > 0 Then
             ' FromFile keeps the image file open for as long as the image exists.
-            Picture.Image = System.Drawing.Image.FromFile(strpic)
+            ShowPicture(strpic)
         End If
 
 
@@ -277,7 +277,7 @@ Partial Public Class Frm_property
 
         OpenFileDialog.FilterIndex = 1
 
-        OpenFileDialog.ShowDialog()
+        If OpenFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         ' An empty FileName leaves the row unchanged.
         If OpenFileDialog.FileName.Length > 0 Then
@@ -310,9 +310,15 @@ Partial Public Class Frm_property
         End If
 
         If Not (myPicturepath = "") Then
-            Picture.Image = System.Drawing.Image.FromFile(myPicturepath)
+            ShowPicture(myPicturepath)
         End If
 
+    End Sub
+
+    Private Sub ShowPicture(ByVal path As String)
+        Dim oldImage As System.Drawing.Image = Picture.Image
+        Picture.Image = System.Drawing.Image.FromFile(path)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Sub GridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView.KeyDown
