@@ -120,14 +120,14 @@ Partial Public Class Frm_open
             ' When no header matches, every field keeps what it showed before and the title mode
             ' is not changed.
             If mySqldr.HasRows = True Then
-                Me.Text = SetMode(mFormtext, "Edit")
-                ' A database NULL in any of these columns raises an error. The catch below then
-                ' shows a message, and the fields after it are not filled.
+                ' Text columns read a null as an empty string. A database NULL in Days, Opentype or
+                ' Totalall raises an error; the catch below then shows a message, the fields after
+                ' it are not filled and the title mode is not changed.
                 TxtDocno.Text = mySqldr.Item("Docno")
                 TxtDays.DateTime = mySqldr.Item("Days")
-                TxtTimes.Text = mySqldr.Item("Times")
-                TxtReasoncode.Text = mySqldr.Item("Reasoncode")
-                TxtReasondes.Text = mySqldr.Item("Reasondes")
+                TxtTimes.Text = mySqldr.Item("Times").ToString()
+                TxtReasoncode.Text = mySqldr.Item("Reasoncode").ToString()
+                TxtReasondes.Text = mySqldr.Item("Reasondes").ToString()
 
                 ' Any value other than "1", including "0" or blank, selects the second entry.
                 If mySqldr.Item("Opentype") = "1" Then
@@ -136,11 +136,12 @@ Partial Public Class Frm_open
                     ComboOpentype.SelectedIndex = 1
                 End If
 
-                TxtOpencode.Text = mySqldr.Item("Opencode")
-                TxtOpenname.Text = mySqldr.Item("Openname")
+                TxtOpencode.Text = mySqldr.Item("Opencode").ToString()
+                TxtOpenname.Text = mySqldr.Item("Openname").ToString()
 
                 TxtTotalall.Value = mySqldr.Item("Totalall")
-                TxtComments.Text = mySqldr.Item("Comments")
+                TxtComments.Text = mySqldr.Item("Comments").ToString()
+                Me.Text = SetMode(mFormtext, "Edit")
                 ' The reader must be closed before Fill runs on the same connection, because the
                 ' connection cannot serve a second command while a reader is open.
                 mySqldr.Close()
