@@ -33,6 +33,11 @@ Partial Public Class Frm_bill
         j = 0
         With myModule.mySqldr
             Do While .Read
+                If i >= UBound(TmpPaytype) Then
+                    ReDim Preserve TmpPaytype(UBound(TmpPaytype) * 2)
+                    ReDim Preserve TmpColno(UBound(TmpPaytype))
+                    ReDim Preserve TmpItemend(UBound(TmpPaytype))
+                End If
                 TmpPaytype(i) = .Item("Paytype")
                 TmpColno(i) = .Item("Item")
                 TmpItemend(i) = .Item("Itemend")
