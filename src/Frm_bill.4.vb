@@ -257,6 +257,16 @@ Partial Public Class Frm_bill
             ' increment and the same number can be drawn again.
             If myRunDoc = "Y" And mChkrundoc = "Y" Then
                 myCmd.Parameters.Clear()
+                ' Writes the counter to itself first so the Docno row stays locked until commit;
+                ' another save then waits here and reads the counters only after this one ends.
+                xtemp = "Update Docno Set Refnodocrun=Refnodocrun"
+                With myCmd
+                    .CommandType = CommandType.Text
+                    .CommandText = xtemp
+                    .Connection = myConn
+                    .Transaction = myTr
+                    .ExecuteNonQuery()
+                End With
                 xtemp = "Select * From Docno"
                 With myCmd
                     .CommandType = CommandType.Text
