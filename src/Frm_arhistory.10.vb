@@ -386,7 +386,7 @@ Partial Public Class Frm_arhistory
                 TxtAraddr2_raw.Text = Trim(text_brr(12))
                 TxtAraddr.Text = Trim(text_brr(11))
                 TxtAraddr2.Text = Trim(text_brr(12))
-                TxtArage.Value = DateDiff("yyyy", TxtArbirthday.DateTime, Now.Date) - If(TxtArbirthday.DateTime.Date.AddYears(CInt(DateDiff("yyyy", TxtArbirthday.DateTime, Now.Date))) > Now.Date, 1, 0)
+                TxtArbirthday_Leave(TxtArbirthday, EventArgs.Empty)
 
                 ' The card's sex code is 1-based and the combo index is 0-based, so code 1 selects
                 ' the first entry and 2 the second.

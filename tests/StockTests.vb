@@ -176,6 +176,7 @@ Public Class StockTests
             Assert.Equal("E", ChkMode(f.Text))
         End Using
     End Sub
+
     ' Picking an accessory code again on a row of 2 x 150 makes it 1 x 150.
     <Fact>
     Public Sub CarAccessoryCodePickedAgainRecalculatesAmount()
@@ -279,6 +280,7 @@ Public Class StockTests
         End Using
         Assert.Equal(1L, Logged("Frm_other", "S1-O2", "P"))
     End Sub
+
     ' In a culture with a decimal comma an edit keeps a fractional cost, and a picture row whose
     ' description was cleared is left out instead of failing the edit.
     <Fact>
