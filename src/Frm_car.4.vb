@@ -3,6 +3,20 @@ Imports DevExpress.XtraGrid
 Partial Public Class Frm_car
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' Adds value to myCmd as the next parameter and gives its place in the SQL text. Nothing and
+    ''' DBNull are saved as an empty string. OleDb binds by position, so there the mark is "?".
+    ''' </summary>
+    Private Function SqlParam(ByVal value As Object) As String
+        Dim myParam As Object = myCmd.CreateParameter()
+        If value Is Nothing OrElse IsDBNull(value) Then value = ""
+        myParam.ParameterName = "@p" & myCmd.Parameters.Count
+        myParam.Value = value
+        myCmd.Parameters.Add(myParam)
+        If myDatabasetype = 0 Then Return "?"
+        Return myParam.ParameterName
+    End Function
+
     Private Sub AddData()
         If mCanadd = "N" Then Exit Sub
         If Trim(TxtCar_machineno.Text).Length = 0 Then
@@ -34,13 +48,14 @@ Partial Public Class Frm_car
 
                     myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
 
-                    myStrSql = "Select * From  Car Where Car_machineno='" & TxtCar_machineno.Text & "'"
+                    myStrSql = "Select * From  Car Where Car_machineno=" & SqlParam(TxtCar_machineno.Text)
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = myStrSql
                         .Connection = myConn
                         .Transaction = myTr
                         mySqldr = .ExecuteReader
+                        .Parameters.Clear()
                     End With
                     mySqldr.Read()
                     If mySqldr.HasRows = True Then
@@ -57,36 +72,36 @@ Partial Public Class Frm_car
                     myStrSql = myStrSql & "Car_gasstatus,Car_regis,Car_regno,Car_province,Car_bookno,Car_expday,Car_expmonth,Car_insureday,Car_insuremonth,"
                     myStrSql = myStrSql & "Car_status,Comments,Refproduct,Arcardtype,Car_cost,Other_cost, Free_cost,Broker,Totalcost,Totalprice,Profit,Car_stock,"
                     myStrSql = myStrSql & "Car_locationcode,Car_locationdes)"
-                    myStrSql = myStrSql & " Values ('" & TxtCar_machineno.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_code.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_part.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_brandcode.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_brand.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_model.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_color.Text & "',"
+                    myStrSql = myStrSql & " Values (" & SqlParam(TxtCar_machineno.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_code.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_part.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_brandcode.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_brand.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_model.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_color.Text) & ","
                     myStrSql = myStrSql & "" & TxtCar_modelyear.Value & ","
-                    myStrSql = myStrSql & "'" & TxtCar_tankno.Text & "',"
+                    myStrSql = myStrSql & SqlParam(TxtCar_tankno.Text) & ","
                     myStrSql = myStrSql & "" & TxtCar_size.Value & ","
-                    myStrSql = myStrSql & "'" & TxtCar_machinedetail.Text & "',"
-                    myStrSql = myStrSql & "'" & Mid(ComboCar_gear.Text, 1, 1) & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_drive.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_oiltype.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_oiluse.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_fueltank.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_break.Text & "',"
-                    myStrSql = myStrSql & "'" & Mid(ComboCar_gasstatus.Text, 1, 1) & "',"
+                    myStrSql = myStrSql & SqlParam(TxtCar_machinedetail.Text) & ","
+                    myStrSql = myStrSql & SqlParam(Mid(ComboCar_gear.Text, 1, 1)) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_drive.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_oiltype.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_oiluse.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_fueltank.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_break.Text) & ","
+                    myStrSql = myStrSql & SqlParam(Mid(ComboCar_gasstatus.Text, 1, 1)) & ","
                     myStrSql = myStrSql & "'" & CheckDate(TxtCar_regis.DateTime) & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_regno.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_province.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_bookno.Text & "',"
-                    myStrSql = myStrSql & "'" & Mid(ComboCar_expday.Text, 1, 2) & "',"
-                    myStrSql = myStrSql & "'" & Mid(ComboCar_expmonth.Text, 1, 2) & "',"
-                    myStrSql = myStrSql & "'" & Mid(ComboCar_insureday.Text, 1, 2) & "',"
-                    myStrSql = myStrSql & "'" & Mid(ComboCar_insuremonth.Text, 1, 2) & "',"
-                    myStrSql = myStrSql & "'" & Mid(ComboCar_status.Text, 1, 1) & "',"
-                    myStrSql = myStrSql & "'" & TxtComments.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtRefproduct.Text & "',"
-                    myStrSql = myStrSql & "'" & Mid(ComboArcardtype.Text, 1, 1) & "',"
+                    myStrSql = myStrSql & SqlParam(TxtCar_regno.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_province.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_bookno.Text) & ","
+                    myStrSql = myStrSql & SqlParam(Mid(ComboCar_expday.Text, 1, 2)) & ","
+                    myStrSql = myStrSql & SqlParam(Mid(ComboCar_expmonth.Text, 1, 2)) & ","
+                    myStrSql = myStrSql & SqlParam(Mid(ComboCar_insureday.Text, 1, 2)) & ","
+                    myStrSql = myStrSql & SqlParam(Mid(ComboCar_insuremonth.Text, 1, 2)) & ","
+                    myStrSql = myStrSql & SqlParam(Mid(ComboCar_status.Text, 1, 1)) & ","
+                    myStrSql = myStrSql & SqlParam(TxtComments.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtRefproduct.Text) & ","
+                    myStrSql = myStrSql & SqlParam(Mid(ComboArcardtype.Text, 1, 1)) & ","
                     myStrSql = myStrSql & "" & TxtCar_cost.Value & ","
                     myStrSql = myStrSql & "" & TxtOther_cost.Value & ","
                     myStrSql = myStrSql & "" & TxtFree_cost.Value & ","
@@ -94,9 +109,9 @@ Partial Public Class Frm_car
                     myStrSql = myStrSql & "" & TxtTotalcost.Value & ","
                     myStrSql = myStrSql & "" & TxtTotalprice.Value & ","
                     myStrSql = myStrSql & "" & TxtProfit.Value & ","
-                    myStrSql = myStrSql & "'" & Mid(ComboCar_stock.Text, 1, 1) & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_locationcode.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtCar_locationdes.Text & "')"
+                    myStrSql = myStrSql & SqlParam(Mid(ComboCar_stock.Text, 1, 1)) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_locationcode.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtCar_locationdes.Text) & ")"
 
                     With myCmd
                         .CommandType = CommandType.Text
@@ -104,21 +119,16 @@ Partial Public Class Frm_car
                         .Connection = myConn
                         .Transaction = myTr
                         .ExecuteNonQuery()
+                        .Parameters.Clear()
                     End With
                     GridView.MoveFirst()
                     For i As Integer = 0 To GridView.RowCount - 1
                         If Convert.ToString(GridView.GetFocusedRowCellValue("Picturedes")) <> "" Then
                             myStrSql = "Insert Into Carpicture(Car_machineno,Item,Picturedes,Picturepath)"
-                            myStrSql = myStrSql & " Values ('" & TxtCar_machineno.Text & "',"
+                            myStrSql = myStrSql & " Values (" & SqlParam(TxtCar_machineno.Text) & ","
                             myStrSql = myStrSql & "" & i + 1 & ","
-                            myStrSql = myStrSql & "" & "'" & GridView.GetFocusedRowCellValue("Picturedes") & "',"
-
-                            If myDatabasetype = 2 Then
-                                Dim myNewPathfile As String = Replace(GridView.GetFocusedRowCellValue("Picturepath"), "\", "\\")
-                                myStrSql = myStrSql & "'" & myNewPathfile & "')"
-                            Else
-                                myStrSql = myStrSql & "" & "'" & GridView.GetFocusedRowCellValue("Picturepath") & "')"
-                            End If
+                            myStrSql = myStrSql & SqlParam(GridView.GetFocusedRowCellValue("Picturedes")) & ","
+                            myStrSql = myStrSql & SqlParam(GridView.GetFocusedRowCellValue("Picturepath")) & ")"
 
                             With myCmd
                                 .CommandType = CommandType.Text
@@ -126,6 +136,7 @@ Partial Public Class Frm_car
                                 .Connection = myConn
                                 .Transaction = myTr
                                 .ExecuteNonQuery()
+                                .Parameters.Clear()
                             End With
                         End If
                         GridView.MoveNext()
@@ -136,11 +147,11 @@ Partial Public Class Frm_car
                     For i As Integer = 0 To GridViewCaraccs.RowCount - 1
                         If GridViewCaraccs.GetFocusedRowCellValue("Accscode") <> "" Then
                             myStrSql = "Insert Into Caraccs(Car_machineno,Accscode,Accsdes,AccsSN,Accscount,Accsquan,Accsprice,Accsamount)"
-                            myStrSql = myStrSql & " Values ('" & TxtCar_machineno.Text & "',"
-                            myStrSql = myStrSql & "" & "'" & GridViewCaraccs.GetFocusedRowCellValue("Accscode") & "',"
-                            myStrSql = myStrSql & "" & "'" & GridViewCaraccs.GetFocusedRowCellValue("Accsdes") & "',"
-                            myStrSql = myStrSql & "" & "'" & GridViewCaraccs.GetFocusedRowCellValue("AccsSN") & "',"
-                            myStrSql = myStrSql & "" & "'" & GridViewCaraccs.GetFocusedRowCellValue("Accscount") & "',"
+                            myStrSql = myStrSql & " Values (" & SqlParam(TxtCar_machineno.Text) & ","
+                            myStrSql = myStrSql & SqlParam(GridViewCaraccs.GetFocusedRowCellValue("Accscode")) & ","
+                            myStrSql = myStrSql & SqlParam(GridViewCaraccs.GetFocusedRowCellValue("Accsdes")) & ","
+                            myStrSql = myStrSql & SqlParam(GridViewCaraccs.GetFocusedRowCellValue("AccsSN")) & ","
+                            myStrSql = myStrSql & SqlParam(GridViewCaraccs.GetFocusedRowCellValue("Accscount")) & ","
                             myStrSql = myStrSql & "" & SqlNumber(GridViewCaraccs.GetFocusedRowCellValue("Accsquan")) & ","
                             myStrSql = myStrSql & "" & SqlNumber(GridViewCaraccs.GetFocusedRowCellValue("Accsprice")) & ","
                             myStrSql = myStrSql & "" & SqlNumber(GridViewCaraccs.GetFocusedRowCellValue("Accsamount")) & ")"
@@ -151,6 +162,7 @@ Partial Public Class Frm_car
                                 .Connection = myConn
                                 .Transaction = myTr
                                 .ExecuteNonQuery()
+                                .Parameters.Clear()
                             End With
                         End If
                         GridViewCaraccs.MoveNext()
@@ -160,23 +172,23 @@ Partial Public Class Frm_car
                     myStrSql = "Insert Into CarOwn (Car_machineno,Personocc,Personoccname,Owntitle,Ownname,Ownaddr1,"
                     myStrSql = myStrSql & "Ownaddr2,Owntel,Ownidcard,Ownicardexp,Givetitle,Givename,Giveaddr1, Giveaddr2,Givetel,"
                     myStrSql = myStrSql & "Giveidcard,Giveidcardexp)"
-                    myStrSql = myStrSql & " Values ('" & TxtCar_machineno.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtPersonocc.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtPersonoccname.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtOwntitle.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtOwnname.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtOwnaddr1.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtOwnaddr2.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtOwntel.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtOwnidcard.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtOwnicardexp.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtGivetitle.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtGivename.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtGiveaddr1.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtGiveaddr2.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtGivetel.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtGiveidcard.Text & "',"
-                    myStrSql = myStrSql & "'" & TxtGiveidcardexp.Text & "')"
+                    myStrSql = myStrSql & " Values (" & SqlParam(TxtCar_machineno.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtPersonocc.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtPersonoccname.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtOwntitle.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtOwnname.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtOwnaddr1.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtOwnaddr2.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtOwntel.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtOwnidcard.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtOwnicardexp.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtGivetitle.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtGivename.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtGiveaddr1.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtGiveaddr2.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtGivetel.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtGiveidcard.Text) & ","
+                    myStrSql = myStrSql & SqlParam(TxtGiveidcardexp.Text) & ")"
 
                     With myCmd
                         .CommandType = CommandType.Text
@@ -184,6 +196,7 @@ Partial Public Class Frm_car
                         .Connection = myConn
                         .Transaction = myTr
                         .ExecuteNonQuery()
+                        .Parameters.Clear()
                     End With
 
                     'Save Log

@@ -220,6 +220,20 @@ Public Class StockTests
             Assert.Empty(Msgs)
         End Using
     End Sub
+
+    ' Quotes in the machine number, a text, a picture description and the owner's name are saved
+    ' as typed.
+    <Fact>
+    Public Sub CarSavesTextsWithQuotes()
+        Using f As Frm_car = NewCar("S1-C'5")
+            f.TxtCar_model.Text = "O'Brien" : f.TxtOwnname.Text = "O'Neil"
+            f.GridView.SetRowCellValue(0, f.GridView.Columns("Picturedes"), "รถ'หน้า")
+            f.ToolStripSave.PerformClick()
+        End Using
+        Assert.Equal("O'Brien", Sql("SELECT Car_model FROM Car WHERE Car_machineno=@p0", "S1-C'5"))
+        Assert.Equal("รถ'หน้า", Sql("SELECT Picturedes FROM Carpicture WHERE Car_machineno=@p0", "S1-C'5"))
+        Assert.Equal("O'Neil", Sql("SELECT Ownname FROM CarOwn WHERE Car_machineno=@p0", "S1-C'5"))
+    End Sub
 #End Region
 
 #Region "Frm_other"
