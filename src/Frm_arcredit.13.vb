@@ -176,15 +176,15 @@ Partial Public Class Frm_arcredit
         GridViewInterest.DeleteRow(GridViewInterest.FocusedRowHandle)
     End Sub
     Private Sub GridViewInterest_CellValueChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GridViewInterest.CellValueChanged
-        ' Interestmax holds the previous row's rate, so the rate box takes the last row whose rate
-        ' is above the row before it. With rates 3.0, 1.0, 2.0 it ends at 2.0. If no row rises,
-        ' the box is left unchanged.
+        ' Interestmax holds the highest rate so far, so the rate box takes the highest rate of all
+        ' tiers. With rates 3.0, 1.0, 2.0 it ends at 3.0. If no rate is above 0, the box is left
+        ' unchanged.
         Dim Interestmax As Decimal = 0
         For i As Integer = 0 To GridViewInterest.RowCount - 1
             If Interestmax < GridViewInterest.GetRowCellValue(i, GridViewInterest.Columns("Interest")) Then
                 TxtInterestrate.Value = GridViewInterest.GetRowCellValue(i, GridViewInterest.Columns("Interest"))
+                Interestmax = GridViewInterest.GetRowCellValue(i, GridViewInterest.Columns("Interest"))
             End If
-            Interestmax = GridViewInterest.GetRowCellValue(i, GridViewInterest.Columns("Interest"))
         Next
     End Sub
     ''' <summary>

@@ -417,6 +417,20 @@ Public Class ContractsTests
 #End Region
 
 #Region "Frm_arcredit"
+    ' The highest-rate box takes the highest tier, whatever the tiers' order.
+    <Fact>
+    Public Sub CreditRateBoxTakesTheHighestTier()
+        Using f As New Frm_arcredit
+            f.Show()
+            With f.GridViewInterest
+                .SetRowCellValue(0, .Columns("Interest"), 3D)
+                .SetRowCellValue(1, .Columns("Interest"), 1D)
+                .SetRowCellValue(2, .Columns("Interest"), 2D)
+            End With
+            Assert.Equal(3D, f.TxtInterestrate.Value)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub CreditScheduleChargesDailyInterestAtEachTier()
         Using f As Frm_arcredit = NewCredit("K7-R")
