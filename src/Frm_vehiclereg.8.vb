@@ -62,40 +62,40 @@ Partial Public Class Frm_vehiclereg
             ' any row at all, so the check still holds after Read.
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                Me.Text = SetMode(mFormtext, "Edit")
-                ' Item returns Object and each value is converted on assignment. A NULL in any
-                ' column cannot become text or a date, so it raises an exception that lands in the
-                ' Catch. The fields already filled keep their new values.
+                ' Text boxes and codes read a NULL as an empty string. A NULL in a date, a number
+                ' or a day and month column cannot be converted, so it raises an exception that
+                ' lands in the Catch; the fields already filled keep their new values and the
+                ' title mode is not changed.
                 TxtVehicle_machineno.Text = mySqldr.Item("Vehicle_machineno")
-                TxtVehicle_code.Text = mySqldr.Item("Vehicle_code")
-                TxtVehicle_part.Text = mySqldr.Item("Vehicle_part")
-                TxtVehicle_brandcode.Text = mySqldr.Item("Vehicle_brandcode")
-                TxtVehicle_brand.Text = mySqldr.Item("Vehicle_brand")
-                TxtVehicle_model.Text = mySqldr.Item("Vehicle_model")
-                TxtVehicle_color.Text = mySqldr.Item("Vehicle_color")
-                TxtVehicle_modelyear.Text = mySqldr.Item("Vehicle_modelyear")
-                TxtVehicle_tankno.Text = mySqldr.Item("Vehicle_tankno")
+                TxtVehicle_code.Text = mySqldr.Item("Vehicle_code").ToString()
+                TxtVehicle_part.Text = mySqldr.Item("Vehicle_part").ToString()
+                TxtVehicle_brandcode.Text = mySqldr.Item("Vehicle_brandcode").ToString()
+                TxtVehicle_brand.Text = mySqldr.Item("Vehicle_brand").ToString()
+                TxtVehicle_model.Text = mySqldr.Item("Vehicle_model").ToString()
+                TxtVehicle_color.Text = mySqldr.Item("Vehicle_color").ToString()
+                TxtVehicle_modelyear.Text = mySqldr.Item("Vehicle_modelyear").ToString()
+                TxtVehicle_tankno.Text = mySqldr.Item("Vehicle_tankno").ToString()
                 TxtVehicle_size.Value = mySqldr.Item("Vehicle_size")
-                TxtVehicle_machinedetail.Text = mySqldr.Item("Vehicle_machinedetail")
+                TxtVehicle_machinedetail.Text = mySqldr.Item("Vehicle_machinedetail").ToString()
                 ' Any value other than "M" selects index 1.
-                If mySqldr.Item("Vehicle_gear") = "M" Then
+                If mySqldr.Item("Vehicle_gear").ToString() = "M" Then
                     ComboVehicle_gear.SelectedIndex = 0
                 Else
                     ComboVehicle_gear.SelectedIndex = 1
                 End If
-                TxtVehicle_drive.Text = mySqldr.Item("Vehicle_drive")
-                TxtVehicle_oiltype.Text = mySqldr.Item("Vehicle_oiltype")
-                TxtVehicle_oiluse.Text = mySqldr.Item("Vehicle_oiluse")
-                TxtVehicle_fueltank.Text = mySqldr.Item("Vehicle_fueltank")
-                TxtVehicle_break.Text = mySqldr.Item("Vehicle_break")
+                TxtVehicle_drive.Text = mySqldr.Item("Vehicle_drive").ToString()
+                TxtVehicle_oiltype.Text = mySqldr.Item("Vehicle_oiltype").ToString()
+                TxtVehicle_oiluse.Text = mySqldr.Item("Vehicle_oiluse").ToString()
+                TxtVehicle_fueltank.Text = mySqldr.Item("Vehicle_fueltank").ToString()
+                TxtVehicle_break.Text = mySqldr.Item("Vehicle_break").ToString()
                 ' A code other than N, L or G leaves the previous selection in place.
-                If mySqldr.Item("Vehicle_gasstatus") = "N" Then
+                If mySqldr.Item("Vehicle_gasstatus").ToString() = "N" Then
                     ComboVehicle_gasstatus.SelectedIndex = 0
                 Else
-                    If mySqldr.Item("Vehicle_gasstatus") = "L" Then
+                    If mySqldr.Item("Vehicle_gasstatus").ToString() = "L" Then
                         ComboVehicle_gasstatus.SelectedIndex = 1
                     Else
-                        If mySqldr.Item("Vehicle_gasstatus") = "G" Then
+                        If mySqldr.Item("Vehicle_gasstatus").ToString() = "G" Then
                             ComboVehicle_gasstatus.SelectedIndex = 2
                         End If
                     End If
@@ -103,9 +103,9 @@ Partial Public Class Frm_vehiclereg
 
 
                 TxtVehicle_regis.DateTime = mySqldr.Item("Vehicle_regis")
-                TxtVehicle_regno.Text = mySqldr.Item("Vehicle_regno")
-                TxtVehicle_province.Text = mySqldr.Item("Vehicle_province")
-                TxtVehicle_bookno.Text = mySqldr.Item("Vehicle_bookno")
+                TxtVehicle_regno.Text = mySqldr.Item("Vehicle_regno").ToString()
+                TxtVehicle_province.Text = mySqldr.Item("Vehicle_province").ToString()
+                TxtVehicle_bookno.Text = mySqldr.Item("Vehicle_bookno").ToString()
                 ' The day and month are stored 1-based, but combo indexes are 0-based. For
                 ' example, day 15 selects index 14 and month 12 selects index 11. A stored 0 gives
                 ' -1, which clears the selection.
@@ -114,38 +114,38 @@ Partial Public Class Frm_vehiclereg
                 ComboVehicle_insureday.SelectedIndex = mySqldr.Item("Vehicle_insureday") - 1
                 ComboVehicle_insuremonth.SelectedIndex = mySqldr.Item("Vehicle_insuremonth") - 1
                 TxtVehicle_regdate.DateTime = mySqldr.Item("Vehicle_regdate")
-                TxtVehicle_ownercode.Text = mySqldr.Item("Vehicle_ownercode")
-                TxtVehicle_ownertitle.Text = mySqldr.Item("Vehicle_ownertitle")
-                TxtVehicle_ownername.Text = mySqldr.Item("Vehicle_ownername")
-                TxtVehicle_ownerreg.Text = mySqldr.Item("Vehicle_ownerreg")
-                TxtVehicle_birthday.Text = mySqldr.Item("Vehicle_birthday")
-                TxtVehicle_nationality.Text = mySqldr.Item("Vehicle_nationality")
-                TxtVehicle_addr1.Text = mySqldr.Item("Vehicle_addr1")
-                TxtVehicle_addr2.Text = mySqldr.Item("Vehicle_addr2")
-                TxtVehicle_tel.Text = mySqldr.Item("Vehicle_tel")
-                TxtVehicle_occupantcode.Text = mySqldr.Item("Vehicle_occupantcode")
-                TxtVehicle_occupanttitle.Text = mySqldr.Item("Vehicle_occupanttitle")
-                TxtVehicle_occupant.Text = mySqldr.Item("Vehicle_occupant")
-                TxtVehicle_occupantreg.Text = mySqldr.Item("Vehicle_occupantreg")
-                TxtVehicle_occupantbirthday.Text = mySqldr.Item("Vehicle_occupantbirthday")
-                TxtVehicle_occupantnationality.Text = mySqldr.Item("Vehicle_occupantnationality")
-                TxtVehicle_occupantaddr1.Text = mySqldr.Item("Vehicle_occupantaddr1")
-                TxtVehicle_occupantaddr2.Text = mySqldr.Item("Vehicle_occupantaddr2")
-                TxtVehicle_occupanttel.Text = mySqldr.Item("Vehicle_occupanttel")
-                TxtRefproduct.Text = mySqldr.Item("Refproduct")
+                TxtVehicle_ownercode.Text = mySqldr.Item("Vehicle_ownercode").ToString()
+                TxtVehicle_ownertitle.Text = mySqldr.Item("Vehicle_ownertitle").ToString()
+                TxtVehicle_ownername.Text = mySqldr.Item("Vehicle_ownername").ToString()
+                TxtVehicle_ownerreg.Text = mySqldr.Item("Vehicle_ownerreg").ToString()
+                TxtVehicle_birthday.Text = mySqldr.Item("Vehicle_birthday").ToString()
+                TxtVehicle_nationality.Text = mySqldr.Item("Vehicle_nationality").ToString()
+                TxtVehicle_addr1.Text = mySqldr.Item("Vehicle_addr1").ToString()
+                TxtVehicle_addr2.Text = mySqldr.Item("Vehicle_addr2").ToString()
+                TxtVehicle_tel.Text = mySqldr.Item("Vehicle_tel").ToString()
+                TxtVehicle_occupantcode.Text = mySqldr.Item("Vehicle_occupantcode").ToString()
+                TxtVehicle_occupanttitle.Text = mySqldr.Item("Vehicle_occupanttitle").ToString()
+                TxtVehicle_occupant.Text = mySqldr.Item("Vehicle_occupant").ToString()
+                TxtVehicle_occupantreg.Text = mySqldr.Item("Vehicle_occupantreg").ToString()
+                TxtVehicle_occupantbirthday.Text = mySqldr.Item("Vehicle_occupantbirthday").ToString()
+                TxtVehicle_occupantnationality.Text = mySqldr.Item("Vehicle_occupantnationality").ToString()
+                TxtVehicle_occupantaddr1.Text = mySqldr.Item("Vehicle_occupantaddr1").ToString()
+                TxtVehicle_occupantaddr2.Text = mySqldr.Item("Vehicle_occupantaddr2").ToString()
+                TxtVehicle_occupanttel.Text = mySqldr.Item("Vehicle_occupanttel").ToString()
+                TxtRefproduct.Text = mySqldr.Item("Refproduct").ToString()
                 TxtRefdays.DateTime = mySqldr.Item("Refdays")
                 ' An empty code clears the selection. Any other unmatched code leaves the previous
                 ' selection.
-                If mySqldr.Item("Arcardtype") = "1" Then
+                If mySqldr.Item("Arcardtype").ToString() = "1" Then
                     ComboArcardtype.SelectedIndex = 0
                 Else
-                    If mySqldr.Item("Arcardtype") = "2" Then
+                    If mySqldr.Item("Arcardtype").ToString() = "2" Then
                         ComboArcardtype.SelectedIndex = 1
                     Else
-                        If mySqldr.Item("Arcardtype") = "3" Then
+                        If mySqldr.Item("Arcardtype").ToString() = "3" Then
                             ComboArcardtype.SelectedIndex = 2
                         Else
-                            If mySqldr.Item("Arcardtype") = "" Then
+                            If mySqldr.Item("Arcardtype").ToString() = "" Then
                                 ComboArcardtype.SelectedIndex = -1
                             End If
                         End If
@@ -154,17 +154,17 @@ Partial Public Class Frm_vehiclereg
 
 
 
-                TxtLocationcode.Text = mySqldr.Item("Locationcode")
-                TxtLocationdes.Text = mySqldr.Item("Locationdes")
+                TxtLocationcode.Text = mySqldr.Item("Locationcode").ToString()
+                TxtLocationdes.Text = mySqldr.Item("Locationdes").ToString()
                 TxtDateline.DateTime = mySqldr.Item("Dateline")
                 ' A status other than 1, 2 or 3 leaves the previous selection.
-                If mySqldr.Item("Vehicle_status") = "1" Then
+                If mySqldr.Item("Vehicle_status").ToString() = "1" Then
                     ComboVehicle_status.SelectedIndex = 0
                 Else
-                    If mySqldr.Item("Vehicle_status") = "2" Then
+                    If mySqldr.Item("Vehicle_status").ToString() = "2" Then
                         ComboVehicle_status.SelectedIndex = 1
                     Else
-                        If mySqldr.Item("Vehicle_status") = "3" Then
+                        If mySqldr.Item("Vehicle_status").ToString() = "3" Then
                             ComboVehicle_status.SelectedIndex = 2
                         End If
                     End If
@@ -172,17 +172,18 @@ Partial Public Class Frm_vehiclereg
 
 
                 ' Any value other than "I" selects index 1.
-                If mySqldr.Item("Status") = "I" Then
+                If mySqldr.Item("Status").ToString() = "I" Then
                     ComboStatus.SelectedIndex = 0
                 Else
                     ComboStatus.SelectedIndex = 1
                 End If
 
 
-                TxtRefindoc.Text = mySqldr.Item("Refindoc")
-                TxtRefoutdoc.Text = mySqldr.Item("Refoutdoc")
+                TxtRefindoc.Text = mySqldr.Item("Refindoc").ToString()
+                TxtRefoutdoc.Text = mySqldr.Item("Refoutdoc").ToString()
 
-                TxtComments.Text = mySqldr.Item("Comments")
+                TxtComments.Text = mySqldr.Item("Comments").ToString()
+                Me.Text = SetMode(mFormtext, "Edit")
 
                 mySqldr.Close()
             End If

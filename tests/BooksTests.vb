@@ -74,6 +74,27 @@ Public Class BooksTests
         Assert.Equal(1L, Logged("Frm_vehiclereg", "B9-V2", "D"))
     End Sub
 
+    ' A book with NULL texts opens whole; one with a NULL date stops loading and stays in Add.
+    <Fact>
+    Public Sub VehicleregWithNullColumnsOpens()
+        SaveBook("B9-V5")
+        Sql("UPDATE Vehiclereg SET Comments=NULL, Vehicle_addr2=NULL WHERE Vehicle_machineno='B9-V5'")
+        Msgs.Clear()
+        Using f As New Frm_vehiclereg
+            f.Show()
+            f.TxtComments.Text = "ก่อนหน้า"
+            f.TxtVehicle_machineno.Text = "B9-V5" : Run(f, "TxtVehicle_machineno_Leave")
+            Assert.Equal("E", ChkMode(f.Text))
+            Assert.Equal("", f.TxtComments.Text)
+            Assert.Empty(Msgs)
+            f.ToolStripClear.PerformClick()
+            Sql("UPDATE Vehiclereg SET Dateline=NULL WHERE Vehicle_machineno='B9-V5'")
+            f.TxtVehicle_machineno.Text = "B9-V5" : Run(f, "TxtVehicle_machineno_Leave")
+            Assert.Equal("A", ChkMode(f.Text))
+            Assert.Single(Msgs)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub VehicleregLookUpsAndPrint()
         SaveBook("B9-V3")
