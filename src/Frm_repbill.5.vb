@@ -877,7 +877,7 @@ Partial Public Class Frm_repbill
                 End If
                 '-------------------------------------------------------------------------------------
                 If RadioButton17.Checked = True Then
-                    Call ShowData(TxtCodebegin.Text)
+                    Call ShowData(TxtCodebegin2.Text)
                     mSql = " Select *  From View_bill "
                     mSql += " Where Days Between" & SeekDate(TxtDaybegin2.DateTime) & " And " & SeekDate(TxtDayend2.DateTime) & " "
                     mSql += " And Usercode =@Codebegin "

@@ -192,6 +192,20 @@ Public Class ReportsTests
         End Using
     End Sub
 
+    ' The detail tab's user report names the user in its own box, whatever the first tab holds.
+    <Fact>
+    Public Sub BillDetailUserNamesTheUserOfItsTab()
+        Sql("INSERT IGNORE INTO Personcode (Personcode, Persontitle, Personname) VALUES ('R4-U1', 'นาย', 'ผู้ใช้หนึ่ง'), ('R4-U2', 'นาง', 'ผู้ใช้สอง')")
+        Using f As New Frm_repbill
+            f.Show()
+            f.RadioButton5.PerformClick() : f.TxtCodebegin.Text = "R4-U1"
+            f.TabControl.SelectedIndex = 1
+            f.RadioButton17.PerformClick() : f.TxtCodebegin2.Text = "R4-U2"
+            f.ToolStripDesign.PerformClick()
+            Assert.Contains("R4-U2 : นาง ผู้ใช้สอง", Variable("Showcondition"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub BilltaxListsTheTaxInvoicesOfTheDays()
         Sql("INSERT INTO Billtaxhead (Docno, Days, Cardtype, Contractno, Billstatus) VALUES ('R4-T1', '2031-05-06', '1', 'R4-A1', '1')")
