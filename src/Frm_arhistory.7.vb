@@ -69,8 +69,8 @@ Partial Public Class Frm_arhistory
                 TxtArmarriename.Text = mySqldr.Item("Armarriename")
                 TxtArchild.Value = mySqldr.Item("Archild")
                 TxtAraddr.Text = mySqldr.Item("Araddr1")
-                TxtAraddr2.Text = mySqldr.Item("Araddr2")
-                TxtArtel.Text = mySqldr.Item("Artel")
+                TxtAraddr2.Text = mySqldr.Item("Araddr2").ToString()
+                TxtArtel.Text = mySqldr.Item("Artel").ToString()
                 TxtArfax.Text = mySqldr.Item("Arfax")
                 TxtArmail.Text = mySqldr.Item("Armail")
 

@@ -97,9 +97,9 @@ Partial Public Class Frm_bill
                     ' Only the first Arhistory row for this IDcard is shown.
                     If mySqldr.HasRows = True Then
                         TxtAraddr1.Text = mySqldr.Item("Araddr1")
-                        TxtAraddr2.Text = mySqldr.Item("Araddr2")
+                        TxtAraddr2.Text = mySqldr.Item("Araddr2").ToString()
 
-                        TxtArtel.Text = mySqldr.Item("Artel")
+                        TxtArtel.Text = mySqldr.Item("Artel").ToString()
 
                     End If
 
@@ -151,9 +151,9 @@ Partial Public Class Frm_bill
 
                     If mySqldr.HasRows = True Then
                         TxtAraddr1.Text = mySqldr.Item("Araddr1")
-                        TxtAraddr2.Text = mySqldr.Item("Araddr2")
+                        TxtAraddr2.Text = mySqldr.Item("Araddr2").ToString()
 
-                        TxtArtel.Text = mySqldr.Item("Artel")
+                        TxtArtel.Text = mySqldr.Item("Artel").ToString()
 
                     End If
 

@@ -104,8 +104,8 @@ Partial Public Class Frm_billtax
                 ' With no history row, the address and phone boxes keep whatever they held before.
                 If mySqldr.HasRows = True Then
                     TxtAraddr1.Text = mySqldr.Item("Araddr1")
-                    TxtAraddr2.Text = mySqldr.Item("Araddr2")
-                    TxtArtel.Text = mySqldr.Item("Artel")
+                    TxtAraddr2.Text = mySqldr.Item("Araddr2").ToString()
+                    TxtArtel.Text = mySqldr.Item("Artel").ToString()
                 End If
                 mySqldr.Close()
             End If

@@ -110,8 +110,8 @@ Partial Public Class Frm_billtaxcalc
             mySqldr.Read()
             If mySqldr.HasRows = True Then
                 mAraddr1 = mySqldr.Item("Araddr1")
-                mAraddr2 = mySqldr.Item("Araddr2")
-                mArTel = mySqldr.Item("Artel")
+                mAraddr2 = mySqldr.Item("Araddr2").ToString()
+                mArTel = mySqldr.Item("Artel").ToString()
             End If
             mySqldr.Close()
             Dim mPaymoney As Decimal = 0

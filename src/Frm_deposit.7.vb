@@ -164,8 +164,8 @@ Partial Public Class Frm_deposit
                     mySqldr.Read()
                     If mySqldr.HasRows = True Then
                         TxtAraddr1.Text = mySqldr.Item("Araddr1")
-                        TxtAraddr2.Text = mySqldr.Item("Araddr2")
-                        TxtArtel.Text = mySqldr.Item("Artel")
+                        TxtAraddr2.Text = mySqldr.Item("Araddr2").ToString()
+                        TxtArtel.Text = mySqldr.Item("Artel").ToString()
                     End If
                     mySqldr.Close()
                     SetTemp()

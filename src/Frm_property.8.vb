@@ -68,8 +68,8 @@ Partial Public Class Frm_property
                 TxtOwntitle.Text = mySqldr.Item("Artitle")
                 TxtOwnname.Text = mySqldr.Item("Arname")
                 TxtOwnaddr1.Text = mySqldr.Item("Araddr1")
-                TxtOwnaddr2.Text = mySqldr.Item("Araddr2")
-                TxtOwntel.Text = mySqldr.Item("Artel")
+                TxtOwnaddr2.Text = mySqldr.Item("Araddr2").ToString()
+                TxtOwntel.Text = mySqldr.Item("Artel").ToString()
 
             End If
 

@@ -391,6 +391,18 @@ Public Class StockTests
         End Using
         Assert.Equal(1L, Logged("Frm_property", "S1-P3", "P"))
     End Sub
+
+    ' An owner whose second address line and phone are NULL is filled in without an error.
+    <Fact>
+    Public Sub PropertyOwnerWithoutSecondAddressOrPhone()
+        Sql("INSERT IGNORE INTO Arhistory (IDCard, Artitle, Arname, Araddr1, Araddr2, Artel) VALUES ('S1-ID2', 'นาง', 'เจ้าของ 2', 'ที่อยู่ 1', NULL, NULL)")
+        Using f As New Frm_property
+            f.Show()
+            f.TxtOwncode.Text = "S1-ID2" : Run(f, "TxtOwncode_Leave")
+            Assert.Equal("เจ้าของ 2", f.TxtOwnname.Text)
+            Assert.Empty(Msgs)
+        End Using
+    End Sub
 #End Region
 
     ' A loan contract (type 3) picked for a car, other item or property is read from Loancardhead.
